@@ -1,0 +1,75 @@
+Namespace Organizer
+Partial Class frmCardNo
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents grdCardNo As System.Windows.Forms.DataGridView
+    Friend WithEvents tsCardNo As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbNew As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tssNew As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tssSave As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbDelete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tssDelete As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbClose As System.Windows.Forms.ToolStripButton
+    Friend WithEvents epCardNo As System.Windows.Forms.ErrorProvider
+    Friend WithEvents ttCardNo As System.Windows.Forms.ToolTip
+    Friend WithEvents txtCustomer As System.Windows.Forms.TextBox
+    Friend WithEvents txtName As System.Windows.Forms.TextBox
+    Friend WithEvents txtAddress As System.Windows.Forms.TextBox
+    Friend WithEvents txtPhone As System.Windows.Forms.TextBox
+    Friend WithEvents lblRegion As System.Windows.Forms.Label
+    Friend WithEvents btnRefreshRegion As System.Windows.Forms.Button
+    Friend WithEvents btnAddRegion As System.Windows.Forms.Button
+    Friend WithEvents cboRegion As System.Windows.Forms.ComboBox
+    Friend WithEvents txtAMCAmount As System.Windows.Forms.TextBox
+    Friend WithEvents btnRefreshWarrType As System.Windows.Forms.Button
+    Friend WithEvents btnAddWarrType As System.Windows.Forms.Button
+    Friend WithEvents cboType As System.Windows.Forms.ComboBox
+    Friend WithEvents txtTonnage As System.Windows.Forms.TextBox
+    Friend WithEvents txtModelName As System.Windows.Forms.TextBox
+    Friend WithEvents txtBrandName As System.Windows.Forms.TextBox
+    Friend WithEvents lblSrNo1 As System.Windows.Forms.Label
+    Friend WithEvents txtSerialNo As System.Windows.Forms.TextBox
+    Friend WithEvents lblSrNo3 As System.Windows.Forms.Label
+    Friend WithEvents lblSrNo2 As System.Windows.Forms.Label
+    Friend WithEvents txtFanMotorNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtCompressor As System.Windows.Forms.TextBox
+    Friend WithEvents lblInstalledAt As System.Windows.Forms.Label
+    Friend WithEvents txtInstalledAt As System.Windows.Forms.TextBox
+    Friend WithEvents lblRemarks As System.Windows.Forms.Label
+    Friend WithEvents txtNote As System.Windows.Forms.TextBox
+    Friend WithEvents lblTonnage As System.Windows.Forms.Label
+    Friend WithEvents lblModel As System.Windows.Forms.Label
+    Friend WithEvents lblBrand As System.Windows.Forms.Label
+    Friend WithEvents btnChangeCustomer As System.Windows.Forms.Button
+    Friend WithEvents lblBillingName As System.Windows.Forms.Label
+    Friend WithEvents lblInstallationName As System.Windows.Forms.Label
+    Friend WithEvents lblAddress As System.Windows.Forms.Label
+    Friend WithEvents lblTelephone As System.Windows.Forms.Label
+    Friend WithEvents lblType As System.Windows.Forms.Label
+    Friend WithEvents lblAmcAmount As System.Windows.Forms.Label
+    Friend WithEvents lblLOfServicePending As System.Windows.Forms.Label
+    Friend WithEvents grdServicePending As System.Windows.Forms.DataGridView
+    Friend WithEvents lblServiceDone As System.Windows.Forms.Label
+    Friend WithEvents grdServiceDone As System.Windows.Forms.DataGridView
+    Friend WithEvents lblDCNo As System.Windows.Forms.Label
+    Friend WithEvents lblBillType As System.Windows.Forms.Label
+    Friend WithEvents txtBillDate As System.Windows.Forms.TextBox
+    Friend WithEvents txtDCDate As System.Windows.Forms.TextBox
+    Friend WithEvents txtBillNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtDCNo As System.Windows.Forms.TextBox
+    Friend WithEvents lblBillNo As System.Windows.Forms.Label
+    Friend WithEvents lblParentCompany As System.Windows.Forms.Label
+    Friend WithEvents txtInvoice As System.Windows.Forms.TextBox
+    Friend WithEvents lblInvoice As System.Windows.Forms.Label
+    Friend WithEvents txtCardNo As System.Windows.Forms.TextBox
+    Friend WithEvents lblTo As System.Windows.Forms.Label
+    Friend WithEvents lblCardNo As System.Windows.Forms.Label
+    Friend WithEvents txtAMCExpiryDate As System.Windows.Forms.TextBox
+    Friend WithEvents txtAMCDate As System.Windows.Forms.TextBox
+    Friend WithEvents btnCardForward As System.Windows.Forms.Button
+    Friend WithEvents btnCardBcward As System.Windows.Forms.Button
+    Friend WithEvents lblCancelRemarks As System.Windows.Forms.Label
+    Friend WithEvents lblCancelTitle As System.Windows.Forms.Label
+End Class
+End Namespace

@@ -1,0 +1,75 @@
+Namespace Organizer
+Partial Class frmComplaint
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ttComplaint As System.Windows.Forms.ToolTip
+    Friend WithEvents tsComplaint As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbNew As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tssNew As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tssSave As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbDelete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tssDelete As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbClose As System.Windows.Forms.ToolStripButton
+    Friend WithEvents epComplaint As System.Windows.Forms.ErrorProvider
+    Friend WithEvents grdComplaint As System.Windows.Forms.DataGridView
+    Friend WithEvents txtComplaintNo As System.Windows.Forms.TextBox
+    Friend WithEvents dtpComplaintDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtCardNo As System.Windows.Forms.TextBox
+    Friend WithEvents cboCustomer As System.Windows.Forms.ComboBox
+    Friend WithEvents txtAddress As System.Windows.Forms.TextBox
+    Friend WithEvents txtPersonCalled As System.Windows.Forms.TextBox
+    Friend WithEvents cboWarrentyType As System.Windows.Forms.ComboBox
+    Friend WithEvents txtBalance As System.Windows.Forms.TextBox
+    Friend WithEvents txtCompDetails As System.Windows.Forms.TextBox
+    Friend WithEvents txtPreCompNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtExpiryDate As System.Windows.Forms.TextBox
+    Friend WithEvents txtType As System.Windows.Forms.TextBox
+    Friend WithEvents txtBrandName As System.Windows.Forms.TextBox
+    Friend WithEvents txtSerialNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtModelNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtTelNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtFax As System.Windows.Forms.TextBox
+    Friend WithEvents txtEmail As System.Windows.Forms.TextBox
+    Friend WithEvents txtPendingRemarks As System.Windows.Forms.TextBox
+    Friend WithEvents txtCardNote As System.Windows.Forms.TextBox
+    Friend WithEvents txtCustomerNote As System.Windows.Forms.TextBox
+    Friend WithEvents cboComplaintType As System.Windows.Forms.ComboBox
+    Friend WithEvents txtAssignedDate As System.Windows.Forms.TextBox
+    Friend WithEvents txtSolvedName As System.Windows.Forms.TextBox
+    Friend WithEvents txtSolvedDate As System.Windows.Forms.TextBox
+    Friend WithEvents txtAssignName As System.Windows.Forms.TextBox
+    Friend WithEvents txtSolvedRemarks As System.Windows.Forms.TextBox
+    Friend WithEvents lblComplaintNo As System.Windows.Forms.Label
+    Friend WithEvents lblWarrentyType As System.Windows.Forms.Label
+    Friend WithEvents lblPersonCalled As System.Windows.Forms.Label
+    Friend WithEvents lblCusAddress As System.Windows.Forms.Label
+    Friend WithEvents lblName As System.Windows.Forms.Label
+    Friend WithEvents lblCardNo As System.Windows.Forms.Label
+    Friend WithEvents lblCardNote As System.Windows.Forms.Label
+    Friend WithEvents lblCustomerNote As System.Windows.Forms.Label
+    Friend WithEvents lblCompDate As System.Windows.Forms.Label
+    Friend WithEvents lblBalanceDetails As System.Windows.Forms.Label
+    Friend WithEvents lblComplaintDetails As System.Windows.Forms.Label
+    Friend WithEvents lblPendingRemarks As System.Windows.Forms.Label
+    Friend WithEvents lblSolvedDetails As System.Windows.Forms.Label
+    Friend WithEvents lblAssignedDetails As System.Windows.Forms.Label
+    Friend WithEvents lblWorkDone As System.Windows.Forms.Label
+    Friend WithEvents lblpreviousComplaintDate As System.Windows.Forms.Label
+    Friend WithEvents lblBrandName As System.Windows.Forms.Label
+    Friend WithEvents lblType As System.Windows.Forms.Label
+    Friend WithEvents lblExpiryDate As System.Windows.Forms.Label
+    Friend WithEvents lblTelephoneNo As System.Windows.Forms.Label
+    Friend WithEvents lblModel As System.Windows.Forms.Label
+    Friend WithEvents lblSerialNo As System.Windows.Forms.Label
+    Friend WithEvents lblFax As System.Windows.Forms.Label
+    Friend WithEvents lblEmail As System.Windows.Forms.Label
+    Friend WithEvents lblComplaintType As System.Windows.Forms.Label
+    Friend WithEvents lblGO As System.Windows.Forms.Label
+    Friend WithEvents cmsComplaint As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tsmiThisCard As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiAllCard As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnChange As System.Windows.Forms.Button
+    Friend WithEvents btnCusSearch As System.Windows.Forms.Button
+End Class
+End Namespace

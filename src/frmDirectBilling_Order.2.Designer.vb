@@ -1,0 +1,73 @@
+Namespace Organizer
+Partial Class frmDirectBilling_Order
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents grdDBOrder As System.Windows.Forms.DataGridView
+    Friend WithEvents grdOrderDetails As System.Windows.Forms.DataGridView
+    Friend WithEvents txtOrderNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtCompanyOrderNo As System.Windows.Forms.TextBox
+    Friend WithEvents cboParentCompany As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCustomer As System.Windows.Forms.ComboBox
+    Friend WithEvents txtBillingName As System.Windows.Forms.TextBox
+    Friend WithEvents txtBillingAddress As System.Windows.Forms.TextBox
+    Friend WithEvents txtDeliveryAddress As System.Windows.Forms.TextBox
+    Friend WithEvents txtDeliveryName As System.Windows.Forms.TextBox
+    Friend WithEvents cboPaymentType As System.Windows.Forms.ComboBox
+    Friend WithEvents dtpPaymentDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtChequeNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtAmount As System.Windows.Forms.TextBox
+    Friend WithEvents txtBankName As System.Windows.Forms.TextBox
+    Friend WithEvents txtRemarks As System.Windows.Forms.TextBox
+    Friend WithEvents grpPaymentDetails As System.Windows.Forms.GroupBox
+    Friend WithEvents dtpOrderDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblOrderNo As System.Windows.Forms.Label
+    Friend WithEvents lblComOrderNo As System.Windows.Forms.Label
+    Friend WithEvents lblOrderDate As System.Windows.Forms.Label
+    Friend WithEvents lblParentCompany As System.Windows.Forms.Label
+    Friend WithEvents lblCustomer As System.Windows.Forms.Label
+    Friend WithEvents lblBillingName As System.Windows.Forms.Label
+    Friend WithEvents lblBillingAddress As System.Windows.Forms.Label
+    Friend WithEvents lblDeliveryName As System.Windows.Forms.Label
+    Friend WithEvents lblDeliveryAddress As System.Windows.Forms.Label
+    Friend WithEvents lblModeOfPayment As System.Windows.Forms.Label
+    Friend WithEvents lblPaymentDate As System.Windows.Forms.Label
+    Friend WithEvents lblAmount As System.Windows.Forms.Label
+    Friend WithEvents lblChequeNo As System.Windows.Forms.Label
+    Friend WithEvents lblRemarks As System.Windows.Forms.Label
+    Friend WithEvents lblBankName As System.Windows.Forms.Label
+    Friend WithEvents lblOrderDetails As System.Windows.Forms.Label
+    Friend WithEvents btnAdd As System.Windows.Forms.Button
+    Friend WithEvents btnEdit As System.Windows.Forms.Button
+    Friend WithEvents btnDelete As System.Windows.Forms.Button
+    Friend WithEvents lblTotalAmount As System.Windows.Forms.Label
+    Friend WithEvents txtTotalAmount As System.Windows.Forms.TextBox
+    Friend WithEvents btnCopy As System.Windows.Forms.Button
+    Friend WithEvents btnRefPC As System.Windows.Forms.Button
+    Friend WithEvents btnAddPC As System.Windows.Forms.Button
+    Friend WithEvents btnRefCus As System.Windows.Forms.Button
+    Friend WithEvents btnAddCus As System.Windows.Forms.Button
+    Friend WithEvents ttDBOrder As System.Windows.Forms.ToolTip
+    Friend WithEvents btnCusSearch As System.Windows.Forms.Button
+    Friend WithEvents btnRefPayMode As System.Windows.Forms.Button
+    Friend WithEvents btnAddPayMode As System.Windows.Forms.Button
+    Friend WithEvents epDBOrder As System.Windows.Forms.ErrorProvider
+    Friend WithEvents btnCancelDBOrder As System.Windows.Forms.Button
+    Friend WithEvents lblCancelRemarks As System.Windows.Forms.Label
+    Friend WithEvents lblCancelTitle As System.Windows.Forms.Label
+    Friend WithEvents uegbDBOSearch As Infragistics.Win.Misc.UltraExpandableGroupBox
+    Friend WithEvents uegbpDBOrder As Infragistics.Win.Misc.UltraExpandableGroupBoxPanel
+    Friend WithEvents lblCusSearch As System.Windows.Forms.Label
+    Friend WithEvents lblSAmount As System.Windows.Forms.Label
+    Friend WithEvents cboSearchCus As System.Windows.Forms.ComboBox
+    Friend WithEvents txtSAmount As System.Windows.Forms.TextBox
+    Friend WithEvents txtSChequeNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtSCON As System.Windows.Forms.TextBox
+    Friend WithEvents txtSDN As System.Windows.Forms.TextBox
+    Friend WithEvents lblSTelNo As System.Windows.Forms.Label
+    Friend WithEvents lblSCON As System.Windows.Forms.Label
+    Friend WithEvents lblSDeliveryName As System.Windows.Forms.Label
+    Friend WithEvents btnShowAll As System.Windows.Forms.Button
+    Friend WithEvents btnSearch As System.Windows.Forms.Button
+    Friend WithEvents lblSBillingName As System.Windows.Forms.Label
+End Class
+End Namespace

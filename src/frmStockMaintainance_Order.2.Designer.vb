@@ -1,0 +1,72 @@
+Namespace Organizer
+Partial Class frmStockMaintainance_Order
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tsSMOrder As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbNew As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tssNew As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tssSave As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbPrint As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tssDelete As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbSavePrint As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tssSavePrint As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbDelete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tssClose As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbClose As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ttSMOrder As System.Windows.Forms.ToolTip
+    Friend WithEvents epSMOrder As System.Windows.Forms.ErrorProvider
+    Friend WithEvents grdSMOrder As System.Windows.Forms.DataGridView
+    Friend WithEvents grdSMOrderDetails As System.Windows.Forms.DataGridView
+    Friend WithEvents btnRefPC As System.Windows.Forms.Button
+    Friend WithEvents btnAddPC As System.Windows.Forms.Button
+    Friend WithEvents btnCopy As System.Windows.Forms.Button
+    Friend WithEvents lblDeliveryAddress As System.Windows.Forms.Label
+    Friend WithEvents lblDeliveryName As System.Windows.Forms.Label
+    Friend WithEvents lblBillingAddress As System.Windows.Forms.Label
+    Friend WithEvents lblBillingName As System.Windows.Forms.Label
+    Friend WithEvents lblParentCompany As System.Windows.Forms.Label
+    Friend WithEvents lblSMOrderDate As System.Windows.Forms.Label
+    Friend WithEvents lblComOrderNo As System.Windows.Forms.Label
+    Friend WithEvents lblSMOrderNo As System.Windows.Forms.Label
+    Friend WithEvents dtpSMOrderDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtDeliveryAddress As System.Windows.Forms.TextBox
+    Friend WithEvents txtDeliveryName As System.Windows.Forms.TextBox
+    Friend WithEvents txtBillingAddress As System.Windows.Forms.TextBox
+    Friend WithEvents txtBillingName As System.Windows.Forms.TextBox
+    Friend WithEvents cboParentCompany As System.Windows.Forms.ComboBox
+    Friend WithEvents txtCompanyOrderNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtSMOrderNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtTotalAmount As System.Windows.Forms.TextBox
+    Friend WithEvents lblTotalAmount As System.Windows.Forms.Label
+    Friend WithEvents btnDelete As System.Windows.Forms.Button
+    Friend WithEvents btnEdit As System.Windows.Forms.Button
+    Friend WithEvents btnAdd As System.Windows.Forms.Button
+    Friend WithEvents grpPaymentDetails As System.Windows.Forms.GroupBox
+    Friend WithEvents btnRefPayMode As System.Windows.Forms.Button
+    Friend WithEvents lblRemarks As System.Windows.Forms.Label
+    Friend WithEvents btnAddPayMode As System.Windows.Forms.Button
+    Friend WithEvents lblBankName As System.Windows.Forms.Label
+    Friend WithEvents lblAmount As System.Windows.Forms.Label
+    Friend WithEvents lblChequeNo As System.Windows.Forms.Label
+    Friend WithEvents lblPaymentDate As System.Windows.Forms.Label
+    Friend WithEvents lblModeOfPayment As System.Windows.Forms.Label
+    Friend WithEvents txtAmount As System.Windows.Forms.TextBox
+    Friend WithEvents txtRemarks As System.Windows.Forms.TextBox
+    Friend WithEvents cboPaymentType As System.Windows.Forms.ComboBox
+    Friend WithEvents txtBankName As System.Windows.Forms.TextBox
+    Friend WithEvents dtpPaymentDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtChequeNo As System.Windows.Forms.TextBox
+    Friend WithEvents lblCancelRemarks As System.Windows.Forms.Label
+    Friend WithEvents lblCancelTitle As System.Windows.Forms.Label
+    Friend WithEvents btnCancelSMOrder As System.Windows.Forms.Button
+    Friend WithEvents uegbDBOSearch As Infragistics.Win.Misc.UltraExpandableGroupBox
+    Friend WithEvents uegbpDBOrder As Infragistics.Win.Misc.UltraExpandableGroupBoxPanel
+    Friend WithEvents lblSAmount As System.Windows.Forms.Label
+    Friend WithEvents txtSAmount As System.Windows.Forms.TextBox
+    Friend WithEvents txtSChequeNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtSCON As System.Windows.Forms.TextBox
+    Friend WithEvents lblSChequeNo As System.Windows.Forms.Label
+    Friend WithEvents lblSCON As System.Windows.Forms.Label
+End Class
+End Namespace

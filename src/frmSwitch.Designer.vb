@@ -1,0 +1,161 @@
+Namespace Organizer
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmSwitch
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Me.lblSelectCompany = New System.Windows.Forms.Label
+        Me.cboSwitchCompany = New System.Windows.Forms.ComboBox
+        Me.lblSelectYear = New System.Windows.Forms.Label
+        Me.cboSwitchYear = New System.Windows.Forms.ComboBox
+        Me.tsSwitch = New System.Windows.Forms.ToolStrip
+        Me.tsbSave = New System.Windows.Forms.ToolStripButton
+        Me.tssSave = New System.Windows.Forms.ToolStripSeparator
+        Me.tsbClose = New System.Windows.Forms.ToolStripButton
+        Me.epSwitch = New System.Windows.Forms.ErrorProvider(Me.components)
+        Me.ttswitch = New System.Windows.Forms.ToolTip(Me.components)
+        Me.tsSwitch.SuspendLayout()
+        CType(Me.epSwitch, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'lblSelectCompany
+        '
+        Me.lblSelectCompany.AutoSize = True
+        Me.lblSelectCompany.BackColor = System.Drawing.Color.Transparent
+        Me.lblSelectCompany.Location = New System.Drawing.Point(22, 65)
+        Me.lblSelectCompany.Name = "lblSelectCompany"
+        Me.lblSelectCompany.Size = New System.Drawing.Size(84, 13)
+        Me.lblSelectCompany.TabIndex = 13
+        Me.lblSelectCompany.Text = "Select Company"
+        '
+        'cboSwitchCompany
+        '
+        Me.cboSwitchCompany.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboSwitchCompany.ForeColor = System.Drawing.Color.Black
+        Me.cboSwitchCompany.FormattingEnabled = True
+        Me.cboSwitchCompany.Location = New System.Drawing.Point(126, 62)
+        Me.cboSwitchCompany.Name = "cboSwitchCompany"
+        Me.cboSwitchCompany.Size = New System.Drawing.Size(192, 21)
+        Me.cboSwitchCompany.TabIndex = 1
+        Me.ttswitch.SetToolTip(Me.cboSwitchCompany, "Select company")
+        '
+        'lblSelectYear
+        '
+        Me.lblSelectYear.AutoSize = True
+        Me.lblSelectYear.BackColor = System.Drawing.Color.Transparent
+        Me.lblSelectYear.Location = New System.Drawing.Point(22, 101)
+        Me.lblSelectYear.Name = "lblSelectYear"
+        Me.lblSelectYear.Size = New System.Drawing.Size(61, 13)
+        Me.lblSelectYear.TabIndex = 15
+        Me.lblSelectYear.Text = "Select Year"
+        '
+        'cboSwitchYear
+        '
+        Me.cboSwitchYear.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboSwitchYear.ForeColor = System.Drawing.Color.Black
+        Me.cboSwitchYear.FormattingEnabled = True
+        Me.cboSwitchYear.Location = New System.Drawing.Point(126, 98)
+        Me.cboSwitchYear.Name = "cboSwitchYear"
+        Me.cboSwitchYear.Size = New System.Drawing.Size(192, 21)
+        Me.cboSwitchYear.TabIndex = 2
+        Me.ttswitch.SetToolTip(Me.cboSwitchYear, "Select year")
+        '
+        'tsSwitch
+        '
+        Me.tsSwitch.BackColor = System.Drawing.Color.White
+        Me.tsSwitch.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
+        Me.tsSwitch.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbSave, Me.tssSave, Me.tsbClose})
+        Me.tsSwitch.Location = New System.Drawing.Point(0, 0)
+        Me.tsSwitch.Name = "tsSwitch"
+        Me.tsSwitch.Size = New System.Drawing.Size(360, 36)
+        Me.tsSwitch.TabIndex = 16
+        Me.tsSwitch.Text = "Parameter"
+        '
+        'tsbSave
+        '
+        Me.tsbSave.Image = My.Resources.Resources.Save
+        Me.tsbSave.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbSave.Name = "tsbSave"
+        Me.tsbSave.Size = New System.Drawing.Size(35, 33)
+        Me.tsbSave.Text = "Save"
+        Me.tsbSave.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        '
+        'tssSave
+        '
+        Me.tssSave.Name = "tssSave"
+        Me.tssSave.Size = New System.Drawing.Size(6, 36)
+        Me.tssSave.Visible = False
+        '
+        'tsbClose
+        '
+        Me.tsbClose.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.tsbClose.Image = My.Resources.Resources.Close
+        Me.tsbClose.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbClose.Name = "tsbClose"
+        Me.tsbClose.Size = New System.Drawing.Size(37, 33)
+        Me.tsbClose.Text = "Close"
+        Me.tsbClose.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        '
+        'epSwitch
+        '
+        Me.epSwitch.ContainerControl = Me
+        '
+        'frmSwitch
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(360, 147)
+        Me.Controls.Add(Me.tsSwitch)
+        Me.Controls.Add(Me.lblSelectYear)
+        Me.Controls.Add(Me.cboSwitchYear)
+        Me.Controls.Add(Me.lblSelectCompany)
+        Me.Controls.Add(Me.cboSwitchCompany)
+        Me.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ForeColor = System.Drawing.Color.Black
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmSwitch"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "Switch"
+        Me.tsSwitch.ResumeLayout(False)
+        Me.tsSwitch.PerformLayout()
+        CType(Me.epSwitch, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents lblSelectCompany As System.Windows.Forms.Label
+    Friend WithEvents cboSwitchCompany As System.Windows.Forms.ComboBox
+    Friend WithEvents lblSelectYear As System.Windows.Forms.Label
+    Friend WithEvents cboSwitchYear As System.Windows.Forms.ComboBox
+    Friend WithEvents tsSwitch As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tssSave As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbClose As System.Windows.Forms.ToolStripButton
+    Friend WithEvents epSwitch As System.Windows.Forms.ErrorProvider
+    Friend WithEvents ttswitch As System.Windows.Forms.ToolTip
+End Class
+End Namespace
