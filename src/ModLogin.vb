@@ -181,206 +181,206 @@ Module ModLogin
                 ModuleID = dr("modID")
                 CanView = dr("prigCanView")
                 Select Case ModuleID
-                    Case eModules.EmployeeMaster
+                    Case eModules.Master_Employee
                         If CanView Then
                             frmMain.tsmiEmployee.Enabled = True
                         Else
                             frmMain.tsmiEmployee.Enabled = False
                         End If
-                    Case eModules.ParentCompanyMaster
+                    Case eModules.Master_ParentCompany
                         If CanView Then
                             frmMain.tsmiParentCompany.Enabled = True
                         Else
                             frmMain.tsmiParentCompany.Enabled = False
                         End If
-                    Case eModules.Parameters
+                    Case eModules.Master_Parameter
                         If CanView Then
                             frmMain.tsmiParameters.Enabled = True
                         Else
                             frmMain.tsmiParameters.Enabled = False
                         End If
-                    Case eModules.ProductMaster
+                    Case eModules.Master_Product
                         If CanView Then
                             frmMain.tsmiProduct.Enabled = True
                         Else
                             frmMain.tsmiProduct.Enabled = False
                         End If
-                    Case eModules.CustomerMaster
+                    Case eModules.Master_Customer
                         If CanView Then
                             frmMain.tsmiCustomer.Enabled = True
                         Else
                             frmMain.tsmiCustomer.Enabled = False
                         End If
-                    Case eModules.Tax
+                    Case eModules.Master_Tax
                         If CanView Then
                             frmMain.tsmiTax.Enabled = True
                         Else
                             frmMain.tsmiTax.Enabled = False
                         End If
-                    Case eModules.DBPurchaseOrder
+                    Case eModules.DB_Order
                         If CanView Then
                             frmMain.tsmiDBOrder.Enabled = True
                         Else
                             frmMain.tsmiDBOrder.Enabled = False
                         End If
-                    Case eModules.DBDeliveryChallan
+                    Case eModules.DB_Receiving
                         If CanView Then
                             frmMain.tsmiDBReceiving.Enabled = True
                         Else
                             frmMain.tsmiDBReceiving.Enabled = False
                         End If
-                    Case eModules.DBInstallation
+                    Case eModules.DB_Installation
                         If CanView Then
                             frmMain.tsmiDBInstallation.Enabled = True
                         Else
                             frmMain.tsmiDBInstallation.Enabled = False
                         End If
-                    Case eModules.SMPurchaseOrder
+                    Case eModules.SM_Order
                         If CanView Then
                             frmMain.tsmiSMOrder.Enabled = True
                         Else
                             frmMain.tsmiSMOrder.Enabled = False
                         End If
-                    Case eModules.SMDeliveryChallan
+                    Case eModules.SM_Receiving
                         If CanView Then
                             frmMain.tsmiSMReceiving.Enabled = True
                         Else
                             frmMain.tsmiSMReceiving.Enabled = False
                         End If
-                    Case eModules.SMCheckStock
+                    Case eModules.SM_CheckStock
                         If CanView Then
                             frmMain.tsmiCheckStock.Enabled = True
                         Else
                             frmMain.tsmiCheckStock.Enabled = False
                         End If
-                    Case eModules.PurchaseOrder
+                    Case eModules.LB_PO
                         If CanView Then
                             frmMain.tsmiPurchaseOrder.Enabled = True
                         Else
                             frmMain.tsmiPurchaseOrder.Enabled = False
                         End If
-                    Case eModules.DeliveryChallan
+                    Case eModules.LB_DC
                         If CanView Then
                             frmMain.tsmiDeliveryChallan.Enabled = True
                         Else
                             frmMain.tsmiDeliveryChallan.Enabled = False
                         End If
 
-                    Case eModules.Bill
+                    Case eModules.LB_Bill
                         If CanView Then
                             frmMain.tsmiBill.Enabled = True
                         Else
                             frmMain.tsmiBill.Enabled = False
                         End If
-                    Case eModules.Installation
+                    Case eModules.LB_Installation
                         If CanView Then
                             frmMain.tsmiInstallation.Enabled = True
                         Else
                             frmMain.tsmiInstallation.Enabled = False
                         End If
-                    Case eModules.RBPurchaseOrder
+                    Case eModules.RB_PO
                         If CanView Then
                             frmMain.tsmiRBPurchaseOrder.Enabled = True
                         Else
                             frmMain.tsmiRBPurchaseOrder.Enabled = False
                         End If
-                    Case eModules.RBDeliveryChallan
+                    Case eModules.RB_DC
                         If CanView Then
                             frmMain.tsmiRBDeliveryChallan.Enabled = True
                         Else
                             frmMain.tsmiRBDeliveryChallan.Enabled = False
                         End If
-                    Case eModules.RBBill
+                    Case eModules.RB_Bill
                         If CanView Then
                             frmMain.tsmiRBBill.Enabled = True
                         Else
                             frmMain.tsmiRBBill.Enabled = False
                         End If
-                    Case eModules.RBInstallation
+                    Case eModules.RB_Installation
                         If CanView Then
                             frmMain.tsmiRBInstallation.Enabled = True
                         Else
                             frmMain.tsmiRBInstallation.Enabled = False
                         End If
-                    Case eModules.NonStockProduct
+                    Case eModules.Master_NonStock
                         If CanView Then
                             frmMain.tsmiNonStockProduct.Enabled = True
                         Else
                             frmMain.tsmiNonStockProduct.Enabled = False
                         End If
-                    Case eModules.NSPPurchaseOrder
+                    Case eModules.NS_PO
                         If CanView Then
                             frmMain.tsmiNSPPO.Enabled = True
                         Else
                             frmMain.tsmiNSPPO.Enabled = False
                         End If
-                    Case eModules.NSPDeliveryChallan
+                    Case eModules.NS_DC
                         If CanView Then
                             frmMain.tsmiNSPDC.Enabled = True
                         Else
                             frmMain.tsmiNSPDC.Enabled = False
                         End If
-                    Case eModules.NSPBill
+                    Case eModules.NS_Bill
                         If CanView Then
                             frmMain.tsmiNSPBill.Enabled = True
                         Else
                             frmMain.tsmiNSPBill.Enabled = False
                         End If
-                    Case eModules.CustomerPayment
+                    Case eModules.Cus_Payment
                         If CanView Then
                             frmMain.tsmiCustomerPayment.Enabled = True
                         Else
                             frmMain.tsmiCustomerPayment.Enabled = False
                         End If
-                    Case eModules.UnclearedCheques
+                    Case eModules.Uncleared_Cheques
                         If CanView Then
                             frmMain.tsmiUnclearedCheques.Enabled = True
                         Else
                             frmMain.tsmiUnclearedCheques.Enabled = False
                         End If
-                    Case eModules.ParentPayment
+                    Case eModules.Parent_Payment
                         If CanView Then
                             frmMain.tsmiParentPayment.Enabled = True
                         Else
                             frmMain.tsmiParentPayment.Enabled = False
                         End If
-                    Case eModules.Complaint
+                    Case eModules.Service_Complaint
                         If CanView Then
                             frmMain.tsmiComplaint.Enabled = True
                         Else
                             frmMain.tsmiComplaint.Enabled = False
                         End If
-                    Case eModules.Assign
+                    Case eModules.Service_Assign
                         If CanView Then
                             frmMain.tsmiAssign.Enabled = True
                         Else
                             frmMain.tsmiAssign.Enabled = False
                         End If
-                    Case eModules.Solved
+                    Case eModules.Service_Solved
                         If CanView Then
                             frmMain.tsmiSolved.Enabled = True
                         Else
                             frmMain.tsmiSolved.Enabled = False
                         End If
-                    Case eModules.NewAMC
+                    Case eModules.Service_NewAMC
                         If CanView Then
                             frmMain.tsmiNewAMC.Enabled = True
                         Else
                             frmMain.tsmiNewAMC.Enabled = False
                         End If
-                    Case eModules.RenewAMC
+                    Case eModules.Service_RenewAMC
                         If CanView Then
                             frmMain.tsmiRenewAMC.Enabled = True
                         Else
                             frmMain.tsmiRenewAMC.Enabled = False
                         End If
-                    Case eModules.CardNO
+                    Case eModules.Service_CardNo
                         If CanView Then
                             frmMain.tsmiCardNO.Enabled = True
                         Else
                             frmMain.tsmiCardNO.Enabled = False
                         End If
-                    Case eModules.ServiceBill
+                    Case eModules.Service_Bill
                         If CanView Then
                             frmMain.tsmiServiceBill.Enabled = True
                         Else
@@ -392,68 +392,68 @@ Module ModLogin
                         Else
                             frmMain.tsmiReports.Enabled = False
                         End If
-                    Case eModules.DashBoard
+                    Case eModules.Dashboard
                         If CanView Then
                             frmMain.tsmiDashBoard.Enabled = True
                         Else
                             frmMain.tsmiDashBoard.Enabled = False
                         End If
-                    Case eModules.Backup
+                    Case eModules.Tools_Backup
                         If CanView Then
                             frmMain.tsmiBackup.Enabled = True
                         Else
                             frmMain.tsmiBackup.Enabled = False
                         End If
-                    Case eModules.Restore
+                    Case eModules.Tools_Restore
                         If CanView Then
                             frmMain.tsmiRestore.Enabled = True
                         Else
                             frmMain.tsmiRestore.Enabled = False
                         End If
-                    Case eModules.SwitchCompany
+                    Case eModules.Tools_SwitchCompany
                         If CanView Then
                             frmMain.tsmiSwitchCompany.Enabled = True
                         Else
                             frmMain.tsmiSwitchCompany.Enabled = False
                         End If
-                    Case eModules.SwitchYear
+                    Case eModules.Tools_SwitchYear
                         If CanView Then
                             frmMain.tsmiSwitchYear.Enabled = True
                         Else
                             frmMain.tsmiSwitchYear.Enabled = False
                         End If
-                    Case eModules.AdministrationPanel
+                    Case eModules.Tools_ControlPanel
                         If CanView Then
                             frmMain.tsmicontrolpanel.Enabled = True
                         Else
                             frmMain.tsmicontrolpanel.Enabled = False
                         End If
-                    Case eModules.AddFinancialYear
+                    Case eModules.Tools_AddFinYear
                         If CanView Then
                             frmMain.tsmiAddfinancialYear.Enabled = True
                         Else
                             frmMain.tsmiAddfinancialYear.Enabled = False
                         End If
 
-                    Case eModules.ProfileMaster
+                    Case eModules.Profile
                         If CanView Then
                             frmMain.tsmiProfile.Enabled = True
                         Else
                             frmMain.tsmiProfile.Enabled = False
                         End If
-                    Case eModules.UserMaster
+                    Case eModules.User
                         If CanView Then
                             frmMain.tsmiUser.Enabled = True
                         Else
                             frmMain.tsmiUser.Enabled = False
                         End If
-                    Case eModules.DepartmentMaster
+                    Case eModules.Tools_Settings_RegisterTo
                         If CanView Then
                             frmMain.tsmiDepartment.Enabled = True
                         Else
                             frmMain.tsmiDepartment.Enabled = False
                         End If
-                    Case eModules.ForceLogout
+                    Case eModules.Force_Logout
                         If CanView Then
                             frmMain.tsmiforcelogout.Enabled = True
                         Else
@@ -686,7 +686,7 @@ Module ModLogin
         Try
             wf_GetRightsRegistration = False
             SQLstring = "SELECT prigCanView FROM ProfileRights " _
-                        & " WHERE proID = " & log_ProfileID & " AND ModID = " & eModules.Registration
+                        & " WHERE proID = " & log_ProfileID & " AND ModID = " & eModules.Tools_Settings_RegisterTo
             wf_GetRightsRegistration = clsDataStore.Access.GetSingleValue(SQLstring)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")

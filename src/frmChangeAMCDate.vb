@@ -65,7 +65,7 @@ Public Class frmChangeAMCDate
 
             ' Prepaid and trial licences stay uncapped; others allow a start up to 30 days and an
             ' expiry up to three years past licence expiry.
-            If lg_LicenseType <> eLicenseType.ePrepaid And lg_LicenseType <> eLicenseType.eTrial Then
+            If lg_LicenseType <> eLicenseType.Buy And lg_LicenseType <> eLicenseType.FreeTrial Then
                 dtpAMCDate.MaxDate = DateAdd(DateInterval.Day, 30, CDate(og_License.ExpiryDate))
                 dtpAMCExpiryDate.MaxDate = DateAdd(DateInterval.Year, 3, CDate(og_License.ExpiryDate))
             End If

@@ -477,7 +477,7 @@ Public Class frmInstallationDetails : Inherits System.Windows.Forms.Form : Imple
         Try
             ' A profile that may view the Region module can open it from the "+" button. Otherwise
             ' the button is disabled.
-            ls_sql = "SELECT prigCanView FROM ProfileRights WHERE modID =  " & ModuleName.Region & " AND proID = " & log_ProfileID
+            ls_sql = "SELECT prigCanView FROM ProfileRights WHERE modID =  " & eModules.Master_Parameter & " AND proID = " & log_ProfileID
             l_IsVisible = clsDataStore.Access.GetSingleValue(ls_sql)
             If l_IsVisible = True Then
                 btnAddRegion.Enabled = True

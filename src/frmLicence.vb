@@ -44,11 +44,11 @@ Public Class frmLicence
         ' product key and the expected licence key come from different inputs.
         Select Case lg_Edition
             Case 3
-                ll_Plan = clsLkey.eEdition.Standard
-                ll_Client = clsLkey.eClientType.Stand_Alone
+                ll_Plan = clsLkey.eEdition.Standard_Service
+                ll_Client = clsLkey.eClientType.None
             Case 4
                 ll_Plan = clsLkey.eEdition.Premium
-                ll_Client = clsLkey.eClientType.Stand_Alone
+                ll_Client = clsLkey.eClientType.None
         End Select
 
         Dim lp_lic As New clsLkey  'Dummy variable for license info
@@ -81,11 +81,11 @@ Public Class frmLicence
 
         Select Case lg_Edition
             Case 3
-                ll_Plan = clsLkey.eEdition.Standard
-                ll_Client = clsLkey.eClientType.Stand_Alone
+                ll_Plan = clsLkey.eEdition.Standard_Service
+                ll_Client = clsLkey.eClientType.None
             Case 4
                 ll_Plan = clsLkey.eEdition.Premium
-                ll_Client = clsLkey.eClientType.Stand_Alone
+                ll_Client = clsLkey.eClientType.None
         End Select
 
         ' The expected key is rebuilt from this machine's drive serial number. A key issued for

@@ -187,7 +187,7 @@ Partial Public Class frmLocalBilling_DC
         Dim ll_cnt, ll_msgbox As Int64
         Dim strurl As String
         Try
-            If lg_LicenseType = ClsSettings.LicenseType.Trial Then
+            If lg_LicenseType = eLicenseType.FreeTrial Then
                 ' This count has no department or year filter, so the trial cap applies to every
                 ' matching challan in the store.
                 ls_sql = "SELECT COUNT(1) FROM dcHeader WHERE dchBillingType_lstID = 2"

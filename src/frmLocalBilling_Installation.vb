@@ -252,7 +252,7 @@ Public Class frmLocalBilling_Installation
 
     Private Sub btnInstall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInstall.Click
 
-        Dim lobj_LBInstallationDetails As New frmLBInstallationDetails
+        Dim lobj_LBInstallationDetails As New frmInstallationDetails
 
         Try
             ' For a Long, Nothing compares as 0, so an srnID of 0 means no machine is selected.

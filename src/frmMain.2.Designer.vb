@@ -54,6 +54,62 @@ Partial Class frmMain
     Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents tsmiServiceBill As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmiReport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiProduct As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiNonStockProduct As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiReports As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiDashBoard As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiAdministrator As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiProfile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiUser As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiChangePassword As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiBillSeries As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiCompanyType As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiMigrate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiCurrentDV As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tssDV As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmitwoToThreee As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiThreeToFour As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmi4to5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmi5to6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmicreatedatabase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiforcelogout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmicreatecompany As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiTools As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiMaintenance As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiBackup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiRestore As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiSwitchcompYear As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiSwitchCompany As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiSwitchYear As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiSettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiDepartment As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiAddfinancialYear As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiSync As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiNewINISettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmicontrolpanel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiHelp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiAboutUs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tssAS As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiWebSite As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiGalbetia As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiOrganizer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiGettingStarted As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmOTV As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiAdminTask As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiZap As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmrlogout As System.Windows.Forms.Timer
+    Friend WithEvents SpecialDatabaseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
 
 End Class
 End Namespace

@@ -5,6 +5,14 @@ Partial Public Class frmNonStock_PO
     Inherits System.Windows.Forms.Form
     Implements ITransaction
 
+    ' Positions of the buttons in tsNSPO.Items: Edit is the Save button, Save is Save & Print.
+    Private Enum wcNSPO
+        Add = 0
+        Edit = 2
+        Print = 4
+        Save = 6
+        Delete = 8
+    End Enum
 
 #Region "ITransaction"
     ''' <summary>
@@ -188,7 +196,7 @@ Partial Public Class frmNonStock_PO
             End If
 
             ws_Sql = "SELECT lnoLastNumber FROM LastNo" & _
-                    " WHERE lnoType_lstID = " & wcLastNo.NonStockPO & _
+                    " WHERE lnoType_lstID = " & eLastNo.NonStockPO & _
                     " AND YearID = " & ObjectForm.comm_lw_YearID & _
                     " AND depID = " & ObjectForm.comm_lw_depID
             ' The next number is one past the stored last number, for example last 41 gives order
@@ -206,7 +214,7 @@ Partial Public Class frmNonStock_PO
         Dim lnoID As Long
         Dim ws_Sql As String
         Try
-            ws_Sql = "SELECT lnoID FROM LastNo WHERE lnoType_lstID = " & wcLastNo.NonStockPO & _
+            ws_Sql = "SELECT lnoID FROM LastNo WHERE lnoType_lstID = " & eLastNo.NonStockPO & _
                         " AND depID = " & ObjectForm.comm_lw_depID & _
                         " AND YearID = " & ObjectForm.comm_lw_YearID
             lnoID = OAccessTrans.GetSingleValue(ws_Sql)
@@ -225,7 +233,7 @@ Partial Public Class frmNonStock_PO
         Try
             ws_Sql = "INSERT INTO LastNo(depID,lnoType_lstID,lnoLastNumber,lnoDescription,YearID) " & _
                    "VALUES(" & ObjectForm.comm_lw_depID & ", " & _
-                   wcLastNo.NonStockPO & ",0, 'Non - Stock - Purchase Order'," & _
+                   eLastNo.NonStockPO & ",0, 'Non - Stock - Purchase Order'," & _
                    ObjectForm.comm_lw_YearID & ")"
             OAccessTrans.InsertStatement(ws_Sql)
         Catch ex As Exception
@@ -242,7 +250,7 @@ Partial Public Class frmNonStock_PO
         Dim ws_Sql As String
         Try
             ws_Sql = "UPDATE LastNo SET lnoLastNumber = " & wl_NSOrderNumber & _
-                     " WHERE lnoType_lstID = " & wcLastNo.NonStockPO & _
+                     " WHERE lnoType_lstID = " & eLastNo.NonStockPO & _
                      " AND YearID = " & ObjectForm.comm_lw_YearID & _
                      " AND depID = " & ObjectForm.comm_lw_depID
 
@@ -439,7 +447,7 @@ Partial Public Class frmNonStock_PO
 
                 'Get Module Rights - Using Profile - Previledged
 
-                Call wf_CheckModuleRights(wcModuleRights.NonStockPO, wb_Add, _
+                Call wf_CheckModuleRights(eModules.NS_PO, wb_Add, _
                 wb_Edit, wb_Print, wb_Delete, wb_Cancel)
 
                 If wb_Add = False Then
@@ -590,7 +598,7 @@ Partial Public Class frmNonStock_PO
 
         Try
 
-            If lg_LicenseType = wcLicType.Trial Then
+            If lg_LicenseType = eLicenseType.FreeTrial Then
 
                 lblTrialCount.Visible = True
                 Dim ws_Sql As String
@@ -618,7 +626,7 @@ Partial Public Class frmNonStock_PO
         Dim ws_Sql As String
         Try
 
-            ws_Sql = "SELECT prigCanView FROM ProfileRights WHERE modID =  " & wcModule.Customer & " AND proID = " & log_ProfileID
+            ws_Sql = "SELECT prigCanView FROM ProfileRights WHERE modID =  " & eModules.Master_Customer & " AND proID = " & log_ProfileID
             wb_HasRight = clsDataStore.Access.GetSingleValue(ws_Sql)
             If wb_HasRight = True Then
                 btnAddCus.Enabled = True
@@ -626,7 +634,7 @@ Partial Public Class frmNonStock_PO
                 btnAddCus.Enabled = False
             End If
 
-            ws_Sql = "SELECT prigCanView FROM ProfileRights WHERE modID =  " & wcModule.PaymentMode & " AND proID = " & log_ProfileID
+            ws_Sql = "SELECT prigCanView FROM ProfileRights WHERE modID =  " & eModules.Master_Parameter & " AND proID = " & log_ProfileID
             wb_HasRight = clsDataStore.Access.GetSingleValue(ws_Sql)
             If wb_HasRight = True Then
                 btnAddPayMode.Enabled = True

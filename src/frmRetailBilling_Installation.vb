@@ -249,7 +249,7 @@ Public Class frmRetailBilling_Installation
 
 #Region "Button Install Click Events"
     Private Sub btnInstall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInstall.Click
-        Dim frmDetails As New frmLBInstallationDetails
+        Dim frmDetails As New frmInstallationDetails
 
         Try
             ' 0 is the "nothing picked" value set in the Finally below.

@@ -129,7 +129,7 @@ Partial Public Class frmService_Bill
             Else
                 ' An empty box counts as 0. Under Option Strict Off, non-numeric text raises a
                 ' conversion error here.
-                wd_BilledAmount = Math.Round(txtBilledAmount.Text, 2)
+                wd_BilledAmount = Math.Round(CDbl(txtBilledAmount.Text), 2)
             End If
 
             ' This builds on wd_CusBilledAmount as left by wp_RetCusBilledAmount (the stored
@@ -163,7 +163,7 @@ Partial Public Class frmService_Bill
             If txtBilledAmount.Text = "" Then
                 wd_BilledAmount = 0.0
             Else
-                wd_BilledAmount = Math.Round(txtBilledAmount.Text, 2)
+                wd_BilledAmount = Math.Round(CDbl(txtBilledAmount.Text), 2)
             End If
 
             wd_CusBilledAmount = wd_CusBilledAmount - wd_BilledAmount

@@ -56,10 +56,10 @@ Public Class frmSwitchYear
             ' Only the Premium edition rewrites the main window title; other editions store the
             ' year but keep the old title.
             Select Case lg_Edition
-                Case ModLogin.ENUM_EDITION.ePremium
+                Case ModLogin.eEdition.Premium
                     msg = " Premium Edition "
                     ' Admins get an admin-only note in place of the user name.
-                    If log_ProfileID = ModLogin.eprofile.ADMIN Then
+                    If log_ProfileID = -1 Then
                         frmMain.Text = "ORGANiZER - " & gs_MajorVer & " R " & gs_MinorVer & "." & gs_BuildVer & msg & ObjectForm.comm_sw_depName & "  (" & ObjectForm.comm_sw_YearName & ") ADMIN TASKS ONLY."
                     Else
                         frmMain.Text = "ORGANiZER - " & gs_MajorVer & " R " & gs_MinorVer & "." & gs_BuildVer & msg & ObjectForm.comm_sw_depName & "  (" & ObjectForm.comm_sw_YearName & ") [" & log_usrName & "]"

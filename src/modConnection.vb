@@ -37,9 +37,9 @@ Module modConnection
     Public Function wf_SQL_Connection_Temp() As String
         ' Function to connect with Prime
         ' Returns : OleDbConnection String
-        wf_SQL_Connection_Temp = "Persist Security Info=False;User ID=" & frmCreateDatabase.txtuserid.Text & ";" & _
-        "password=" & frmCreateDatabase.txtpwd.Text & ";Initial Catalog=" & _
-        frmCreateDatabase.txtdbname.Text & ";Data Source=" & frmCreateDatabase.txtServer.Text & ""
+        wf_SQL_Connection_Temp = "Persist Security Info=False;User ID=" & frmAdminSql.txtuserid.Text & ";" & _
+        "password=" & frmAdminSql.txtpwd.Text & ";Initial Catalog=" & _
+        frmAdminSql.txtdbname.Text & ";Data Source=" & frmAdminSql.txtServer.Text & ""
     End Function
     ''' <summary>
     ''' This is the folder of the running assembly. Every INI and license path below is built from
@@ -62,7 +62,7 @@ Module modConnection
             ' configured, and only if the bundled database exists under "\100". The application
             ' folder itself is written, not the "\100" subfolder.
             If sl_PathIniValue = "<<Not Defined>>" And sl_ServerIniValue = "<<Not Defined>>" Then
-                If System.IO.File.Exists(sl_ApplicationPath & "\100" & "\DB\Aircare.mdb") = True Then
+                If System.IO.File.Exists(sl_ApplicationPath & "\100" & "\DB\AirCare.mdb") = True Then
                     INIReadWrite.INIWrite(sl_INIPath, "App", "Path", sl_ApplicationPath)
                 End If
             End If
@@ -97,7 +97,7 @@ Module modConnection
             sl_Path = INIReadWrite.INIRead(sl_INIPath, "App", "Path", "")
             ' An empty default is used here, so an unset key and an empty key are handled alike.
             If sl_Path = "" Then
-                If System.IO.File.Exists(sl_ApplicationPath & "\100" & "\DB\Aircare.mdb") = True Then
+                If System.IO.File.Exists(sl_ApplicationPath & "\100" & "\DB\AirCare.mdb") = True Then
                     ' The path stored must be the folder that holds "DB\AirCare.mdb". For example,
                     ' an exe in C:\Prog stores C:\Prog\100, giving the data source
                     ' C:\Prog\100\DB\AirCare.mdb.
@@ -195,7 +195,7 @@ Module modConnection
             If sl_Path = "<<Not Defined>>" Then
                 ' The presence of the main bundled database is what triggers the default, and the
                 ' application folder is stored as the department path.
-                If System.IO.File.Exists(sl_ApplicationPath & "\100" & "\DB\Aircare.mdb") = True Then
+                If System.IO.File.Exists(sl_ApplicationPath & "\100" & "\DB\AirCare.mdb") = True Then
                     wf_WriteINI_DepartmentPath(sl_ApplicationPath)
                 End If
             End If

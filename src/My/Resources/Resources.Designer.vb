@@ -253,5 +253,25 @@ Namespace My.Resources
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
+        Friend ReadOnly Property GalbetiaLogo() As System.Drawing.Icon
+            Get
+                Dim obj As Object = ResourceManager.GetObject("GalbetiaLogo", resourceCulture)
+                Return CType(obj, System.Drawing.Icon)
+            End Get
+        End Property
+
+        Friend ReadOnly Property expired() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("expired", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property iagree() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("iagree", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
     End Module
 End Namespace

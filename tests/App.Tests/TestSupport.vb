@@ -1,0 +1,80 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' What the tests share: a fresh copy of the database where the program looks for it, the login
+''' of the seeded Admin, and an answer to each message box that the code shows.
+''' </summary>
+Public Module TestSupport
+    Public ReadOnly Messages As New List(Of String)
+    Public Answer As DialogResult = DialogResult.OK
+    Private wb_Hooked As Boolean
+
+    ''' <summary>
+    ''' Makes 100/DB/AirCare.mdb and Department.mdb beside the program from src/DB/*.sql, as the
+    ''' build does, with no Organizer.ini, then logs the Admin in.
+    ''' </summary>
+    Public Sub FreshDatabase(Optional ByVal Login As Boolean = True)
+        Dim ls_Dir As String = IO.Path.GetDirectoryName(GetType(frmMain).Assembly.Location)
+        Dim ls_Src As String = ls_Dir
+        Do Until IO.File.Exists(IO.Path.Combine(ls_Src, "src", "DB", "AirCare.sql"))
+            ls_Src = IO.Path.GetDirectoryName(ls_Src)
+        Loop
+        IO.Directory.CreateDirectory(IO.Path.Combine(ls_Dir, "100", "DB"))
+        Sqlite(IO.Path.Combine(ls_Dir, "100", "DB", "AirCare.mdb"), IO.Path.Combine(ls_Src, "src", "DB", "AirCare.sql"))
+        Sqlite(IO.Path.Combine(ls_Dir, "Department.mdb"), IO.Path.Combine(ls_Src, "src", "DB", "Department.sql"))
+        IO.File.Delete(IO.Path.Combine(ls_Dir, "Organizer.ini"))
+        Messages.Clear()
+        Answer = DialogResult.OK
+        If Not wb_Hooked Then
+            AddHandler Application.Idle, AddressOf CloseMessageBoxes
+            wb_Hooked = True
+        End If
+        If ow_Main Is Nothing OrElse ow_Main.IsDisposed Then
+            ' The main window is the default instance, as Sub Main makes it (ModLogin enables its menus).
+            Dim lo_Forms = GetType(frmMain).Assembly.GetType("My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+            ow_Main = lo_Forms.frmMain
+            Dim lh_Handle As IntPtr = ow_Main.Handle
+        End If
+        log_usrID = 0
+        If Login Then Assert.True(wf_Login("Admin", "demo"))
+    End Sub
+
+    Private Sub Sqlite(ByVal Db As String, ByVal Sql As String)
+        IO.File.Delete(Db)
+        Dim lo_Info As New ProcessStartInfo("sqlite3", """" & Db & """") With {.UseShellExecute = False, .RedirectStandardInput = True}
+        Using lo_Proc As Process = Process.Start(lo_Info)
+            lo_Proc.StandardInput.Write(IO.File.ReadAllText(Sql))
+            lo_Proc.StandardInput.Close()
+            lo_Proc.WaitForExit()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Notes the text of each open message box and closes it with Answer.
+    ''' </summary>
+    Private Sub CloseMessageBoxes(ByVal sender As Object, ByVal e As EventArgs)
+        For Each lo_Form As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If lo_Form.GetType().Name = "MessageBoxForm" Then
+                Dim lo_Field = lo_Form.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Messages.Add(If(lo_Field Is Nothing, lo_Form.Text, CStr(lo_Field.GetValue(lo_Form))))
+                lo_Form.DialogResult = Answer
+                lo_Form.Close()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Opens a form the way the main window opens it: a child of ow_Main, shown.
+    ''' </summary>
+    Public Function Open(Of T As {Form, New})() As T
+        Dim lo_Form As New T
+        lo_Form.MdiParent = ow_Main
+        lo_Form.Show()
+        Application.DoEvents()
+        Return lo_Form
+    End Function
+
+    Public Function Scalar(ByVal Sql As String) As Object
+        Return clsDataStore.Access.GetSingleValue(Sql)
+    End Function
+End Module
