@@ -28,7 +28,7 @@ Module BasCommon
     Public Sub Main()
         Application.EnableVisualStyles()
         Application.SetCompatibleTextRenderingDefault(False)
-        Dim lo_Version As New Version(Application.ProductVersion)
+        Dim lo_Version As Version = GetType(frmMain).Assembly.GetName().Version
         gs_MajorVer = CStr(lo_Version.Major)
         gs_MinorVer = CStr(lo_Version.Minor)
         gs_BuildVer = CStr(lo_Version.Build)

@@ -10,7 +10,7 @@ Public Class frmLogin
         Try
             log_usrID = 0
             If wf_Login(txtLogin.Text, txtPassword.Text) Then
-                gs_SessionID = Environment.MachineName & "-" & Now.ToString("yyyyMMddHHmmss")
+                gs_SessionID = Now.ToString("yyyyMMddHHmmssfff")
                 wp_updatesessionID()
                 comm_sw_Login = log_usrName
                 Me.DialogResult = System.Windows.Forms.DialogResult.OK
