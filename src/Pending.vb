@@ -304,14 +304,6 @@ Partial Class frmCardNo
     Private Sub wp_SetControlEdition()
     End Sub
 End Class
-Partial Class frmDirectBilling_Order
-    Private Sub wp_DataTable()
-    End Sub
-    Private Sub wp_FillGridDBOrder()
-    End Sub
-    Private Sub wp_FillOrdDetails()
-    End Sub
-End Class
 Partial Class frmNonStock_PO
     Private Sub wp_FillGridNSPODetails()
     End Sub
