@@ -72,32 +72,12 @@ Public Class frmCancelRBDC
     Public odt_DeliveryChallnDetails As Object
     Public txtCancelRemarks As System.Windows.Forms.TextBox
 End Class
-Public Class frmCancelSMOrder
-    Inherits System.Windows.Forms.Form
-    Public OrderID As Object
-    Public ParentCompanyID As Object
-    Public dtpCancelDate As System.Windows.Forms.DateTimePicker
-    Public txtCancelRemarks As System.Windows.Forms.TextBox
-End Class
 Public Class frmChangeTechnician
     Inherits System.Windows.Forms.Form
     Public ServiceHistoryID As Object
 End Class
 Public Class frmCustomer
     Inherits System.Windows.Forms.Form
-End Class
-Public Class frmDBOrderDetails
-    Inherits System.Windows.Forms.Form
-    Public StaticID As Object
-    Public odt_OrderDet As Object
-End Class
-Public Class frmDBReceivedOrderDetail
-    Inherits System.Windows.Forms.Form
-    Public CustomerID As Object
-    Public DeliveredQty As Object
-    Public OrderDetID As Object
-    Public OrderedQty As Object
-    Public ProductID As Object
 End Class
 Public Class frmDepartmentSettings
     Inherits System.Windows.Forms.Form
@@ -203,25 +183,6 @@ Public Class frmSBRC
     Inherits System.Windows.Forms.Form
     Public RCAmount As Object
     Public txtAmount As System.Windows.Forms.TextBox
-End Class
-Public Class frmSerialNoDetail
-    Inherits System.Windows.Forms.Form
-    Public DeliveryDate As Object
-    Public InvoiceNo As Object
-    Public ParentInvoiceDate As Object
-    Public Remarks As Object
-    Public SerialNo As Object
-    Public SrnID As Object
-End Class
-Public Class frmSMReceivedOrderDetail
-    Inherits System.Windows.Forms.Form
-    Public DeliveryDate As Object
-    Public InvoiceDate As Object
-    Public InvoiceNo As Object
-    Public OrderID As Object
-    Public ProductID As Object
-    Public Remarks As Object
-    Public SerialNo As Object
 End Class
 Public Class frmSolvedDetails
     Inherits System.Windows.Forms.Form
