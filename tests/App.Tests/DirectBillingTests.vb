@@ -1,0 +1,225 @@
+''' <summary>
+''' Direct Billing and Stock Maintenance: orders, receiving, stock, installation, and the rules
+''' they rest on. Forms are opened from the main menu; their dialogs are filled when they show.
+''' </summary>
+Public Class DirectBillingTests
+    Implements IDisposable
+    Private wl_PcoID, wl_CusID, wl_SplitID, wl_WindowID As Long
+    Private ReadOnly wl_Dialogs As New List(Of Form)
+
+    ''' <summary>
+    ''' The program leaves its closed dialogs to the finalizer, which under Mono fails once their
+    ''' owner's fonts are gone; the dialogs a test filled are disposed after it.
+    ''' </summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        wl_Dialogs.ForEach(Sub(d) d.Dispose())
+    End Sub
+
+    Private Sub Seed()
+        FreshDatabase()
+        wl_PcoID = Exec("INSERT INTO ParentCompany(pcoName,pcoIsActive) VALUES('Cool Makers',1)")
+        wl_CusID = Exec("INSERT INTO Customer(cusName,cusAddress,cusTelephone,CusIsActive) VALUES('Ravi Kumar','12 Main Road','555',1)")
+        wl_SplitID = Exec("INSERT INTO Product(pcoID,proName,proStreetPrice,proGenerateCard,proIsActive) VALUES(1,'Split AC',30000,1,1)")
+        wl_WindowID = Exec("INSERT INTO Product(pcoID,proName,proStreetPrice,proGenerateCard,proIsActive) VALUES(1,'Window AC',20000,1,1)")
+        ' Under Mono an MDI child loads only once its main window is shown; the main window's
+        ' login is answered, and its logout timer stopped, as the session rows go with each database.
+        If Not ow_Main.Visible Then
+            OnDialog(Of frmLogin)(Sub(d)
+                                      d.txtLogin.Text = "Admin"
+                                      d.txtPassword.Text = "demo"
+                                      d.btnOK.PerformClick()
+                                  End Sub)
+            ow_Main.Show()
+            ow_Main.tmrlogout.Stop()
+        End If
+    End Sub
+
+    Private Function Exec(ByVal Sql As String) As Long
+        Return clsDataStore.Access.InsertStatement(Sql)
+    End Function
+
+    ''' <summary>Raises a control's protected On... method, as a user's click or pick does.</summary>
+    Private Sub Raise(ByVal Target As Object, ByVal Method As String, ByVal Args As EventArgs)
+        Target.GetType().GetMethod(Method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, New Object() {Args})
+        Application.DoEvents()
+    End Sub
+
+    Private Sub ClickRow(ByVal Grid As DataGridView, ByVal Row As Integer)
+        Dim li_Col As Integer = Grid.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible).Index
+        Grid.CurrentCell = Grid.Rows(Row).Cells(li_Col)
+        Raise(Grid, "OnCellClick", New DataGridViewCellEventArgs(li_Col, Row))
+    End Sub
+
+    ''' <summary>Fills the next dialog of type T once it is shown (ShowDialog blocks the caller).</summary>
+    Private Sub OnDialog(Of T As Form)(ByVal Fill As Action(Of T))
+        Dim lo_Handler As EventHandler = Nothing
+        lo_Handler = Sub(s, e)
+                         Dim lo_Form As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                         If lo_Form IsNot Nothing AndAlso lo_Form.Visible Then
+                             RemoveHandler Application.Idle, lo_Handler
+                             wl_Dialogs.Add(lo_Form)
+                             Fill(lo_Form)
+                         End If
+                     End Sub
+        AddHandler Application.Idle, lo_Handler
+    End Sub
+
+    Private Sub AddLine(ByVal Add As Button, ByVal ProID As Long, ByVal Qty As String)
+        OnDialog(Of frmDBOrderDetails)(Sub(d)
+                                           d.cboProduct.SelectedValue = ProID
+                                           Raise(d.cboProduct, "OnSelectionChangeCommitted", EventArgs.Empty)
+                                           d.txtQuantity.Text = Qty
+                                           d.tsbSave.PerformClick()
+                                       End Sub)
+        Add.PerformClick()
+    End Sub
+
+    Private Function NewestCsv(ByVal Since As Date) As String
+        Dim lo_File = New IO.DirectoryInfo(IO.Path.GetTempPath()).GetFiles("Excel-*.csv").Where(Function(f) f.LastWriteTime >= Since).OrderBy(Function(f) f.LastWriteTime).Last()
+        Return IO.File.ReadAllText(lo_File.FullName)
+    End Function
+
+    <Fact>
+    Public Sub ADirectBillingOrderIsPlacedFoundEditedCopiedAndCancelled()
+        Seed()
+        ow_Main.tsmiDBOrder.PerformClick()
+        Application.DoEvents()
+        Dim f As frmDirectBilling_Order = objfrmDBOrder
+        f.cboParentCompany.SelectedValue = wl_PcoID
+        f.cboCustomer.SelectedValue = wl_CusID
+        Raise(f.cboCustomer, "OnSelectionChangeCommitted", EventArgs.Empty)
+        Assert.Equal("12 Main Road", f.txtDeliveryAddress.Text)
+        AddLine(f.btnAdd, wl_SplitID, "2")
+        AddLine(f.btnAdd, wl_WindowID, "1")
+        Assert.Equal("80000", f.txtTotalAmount.Text)
+        f.tsbSave.PerformClick()
+        Assert.Contains("New Order No. 1", Messages)
+        Assert.Equal(1L, Scalar("SELECT lnoLastNumber FROM LastNo WHERE lnoType_lstID = 2"))
+
+        f.txtSBillingName.Text = "Ravi"
+        f.btnSearch.PerformClick()
+        Assert.Equal(1, f.grdDBOrder.RowCount)
+        ClickRow(f.grdDBOrder, 0)
+        Assert.Equal("1", f.txtOrderNo.Text)
+        Assert.Equal(2, f.grdOrderDetails.RowCount)
+        AddLine(f.btnAdd, wl_SplitID, "1")
+        f.txtDeliveryName.Text = ""
+        f.btnCopy.PerformClick()
+        Assert.Equal("Ravi Kumar", f.txtDeliveryName.Text)
+        f.tsbSave.PerformClick()
+        Assert.Equal(4L, Scalar("SELECT SUM(ordQty) FROM OrderDetail"))
+        Assert.Equal(110000.0, Scalar("SELECT orhAmountBilled FROM OrderHeader"))
+
+        ClickRow(f.grdDBOrder, 0)
+        Answer = DialogResult.Yes
+        OnDialog(Of frmCancelSMOrder)(Sub(d)
+                                          d.txtCancelRemarks.Text = "Customer backed out"
+                                          d.tsbSave.PerformClick()
+                                      End Sub)
+        f.tsbcancelorder.PerformClick()
+        Assert.Equal("Customer backed out", Scalar("SELECT orhCancelledReason FROM OrderHeader"))
+        Assert.True(f.lblCancelRemarks.Visible)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub StockIsReceivedWithSerialNumbersShownInCheckStockAndExported()
+        Seed()
+        ow_Main.tsmiSMOrder.PerformClick()
+        Application.DoEvents()
+        Dim o As frmStockMaintainance_Order = objfrmSMOrder
+        o.cboParentCompany.SelectedValue = wl_PcoID
+        Raise(o.cboParentCompany, "OnSelectionChangeCommitted", EventArgs.Empty)
+        o.txtBillingName.Text = "My Company"
+        AddLine(o.btnAdd, wl_SplitID, "2")
+        o.tsbSave.PerformClick()
+        Assert.Equal(60000.0, Scalar("SELECT pcoBilledAmount FROM ParentCompany"))
+        o.Close()
+
+        ow_Main.tsmiSMReceiving.PerformClick()
+        Application.DoEvents()
+        For Each ls_Serial As String In {"SN-001", "SN-002"}
+            ClickRow(objfrmSMReceiving.grdSMReceiving, 0)
+            OnDialog(Of frmSMReceivedOrderDetail)(Sub(d)
+                                                      d.txtSerialNo.Text = ls_Serial
+                                                      d.txtInvoiceNo.Text = "INV-7"
+                                                      d.tsbSave.PerformClick()
+                                                  End Sub)
+            objfrmSMReceiving.btnReceived.PerformClick()
+        Next
+        Assert.Equal(0, objfrmSMReceiving.grdSMReceiving.RowCount)
+        objfrmSMReceiving.Close()
+
+        Dim ld_Start As Date = Now.AddSeconds(-1)
+        ow_Main.tsmiCheckStock.PerformClick()
+        Application.DoEvents()
+        Dim c As frmStockMaintainance_CheckStock = objfrmSMCheckStock
+        Assert.Equal(2, c.grdSMCheckStock.RowCount)
+        Assert.Equal("SN-001", c.grdSMCheckStock.Rows(0).Cells("srnSerialNumber").Value)
+        c.tsbExcel.PerformClick()
+        Assert.Contains("Data exported to Excel !", Messages)
+        Dim ls_Csv As String = NewestCsv(ld_Start)
+        Assert.Contains("Split AC,SN-001", ls_Csv)
+        Assert.Contains("Split AC,SN-002", ls_Csv)
+        c.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AReceivedUnitIsInstalledListedInExcelAndItsReportPrinted()
+        Seed()
+        Dim ll_OrhID As Long = Exec("INSERT INTO OrderHeader(orhNumber,orhDate,pcoID,depID,cusId,YearID,orhBillingType_lstID,orhBillingName) VALUES(1,'2026-05-02',1,100,1,6,1,'Ravi Kumar')")
+        Exec("INSERT INTO OrderDetail(orhID,proID,ordQty,ordRate,ordAmount) VALUES(" & ll_OrhID & "," & wl_SplitID & ",2,30000,60000)")
+        ow_Main.tsmiDBReceiving.PerformClick()
+        Application.DoEvents()
+        ClickRow(objfrmDBReceiving.grdDBReceiving, 0)
+        OnDialog(Of frmDBReceivedOrderDetail)(Sub(d) d.tsbSave.PerformClick())
+        objfrmDBReceiving.btnReceived.PerformClick()
+        Assert.Equal(2L, Scalar("SELECT ordQtyDelivered FROM OrderDetail"))
+        Assert.Equal(2L, Scalar("SELECT lnoLastNumber FROM LastNo WHERE lnoType_lstID = 7"))
+        objfrmDBReceiving.Close()
+
+        Dim ld_Start As Date = Now.AddSeconds(-1)
+        ow_Main.tsmiDBInstallation.PerformClick()
+        Application.DoEvents()
+        Dim i As frmDirectBilling_Installation = objfrmDBInstallation
+        Assert.Equal(2, i.grdDBInstallation.RowCount)
+        i.tsbExcel.PerformClick()
+        Assert.Contains("Ravi Kumar,Split AC,1,", NewestCsv(ld_Start))
+        ClickRow(i.grdDBInstallation, 0)
+        OnDialog(Of frmInstallationDetails)(Sub(d)
+                                                d.txtSerialNo.Text = "SN-DB-1"
+                                                d.tsbSave.PerformClick()
+                                            End Sub)
+        i.btnInstall.PerformClick()
+        Assert.Contains("Card No. 1 is Installed. ", Messages)
+        Assert.Equal(1, i.grdDBInstallation.RowCount)
+
+        i.tsbPrint.PerformClick()
+        Application.DoEvents()
+        Dim r As frmDB_InstallationReport = ow_Main.MdiChildren.OfType(Of frmDB_InstallationReport)().Single()
+        r.Btnshow.PerformClick()
+        Assert.Contains("DB-InstallationReport.rpt", r.crViewer.Text)
+        Assert.Contains("{DB_InstallationReprt.srnInstalledDate}  >= Date(", r.crViewer.Text)
+        r.Close()
+        i.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TheFreeTrialRefusesAnEleventhOrderOfEachKind()
+        Seed()
+        For li_No As Integer = 1 To 10
+            Exec("INSERT INTO OrderHeader(orhNumber,depID,YearID,orhBillingType_lstID) VALUES(" & li_No & ",100,6,1)")
+            Exec("INSERT INTO OrderHeader(orhNumber,depID,YearID,orhBillingType_lstID) VALUES(" & li_No & ",100,6,2)")
+        Next
+        ow_Main.tsmiDBOrder.PerformClick()
+        ow_Main.tsmiSMOrder.PerformClick()
+        Application.DoEvents()
+        objfrmDBOrder.tsbSave.PerformClick()
+        objfrmSMOrder.tsbSave.PerformClick()
+        Assert.Equal(2, Messages.Where(Function(m) m.StartsWith("You have reached the maximum limit of 10 trial entries.")).Count())
+        Assert.Equal(20L, Scalar("SELECT COUNT(*) FROM OrderHeader"))
+        Assert.Equal("Trial Version Total : 10/10", objfrmDBOrder.lblTrialCount.Text)
+        objfrmDBOrder.Close()
+        objfrmSMOrder.Close()
+    End Sub
+End Class
