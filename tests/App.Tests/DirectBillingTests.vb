@@ -161,6 +161,13 @@ Public Class DirectBillingTests
         Dim ls_Csv As String = NewestCsv(ld_Start)
         Assert.Contains("Split AC,SN-001", ls_Csv)
         Assert.Contains("Split AC,SN-002", ls_Csv)
+        ClickRow(c.grdSMCheckStock, 0)
+        OnDialog(Of frmSerialNoDetail)(Sub(d)
+                                           d.txtSerialNo.Text = "SN-001A"
+                                           d.tsbSave.PerformClick()
+                                       End Sub)
+        c.btnChange.PerformClick()
+        Assert.Equal("SN-001A", c.grdSMCheckStock.Rows(0).Cells("srnSerialNumber").Value)
         c.Close()
     End Sub
 
@@ -221,5 +228,97 @@ Public Class DirectBillingTests
         Assert.Equal("Trial Version Total : 10/10", objfrmDBOrder.lblTrialCount.Text)
         objfrmDBOrder.Close()
         objfrmSMOrder.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AnOrderIsNotSavedWithoutItsRequiredFieldsOrWithAFractionalQuantity()
+        Seed()
+        ow_Main.tsmiDBOrder.PerformClick()
+        Application.DoEvents()
+        Dim f As frmDirectBilling_Order = objfrmDBOrder
+        f.tsbSave.PerformClick()
+        Assert.Equal("Please select a Parent Company to place an Order", f.epDBOrder.GetError(f.cboParentCompany))
+        Assert.Equal("Please select a Customer to place an Order", f.epDBOrder.GetError(f.cboCustomer))
+        Assert.Equal("Please enter the Products whose Order needs to be placed", f.epDBOrder.GetError(f.grdOrderDetails))
+        Dim ls_Error As String = ""
+        OnDialog(Of frmDBOrderDetails)(Sub(d)
+                                           d.cboProduct.SelectedValue = wl_SplitID
+                                           d.txtRate.Text = "100"
+                                           d.txtQuantity.Text = "1.5"
+                                           d.tsbSave.PerformClick()
+                                           ls_Error = d.epDBOrderDetails.GetError(d.txtQuantity)
+                                           d.tsbClose.PerformClick()
+                                       End Sub)
+        f.btnAdd.PerformClick()
+        Assert.Equal("Please enter a Quantity in whole numbers", ls_Error)
+        Assert.Equal(0, f.grdOrderDetails.RowCount)
+        Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM OrderHeader"))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CancellingTakesTheOrderOffTheParentBillingAndIsRefusedOnceGoodsAreReceived()
+        Seed()
+        Dim ll_SM As Long = Exec("INSERT INTO OrderHeader(orhNumber,orhDate,pcoID,depID,YearID,orhBillingType_lstID,orhAmountBilled) VALUES(1,'2026-05-02',1,100,6,2,30000)")
+        Exec("INSERT INTO OrderDetail(orhID,proID,ordQty,ordRate,ordAmount) VALUES(" & ll_SM & ",1,1,30000,30000)")
+        clsDataStore.Access.UpdateStatement("UPDATE ParentCompany SET pcoBilledAmount = 50000")
+        Dim ll_DB As Long = Exec("INSERT INTO OrderHeader(orhNumber,orhDate,pcoID,depID,cusId,YearID,orhBillingType_lstID) VALUES(1,'2026-05-02',1,100,1,6,1)")
+        Exec("INSERT INTO OrderDetail(orhID,proID,ordQty,ordQtyDelivered) VALUES(" & ll_DB & ",1,2,1)")
+        ow_Main.tsmiSMOrder.PerformClick()
+        ow_Main.tsmiDBOrder.PerformClick()
+        Application.DoEvents()
+
+        ClickRow(objfrmSMOrder.grdSMOrder, 0)
+        Answer = DialogResult.Yes
+        OnDialog(Of frmCancelSMOrder)(Sub(d)
+                                          d.txtCancelRemarks.Text = "Wrong model"
+                                          d.tsbSave.PerformClick()
+                                      End Sub)
+        objfrmSMOrder.tsbcancelorder.PerformClick()
+        Assert.Equal(20000.0, Scalar("SELECT pcoBilledAmount FROM ParentCompany"))
+        Assert.Equal("Wrong model", Scalar("SELECT orhCancelledReason FROM OrderHeader WHERE orhID = " & ll_SM))
+
+        ClickRow(objfrmDBOrder.grdDBOrder, 0)
+        objfrmDBOrder.tsbcancelorder.PerformClick()
+        Assert.Contains("Goods already received for the selected Order Form." & vbCrLf & "Order form cannot be Cancelled.", Messages)
+        Assert.IsType(Of DBNull)(Scalar("SELECT orhCancelledDate FROM OrderHeader WHERE orhID = " & ll_DB))
+        objfrmSMOrder.Close()
+        objfrmDBOrder.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReceivingRefusesMoreThanIsPendingAndADuplicateSerialNumber()
+        Seed()
+        Dim ll_DB As Long = Exec("INSERT INTO OrderHeader(orhNumber,depID,cusId,YearID,orhBillingType_lstID) VALUES(1,100,1,6,1)")
+        Exec("INSERT INTO OrderDetail(orhID,proID,ordQty,ordQtyDelivered) VALUES(" & ll_DB & ",1,2,1)")
+        Dim ll_SM As Long = Exec("INSERT INTO OrderHeader(orhNumber,depID,YearID,orhBillingType_lstID) VALUES(1,100,6,2)")
+        Exec("INSERT INTO OrderDetail(orhID,proID,ordQty) VALUES(" & ll_SM & ",1,1)")
+        Exec("INSERT INTO SerialNo(proID,srnSerialNumber) VALUES(1,'SN-9')")
+        Dim ls_Errors As New List(Of String)
+        ow_Main.tsmiDBReceiving.PerformClick()
+        ow_Main.tsmiSMReceiving.PerformClick()
+        Application.DoEvents()
+
+        ClickRow(objfrmDBReceiving.grdDBReceiving, 0)
+        OnDialog(Of frmDBReceivedOrderDetail)(Sub(d)
+                                                  d.txtQtyReceived.Text = "2"
+                                                  d.tsbSave.PerformClick()
+                                                  ls_Errors.Add(d.epDBReceivedOrderDetail.GetError(d.txtQtyReceived))
+                                                  d.tsbClose.PerformClick()
+                                              End Sub)
+        objfrmDBReceiving.btnReceived.PerformClick()
+        ClickRow(objfrmSMReceiving.grdSMReceiving, 0)
+        OnDialog(Of frmSMReceivedOrderDetail)(Sub(d)
+                                                  d.txtSerialNo.Text = "SN-9"
+                                                  d.tsbSave.PerformClick()
+                                                  ls_Errors.Add(d.epSMReceivedOrderDetail.GetError(d.txtSerialNo))
+                                                  d.tsbClose.PerformClick()
+                                              End Sub)
+        objfrmSMReceiving.btnReceived.PerformClick()
+        Assert.Equal({"Quantity received cannot be more than the pending quantity of 1", "Duplicate Serial No. found please enter the correct Serial No."}, ls_Errors)
+        Assert.Equal(1L, Scalar("SELECT SUM(ordQtyDelivered) FROM OrderDetail"))
+        Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM SerialNo"))
+        objfrmDBReceiving.Close()
+        objfrmSMReceiving.Close()
     End Sub
 End Class
