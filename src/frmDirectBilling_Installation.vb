@@ -332,6 +332,7 @@ Public Class frmDirectBilling_Installation
             ' the serial ID it was given, not the current selection.
             If IsNothing(objfrmDBInstallationReport) Then
                 Dim frmIns As New frmDB_InstallationReport
+                objfrmDBInstallationReport = frmIns
                 frmIns.wl_SrnID_DB_Installation = Me.wl_SrnID
                 frmIns.MdiParent = My.Forms.frmMain
                 frmIns.Show()
