@@ -52,8 +52,41 @@ Namespace System.Data.OleDb
                                    "CREATE UNIQUE INDEX IF NOT EXISTS [PK_$1] ON [$1] ($2)", wc_Options)
             ' Jet lets each SELECT of a UNION have an ORDER BY; SQLite only the last one.
             masked = Regex.Replace(masked, "\s+ORDER\s+BY\s+[^()\x01]+?(?=\s+UNION\b)", "", wc_Options)
+            ' SQLite reads a parenthesised join on the right of a JOIN as a subquery and names its
+            ' repeated columns "name:1"; Jet names t.name "name", so such columns are named so.
+            If Regex.IsMatch(masked, "\bJOIN\s*\(", wc_Options) Then masked = NameColumns(masked)
 
             Return Regex.Replace(masked, "\x01(\d+)\x02", Function(m As Match) literals(CInt(m.Groups(1).Value)))
+        End Function
+
+        ''' <summary>
+        ''' Adds "AS name" to each plain t.name in the SELECT lists of sql.
+        ''' </summary>
+        Private Shared Function NameColumns(ByVal sql As String) As String
+            Dim result As New Text.StringBuilder
+            Dim pos As Integer = 0
+            For Each sel As Match In Regex.Matches(sql, "\bSELECT\s+(DISTINCT\s+)?", wc_Options)
+                If sel.Index < pos Then Continue For
+                Dim start As Integer = sel.Index + sel.Length
+                Dim depth As Integer = 0, items As New List(Of String), itemStart As Integer = start, i As Integer = start
+                Do While i < sql.Length
+                    Dim c As Char = sql(i)
+                    If c = "("c Then depth += 1
+                    If c = ")"c Then depth -= 1
+                    If depth < 0 Then Exit Do
+                    If depth = 0 AndAlso c = ","c Then
+                        items.Add(sql.Substring(itemStart, i - itemStart)) : itemStart = i + 1
+                    ElseIf depth = 0 AndAlso Regex.IsMatch(sql.Substring(i), "^\sFROM\b", wc_Options) Then
+                        Exit Do
+                    End If
+                    i += 1
+                Loop
+                items.Add(sql.Substring(itemStart, i - itemStart))
+                result.Append(sql, pos, start - pos)
+                result.Append(String.Join(",", items.Select(Function(item) Regex.Replace(item, "^(\s*[\w\[\]]+\.\[?(\w+)\]?)(\s*)$", "$1 AS [$2]$3"))))
+                pos = i
+            Next
+            Return result.Append(sql, pos, sql.Length - pos).ToString()
         End Function
 
         ''' <summary>

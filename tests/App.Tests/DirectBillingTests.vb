@@ -3,17 +3,7 @@
 ''' they rest on. Forms are opened from the main menu; their dialogs are filled when they show.
 ''' </summary>
 Public Class DirectBillingTests
-    Implements IDisposable
     Private wl_PcoID, wl_CusID, wl_SplitID, wl_WindowID As Long
-    Private ReadOnly wl_Dialogs As New List(Of Form)
-
-    ''' <summary>
-    ''' The program leaves its closed dialogs to the finalizer, which under Mono fails once their
-    ''' owner's fonts are gone; the dialogs a test filled are disposed after it.
-    ''' </summary>
-    Public Sub Dispose() Implements IDisposable.Dispose
-        wl_Dialogs.ForEach(Sub(d) d.Dispose())
-    End Sub
 
     Private Sub Seed()
         FreshDatabase()
@@ -21,48 +11,11 @@ Public Class DirectBillingTests
         wl_CusID = Exec("INSERT INTO Customer(cusName,cusAddress,cusTelephone,CusIsActive) VALUES('Ravi Kumar','12 Main Road','555',1)")
         wl_SplitID = Exec("INSERT INTO Product(pcoID,proName,proStreetPrice,proGenerateCard,proIsActive) VALUES(1,'Split AC',30000,1,1)")
         wl_WindowID = Exec("INSERT INTO Product(pcoID,proName,proStreetPrice,proGenerateCard,proIsActive) VALUES(1,'Window AC',20000,1,1)")
-        ' Under Mono an MDI child loads only once its main window is shown; the main window's
-        ' login is answered, and its logout timer stopped, as the session rows go with each database.
-        If Not ow_Main.Visible Then
-            OnDialog(Of frmLogin)(Sub(d)
-                                      d.txtLogin.Text = "Admin"
-                                      d.txtPassword.Text = "demo"
-                                      d.btnOK.PerformClick()
-                                  End Sub)
-            ow_Main.Show()
-            ow_Main.tmrlogout.Stop()
-        End If
     End Sub
 
     Private Function Exec(ByVal Sql As String) As Long
         Return clsDataStore.Access.InsertStatement(Sql)
     End Function
-
-    ''' <summary>Raises a control's protected On... method, as a user's click or pick does.</summary>
-    Private Sub Raise(ByVal Target As Object, ByVal Method As String, ByVal Args As EventArgs)
-        Target.GetType().GetMethod(Method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, New Object() {Args})
-        Application.DoEvents()
-    End Sub
-
-    Private Sub ClickRow(ByVal Grid As DataGridView, ByVal Row As Integer)
-        Dim li_Col As Integer = Grid.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible).Index
-        Grid.CurrentCell = Grid.Rows(Row).Cells(li_Col)
-        Raise(Grid, "OnCellClick", New DataGridViewCellEventArgs(li_Col, Row))
-    End Sub
-
-    ''' <summary>Fills the next dialog of type T once it is shown (ShowDialog blocks the caller).</summary>
-    Private Sub OnDialog(Of T As Form)(ByVal Fill As Action(Of T))
-        Dim lo_Handler As EventHandler = Nothing
-        lo_Handler = Sub(s, e)
-                         Dim lo_Form As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
-                         If lo_Form IsNot Nothing AndAlso lo_Form.Visible Then
-                             RemoveHandler Application.Idle, lo_Handler
-                             wl_Dialogs.Add(lo_Form)
-                             Fill(lo_Form)
-                         End If
-                     End Sub
-        AddHandler Application.Idle, lo_Handler
-    End Sub
 
     Private Sub AddLine(ByVal Add As Button, ByVal ProID As Long, ByVal Qty As String)
         OnDialog(Of frmDBOrderDetails)(Sub(d)

@@ -24,6 +24,8 @@ Public Module TestSupport
         Sqlite(IO.Path.Combine(ls_Dir, "Department.mdb"), IO.Path.Combine(ls_Src, "src", "DB", "Department.sql"))
         IO.File.Delete(IO.Path.Combine(ls_Dir, "Organizer.ini"))
         Messages.Clear()
+        wl_Dialogs.ForEach(Sub(d) d.Dispose())
+        wl_Dialogs.Clear()
         Answer = DialogResult.OK
         If Not wb_Hooked Then
             AddHandler Application.Idle, AddressOf CloseMessageBoxes
@@ -36,7 +38,51 @@ Public Module TestSupport
             Dim lh_Handle As IntPtr = ow_Main.Handle
         End If
         log_usrID = 0
-        If Login Then Assert.True(wf_Login("Admin", "demo"))
+        If Not Login Then Exit Sub
+        Assert.True(wf_Login("Admin", "demo"))
+        ' Under Mono an MDI child loads only once its main window is shown; the main window's
+        ' login is answered, and its logout timer stopped, as the session rows go with each database.
+        If Not ow_Main.Visible Then
+            OnDialog(Of frmLogin)(Sub(d)
+                                      d.txtLogin.Text = "Admin"
+                                      d.txtPassword.Text = "demo"
+                                      d.btnOK.PerformClick()
+                                  End Sub)
+            ow_Main.Show()
+            ow_Main.tmrlogout.Stop()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The program leaves its closed dialogs to the finalizer, which under Mono fails once their
+    ''' owner's fonts are gone; the dialogs a test filled are disposed with the next database.
+    ''' </summary>
+    Private ReadOnly wl_Dialogs As New List(Of Form)
+
+    ''' <summary>Fills the next dialog of type T once it is shown (ShowDialog blocks the caller).</summary>
+    Public Sub OnDialog(Of T As Form)(ByVal Fill As Action(Of T))
+        Dim lo_Handler As EventHandler = Nothing
+        lo_Handler = Sub(s, e)
+                         Dim lo_Form As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                         If lo_Form IsNot Nothing AndAlso lo_Form.Visible Then
+                             RemoveHandler Application.Idle, lo_Handler
+                             wl_Dialogs.Add(lo_Form)
+                             Fill(lo_Form)
+                         End If
+                     End Sub
+        AddHandler Application.Idle, lo_Handler
+    End Sub
+
+    ''' <summary>Raises a control's protected On... method, as a user's click or pick does.</summary>
+    Public Sub Raise(ByVal Target As Object, ByVal Method As String, ByVal Args As EventArgs)
+        Target.GetType().GetMethod(Method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, New Object() {Args})
+        Application.DoEvents()
+    End Sub
+
+    Public Sub ClickRow(ByVal Grid As DataGridView, ByVal Row As Integer)
+        Dim li_Col As Integer = Grid.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible).Index
+        Grid.CurrentCell = Grid.Rows(Row).Cells(li_Col)
+        Raise(Grid, "OnCellClick", New DataGridViewCellEventArgs(li_Col, Row))
     End Sub
 
     Private Sub Sqlite(ByVal Db As String, ByVal Sql As String)
