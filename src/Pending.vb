@@ -236,22 +236,6 @@ End Class
 Public Class clsBakup
     Public Backup_Path As String
 End Class
-Partial Class frmComplaint
-    Private Sub wp_Add() Implements ITransaction.wp_Add
-    End Sub
-    Private Sub wp_Edit() Implements ITransaction.wp_Edit
-    End Sub
-    Private Sub wp_Delete() Implements ITransaction.wp_Delete
-    End Sub
-    Private Sub wp_Fill() Implements ITransaction.wp_Fill
-    End Sub
-    Private Sub wp_Retrieve() Implements ITransaction.wp_Retrieve
-    End Sub
-    Private Sub wp_Clear() Implements ITransaction.wp_Clear
-    End Sub
-    Private Function wf_Isvalid() As Boolean Implements ITransaction.wf_Isvalid
-    End Function
-End Class
 Partial Class frmReports
     Private Sub wp_Add() Implements ITransaction.wp_Add
     End Sub
