@@ -278,16 +278,6 @@ Partial Class frmAdmin
     Private Sub wp_VerityFromButton()
     End Sub
 End Class
-Partial Class frmCardNo
-    Private Sub wp_FillGridCardNo()
-    End Sub
-    Private Sub wp_CheckRightsOnNew()
-    End Sub
-    Private Sub wp_CheckRightsView()
-    End Sub
-    Private Sub wp_SetControlEdition()
-    End Sub
-End Class
 Partial Class frmDirectBilling_Order
     Private Sub wp_DataTable()
     End Sub
