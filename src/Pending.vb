@@ -12,12 +12,6 @@ Public Class frmAssignDetails
     Public ServiceDate As Object
     Public ServiceReminderID As Object
 End Class
-Public Class frmCancelCard
-    Inherits System.Windows.Forms.Form
-    Public SerialNoID As Object
-    Public dtpCancelDate As System.Windows.Forms.DateTimePicker
-    Public txtCancelRemarks As System.Windows.Forms.TextBox
-End Class
 Public Class frmCancelLBBill
     Inherits System.Windows.Forms.Form
     Public BillHeaderID As Object
@@ -199,11 +193,6 @@ Public Class frmReverseCalculation
     Public RCAmount As Object
     Public txtAmount As System.Windows.Forms.TextBox
 End Class
-Public Class frmSBRC
-    Inherits System.Windows.Forms.Form
-    Public RCAmount As Object
-    Public txtAmount As System.Windows.Forms.TextBox
-End Class
 Public Class frmSerialNoDetail
     Inherits System.Windows.Forms.Form
     Public DeliveryDate As Object
@@ -288,14 +277,6 @@ Partial Class frmDirectBilling_Order
 End Class
 Partial Class frmNonStock_PO
     Private Sub wp_FillGridNSPODetails()
-    End Sub
-End Class
-Partial Class frmService_Bill
-    Private Sub wp_CheckBillSeries()
-    End Sub
-    Private Sub wp_FillGridBillDetails()
-    End Sub
-    Private Sub wp_FillGridBillHeader()
     End Sub
 End Class
 Partial Class frmReports
