@@ -4,14 +4,6 @@ Namespace Organizer
 Public Class frmAMCLetter_Report
     Inherits System.Windows.Forms.Form
 End Class
-Public Class frmAssignDetails
-    Inherits System.Windows.Forms.Form
-    Public ComplainID As Object
-    Public CustomerID As Object
-    Public SerialNoID As Object
-    Public ServiceDate As Object
-    Public ServiceReminderID As Object
-End Class
 Public Class frmCancelLBBill
     Inherits System.Windows.Forms.Form
     Public BillHeaderID As Object
@@ -72,10 +64,6 @@ Public Class frmCancelSMOrder
     Public ParentCompanyID As Object
     Public dtpCancelDate As System.Windows.Forms.DateTimePicker
     Public txtCancelRemarks As System.Windows.Forms.TextBox
-End Class
-Public Class frmChangeTechnician
-    Inherits System.Windows.Forms.Form
-    Public ServiceHistoryID As Object
 End Class
 Public Class frmCustomer
     Inherits System.Windows.Forms.Form
@@ -211,10 +199,6 @@ Public Class frmSMReceivedOrderDetail
     Public ProductID As Object
     Public Remarks As Object
     Public SerialNo As Object
-End Class
-Public Class frmSolvedDetails
-    Inherits System.Windows.Forms.Form
-    Public ServiceHistoryID As Object
 End Class
 Public Class frmTax
     Inherits System.Windows.Forms.Form
