@@ -4,20 +4,6 @@ Namespace Organizer
 Public Class frmAMCLetter_Report
     Inherits System.Windows.Forms.Form
 End Class
-Public Class frmAssignDetails
-    Inherits System.Windows.Forms.Form
-    Public ComplainID As Object
-    Public CustomerID As Object
-    Public SerialNoID As Object
-    Public ServiceDate As Object
-    Public ServiceReminderID As Object
-End Class
-Public Class frmCancelCard
-    Inherits System.Windows.Forms.Form
-    Public SerialNoID As Object
-    Public dtpCancelDate As System.Windows.Forms.DateTimePicker
-    Public txtCancelRemarks As System.Windows.Forms.TextBox
-End Class
 Public Class frmCancelLBBill
     Inherits System.Windows.Forms.Form
     Public BillHeaderID As Object
@@ -71,10 +57,6 @@ Public Class frmCancelRBDC
     Public dtpCancelDate As System.Windows.Forms.DateTimePicker
     Public odt_DeliveryChallnDetails As Object
     Public txtCancelRemarks As System.Windows.Forms.TextBox
-End Class
-Public Class frmChangeTechnician
-    Inherits System.Windows.Forms.Form
-    Public ServiceHistoryID As Object
 End Class
 Public Class frmCustomer
     Inherits System.Windows.Forms.Form
@@ -179,15 +161,6 @@ Public Class frmReverseCalculation
     Public RCAmount As Object
     Public txtAmount As System.Windows.Forms.TextBox
 End Class
-Public Class frmSBRC
-    Inherits System.Windows.Forms.Form
-    Public RCAmount As Object
-    Public txtAmount As System.Windows.Forms.TextBox
-End Class
-Public Class frmSolvedDetails
-    Inherits System.Windows.Forms.Form
-    Public ServiceHistoryID As Object
-End Class
 Public Class frmTax
     Inherits System.Windows.Forms.Form
 End Class
@@ -196,22 +169,6 @@ Public Class frmWizard
 End Class
 Public Class clsBakup
     Public Backup_Path As String
-End Class
-Partial Class frmComplaint
-    Private Sub wp_Add() Implements ITransaction.wp_Add
-    End Sub
-    Private Sub wp_Edit() Implements ITransaction.wp_Edit
-    End Sub
-    Private Sub wp_Delete() Implements ITransaction.wp_Delete
-    End Sub
-    Private Sub wp_Fill() Implements ITransaction.wp_Fill
-    End Sub
-    Private Sub wp_Retrieve() Implements ITransaction.wp_Retrieve
-    End Sub
-    Private Sub wp_Clear() Implements ITransaction.wp_Clear
-    End Sub
-    Private Function wf_Isvalid() As Boolean Implements ITransaction.wf_Isvalid
-    End Function
 End Class
 Partial Class frmReports
     Private Sub wp_Add() Implements ITransaction.wp_Add
@@ -255,26 +212,8 @@ Partial Class frmAdmin
     Private Sub wp_VerityFromButton()
     End Sub
 End Class
-Partial Class frmCardNo
-    Private Sub wp_FillGridCardNo()
-    End Sub
-    Private Sub wp_CheckRightsOnNew()
-    End Sub
-    Private Sub wp_CheckRightsView()
-    End Sub
-    Private Sub wp_SetControlEdition()
-    End Sub
-End Class
 Partial Class frmNonStock_PO
     Private Sub wp_FillGridNSPODetails()
-    End Sub
-End Class
-Partial Class frmService_Bill
-    Private Sub wp_CheckBillSeries()
-    End Sub
-    Private Sub wp_FillGridBillDetails()
-    End Sub
-    Private Sub wp_FillGridBillHeader()
     End Sub
 End Class
 Partial Class frmReports
