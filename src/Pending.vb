@@ -185,9 +185,6 @@ Public Class frmRBTaxDetails
     Public Others As Object
     Public TaxDetails As Object
 End Class
-Public Class frmRegion
-    Inherits System.Windows.Forms.Form
-End Class
 Public Class frmRegister
     Inherits System.Windows.Forms.Form
 End Class
