@@ -83,9 +83,6 @@ Public Class frmChangeTechnician
     Inherits System.Windows.Forms.Form
     Public ServiceHistoryID As Object
 End Class
-Public Class frmCustomer
-    Inherits System.Windows.Forms.Form
-End Class
 Public Class frmDBOrderDetails
     Inherits System.Windows.Forms.Form
     Public StaticID As Object
@@ -155,9 +152,6 @@ Public Class frmPaymentDetails
     Public BillType As Object
     Public CustomerID As Object
     Public PayID As Object
-End Class
-Public Class frmPCompany
-    Inherits System.Windows.Forms.Form
 End Class
 Public Class frmProduct
     Inherits System.Windows.Forms.Form

@@ -15,6 +15,14 @@ Public Class MastersTests
     End Sub
 
     ''' <summary>
+    ''' Clicks a button. The main window is never shown in the tests, so its child forms are
+    ''' not visible and Button.PerformClick would do nothing.
+    ''' </summary>
+    Private Shared Sub Push(ByVal Button As Button)
+        Button.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Button, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
     ''' Picks the grid row whose second column holds Name, as a click on it does.
     ''' </summary>
     Private Shared Sub Pick(ByVal Grid As DataGridView, ByVal Name As String)
@@ -37,7 +45,7 @@ Public Class MastersTests
         Click(lo_Form.tsbSave)
         Assert.Contains("Record Saved!", Messages)
         lo_Form.txtSearchName.Text = "Nor"
-        lo_Form.btnSearch.PerformClick()
+        Push(lo_Form.btnSearch)
         Assert.Equal(1, lo_Form.grdRegion.RowCount)
         Pick(lo_Form.grdRegion, "North")
         lo_Form.txtName.Text = "North Zone"
@@ -48,5 +56,49 @@ Public Class MastersTests
         Click(lo_Form.tsbDelete)
         Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM Region"))
         lo_Form.Close()
+    End Sub
+    <Fact>
+    Public Sub ACustomerIsAddedFoundEditedAndDeletedUnlessABillUsesIt()
+        FreshDatabase()
+        Menu(ow_Main.tsmiCustomer)
+        Dim lo_Form = objfrmCustomer
+        For Each ls_Name In {"Ravi Traders", "Sun Hotels"}
+            lo_Form.txtName.Text = ls_Name
+            lo_Form.txtAddress.Text = "12 Park Road"
+            lo_Form.txtTelephone.Text = "555-0101"
+            Click(lo_Form.tsbSave)
+        Next
+        lo_Form.txtSearchName.Text = "Ravi"
+        lo_Form.txtSearchTNo.Text = "0101"
+        Push(lo_Form.btnSearch)
+        Assert.Equal(1, lo_Form.grdCustomer.RowCount)
+        Pick(lo_Form.grdCustomer, "Ravi Traders")
+        Assert.Equal("12 Park Road", lo_Form.txtAddress.Text)
+        lo_Form.txtTelephone.Text = "555-0199"
+        Click(lo_Form.tsbSave)
+        Assert.Equal("555-0199", Scalar("SELECT cusTelephone FROM Customer WHERE cusName = 'Ravi Traders'"))
+
+        clsDataStore.Access.InsertStatement("INSERT INTO BillHeader (cusID) SELECT cusID FROM Customer WHERE cusName = 'Sun Hotels'")
+        TestSupport.Answer = DialogResult.Yes
+        Push(lo_Form.btnShowAll)
+        Pick(lo_Form.grdCustomer, "Sun Hotels")
+        Click(lo_Form.tsbDelete)
+        Assert.Contains("Customer cannot be Deleted" & vbNewLine & "Orders, Bills, Cards, Complaints or Payments exist for this Customer.", Messages)
+        Pick(lo_Form.grdCustomer, "Ravi Traders")
+        Click(lo_Form.tsbDelete)
+        Assert.Equal("Sun Hotels", Scalar("SELECT cusName FROM Customer"))
+        lo_Form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AParentCompanyIsAdded()
+        FreshDatabase()
+        Menu(ow_Main.tsmiParentCompany)
+        objfrmPCompany.txtName.Text = "Coolair Ltd"
+        objfrmPCompany.txtContactPerson.Text = "Mr. Shah"
+        Click(objfrmPCompany.tsbSave)
+        Assert.Equal("Mr. Shah", Scalar("SELECT pcoContactPerson FROM ParentCompany WHERE pcoName = 'Coolair Ltd' AND pcoIsActive = 1"))
+        Assert.Equal(1, objfrmPCompany.grdPCompany.RowCount)
+        objfrmPCompany.Close()
     End Sub
 End Class
