@@ -113,9 +113,6 @@ End Class
 Public Class frmNewAMC
     Inherits System.Windows.Forms.Form
 End Class
-Public Class frmNonStockProduct
-    Inherits System.Windows.Forms.Form
-End Class
 Public Class frmNSBillRC
     Inherits System.Windows.Forms.Form
     Public RCAmount As Object
@@ -138,10 +135,6 @@ Public Class frmNSTermsandConditions
     Inherits System.Windows.Forms.Form
     Public TermsAndConditions As Object
 End Class
-Public Class frmParameter
-    Inherits System.Windows.Forms.Form
-    Public cboType As System.Windows.Forms.ComboBox
-End Class
 Public Class frmParentPayment
     Inherits System.Windows.Forms.Form
 End Class
@@ -152,9 +145,6 @@ Public Class frmPaymentDetails
     Public BillType As Object
     Public CustomerID As Object
     Public PayID As Object
-End Class
-Public Class frmProduct
-    Inherits System.Windows.Forms.Form
 End Class
 Public Class frmProfile
     Inherits System.Windows.Forms.Form
@@ -217,9 +207,6 @@ End Class
 Public Class frmSolvedDetails
     Inherits System.Windows.Forms.Form
     Public ServiceHistoryID As Object
-End Class
-Public Class frmTax
-    Inherits System.Windows.Forms.Form
 End Class
 Public Class frmWizard
     Inherits System.Windows.Forms.Form

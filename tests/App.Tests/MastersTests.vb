@@ -4,8 +4,14 @@
 ''' </summary>
 Public Class MastersTests
 
+    ''' <summary>
+    ''' Opens a form from its menu item. The main window is never shown in the tests, so its child
+    ''' gets no handle and no Load of its own: the Load that showing it raises is raised here.
+    ''' </summary>
     Private Shared Sub Menu(ByVal Item As ToolStripMenuItem)
         Item.PerformClick()
+        Dim lo_Form As Form = ow_Main.MdiChildren.Last()
+        lo_Form.GetType().GetMethod("OnLoad", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lo_Form, {EventArgs.Empty})
         Application.DoEvents()
     End Sub
 
@@ -100,5 +106,88 @@ Public Class MastersTests
         Assert.Equal("Mr. Shah", Scalar("SELECT pcoContactPerson FROM ParentCompany WHERE pcoName = 'Coolair Ltd' AND pcoIsActive = 1"))
         Assert.Equal(1, objfrmPCompany.grdPCompany.RowCount)
         objfrmPCompany.Close()
+    End Sub
+    <Fact>
+    Public Sub AParameterIsAddedToTheTypeTheCallerChoosesAndDeletedUnlessUsed()
+        FreshDatabase()
+        Menu(ow_Main.tsmiParameter)
+        Dim lo_Form = objfrmParameter
+        lo_Form.cboType.SelectedValue = esysParent.PaymentMode
+        lo_Form.txtName.Text = "Cheque"
+        Click(lo_Form.tsbSave)
+        Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM sysChild WHERE pstID = 23 AND lstName = 'Cheque' AND lstIsActive = 1"))
+        Assert.Equal(1, lo_Form.grdParameter.RowCount)
+        lo_Form.cboType.SelectedValue = esysParent.WarrantyType
+        Pick(lo_Form.grdParameter, "Warranty")
+        TestSupport.Answer = DialogResult.Yes
+        clsDataStore.Access.InsertStatement("INSERT INTO SerialNo (srnWarrantyType_lstID) VALUES (5)")
+        Click(lo_Form.tsbDelete)
+        Assert.Contains("Parameter cannot be Deleted" & vbNewLine & "Products, Customers, Cards or Payments use this Parameter.", Messages)
+        lo_Form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AProductIsAddedWithItsBrandAndCapacity()
+        FreshDatabase()
+        clsDataStore.Access.InsertStatement("INSERT INTO ParentCompany (pcoName, pcoIsActive) VALUES ('Coolair', 1)")
+        clsDataStore.Access.InsertStatement("INSERT INTO sysChild (pstID, lstName, lstIsActive) VALUES (22, '1.5 Ton', 1)")
+        Menu(ow_Main.tsmiProduct)
+        Dim lo_Form = objfrmProduct
+        lo_Form.txtName.Text = "CA-15"
+        lo_Form.cboPCompany.SelectedIndex = 0
+        lo_Form.cboCapacity.SelectedIndex = 0
+        lo_Form.txtStreetPrice.Text = "32000"
+        Click(lo_Form.tsbSave)
+        Assert.Equal(32000.0, Scalar("SELECT proStreetPrice FROM Product WHERE proName = 'CA-15' AND proGenerateCard = 1 " & _
+                                     "AND pcoID = (SELECT pcoID FROM ParentCompany) AND proCapacity_lstID = (SELECT lstID FROM sysChild WHERE pstID = 22)"))
+        Pick(lo_Form.grdProduct, "CA-15")
+        Assert.Equal("Coolair", lo_Form.cboPCompany.Text)
+        lo_Form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ANonStockProductAndATaxAreAdded()
+        FreshDatabase()
+        Menu(ow_Main.tsmiNonStockProduct)
+        objfrmNonStockProduct.txtName.Text = "Copper pipe"
+        objfrmNonStockProduct.txtRate.Text = "450.5"
+        Click(objfrmNonStockProduct.tsbSave)
+        Assert.Equal(450.5, Scalar("SELECT nproRate FROM ProductNonStock WHERE nproName = 'Copper pipe'"))
+        objfrmNonStockProduct.Close()
+
+        Menu(ow_Main.tsmiTax)
+        objfrmTax.txtName.Text = "TDS"
+        objfrmTax.txtPercentage.Text = "2"
+        objfrmTax.optDeduct.Checked = True
+        Click(objfrmTax.tsbSave)
+        Assert.Equal(2.0, Scalar("SELECT taxPercentage FROM Tax WHERE taxName = 'TDS' AND taxAddDeduct = 0"))
+        objfrmTax.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AnEmployeeIsAdded()
+        FreshDatabase()
+        Menu(ow_Main.tsmiEmployee)
+        objfrmEmployee.txtName.Text = "Suresh"
+        Click(objfrmEmployee.tsbSave)
+        Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM Employee WHERE empName = 'Suresh'"))
+        objfrmEmployee.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AnEmptyNameOrAWrongNumberIsRefusedWithTheFormsMessage()
+        FreshDatabase()
+        Menu(ow_Main.tsmiCustomer)
+        Click(objfrmCustomer.tsbSave)
+        Assert.Equal("Please enter a Customer Name", objfrmCustomer.epCustomer.GetError(objfrmCustomer.txtName))
+        objfrmCustomer.Close()
+        Menu(ow_Main.tsmiTax)
+        objfrmTax.txtName.Text = "VAT"
+        objfrmTax.txtPercentage.Text = "five"
+        Click(objfrmTax.tsbSave)
+        Assert.Equal("Please enter a valid Percentage", objfrmTax.epTax.GetError(objfrmTax.txtPercentage))
+        objfrmTax.Close()
+        Assert.Equal(0L, Scalar("SELECT (SELECT COUNT(*) FROM Customer) + (SELECT COUNT(*) FROM Tax)"))
+        Assert.DoesNotContain("Record Saved!", Messages)
     End Sub
 End Class
