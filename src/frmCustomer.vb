@@ -199,6 +199,7 @@ Public Class frmCustomer
                      "ORDER BY cusName"
 
             grdCustomer.DataSource = clsDataStore.Access.FillStatement(strSQL)
+            wp_AddTableStyles()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
@@ -263,7 +264,6 @@ Public Class frmCustomer
             wp_FillList(cboPriority, esysParent.CustomerPriority)
             wp_FillList(cboCusType, esysParent.CustomerType)
             wp_Fill()
-            wp_AddTableStyles()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
@@ -398,6 +398,7 @@ Public Class frmCustomer
             strSQL = vb_class.GetQuery() & " ORDER BY cusName"
 
             grdCustomer.DataSource = clsDataStore.Access.FillStatement(strSQL)
+            wp_AddTableStyles()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")

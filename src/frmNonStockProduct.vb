@@ -151,6 +151,7 @@ Public Class frmNonStockProduct
         Try
             strSQL = "SELECT nproID, nproName, nproDescription, nproRate FROM ProductNonStock ORDER BY nproName"
             grdNonStockProduct.DataSource = clsDataStore.Access.FillStatement(strSQL)
+            wp_AddTableStyles()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
@@ -205,7 +206,6 @@ Public Class frmNonStockProduct
 
             txtName.Focus()
             wp_Fill()
-            wp_AddTableStyles()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
@@ -323,6 +323,7 @@ Public Class frmNonStockProduct
             strSQL = vb_class.GetQuery() & " ORDER BY nproName"
 
             grdNonStockProduct.DataSource = clsDataStore.Access.FillStatement(strSQL)
+            wp_AddTableStyles()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")

@@ -180,6 +180,7 @@ Public Class frmPCompany
                      "ORDER BY pcoName"
 
             grdPCompany.DataSource = clsDataStore.Access.FillStatement(strSQL)
+            wp_AddTableStyles()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
@@ -240,7 +241,6 @@ Public Class frmPCompany
 
             txtName.Focus()
             wp_Fill()
-            wp_AddTableStyles()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
@@ -375,6 +375,7 @@ Public Class frmPCompany
             strSQL = vb_class.GetQuery() & " ORDER BY pcoName"
 
             grdPCompany.DataSource = clsDataStore.Access.FillStatement(strSQL)
+            wp_AddTableStyles()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")

@@ -150,6 +150,7 @@ Public Class frmParameter
         Try
             strSQL = "SELECT lstID, lstName FROM sysChild WHERE pstID = " & wf_TypeID() & " ORDER BY lstName"
             grdParameter.DataSource = clsDataStore.Access.FillStatement(strSQL)
+            wp_AddTableStyles()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
@@ -203,7 +204,6 @@ Public Class frmParameter
             wp_FillType()
             txtName.Focus()
             wp_Fill()
-            wp_AddTableStyles()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
@@ -321,6 +321,7 @@ Public Class frmParameter
             strSQL = vb_class.GetQuery() & " ORDER BY lstName"
 
             grdParameter.DataSource = clsDataStore.Access.FillStatement(strSQL)
+            wp_AddTableStyles()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")

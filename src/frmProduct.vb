@@ -199,6 +199,7 @@ Public Class frmProduct
             strSQL = "SELECT Product.proID, Product.proName, ParentCompany.pcoName, Product.proStreetPrice " & _
                      "FROM Product LEFT JOIN ParentCompany ON Product.pcoID = ParentCompany.pcoID ORDER BY Product.proName"
             grdProduct.DataSource = clsDataStore.Access.FillStatement(strSQL)
+            wp_AddTableStyles()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
@@ -265,7 +266,6 @@ Public Class frmProduct
             wp_FillList(cboStockType, "SELECT lstID, lstName FROM sysChild WHERE pstID = " & CLng(esysParent.StockType) & " AND lstIsActive = " & ClsValueParser.BooleanValue(True) & " ORDER BY lstName")
             wp_Clear()
             wp_Fill()
-            wp_AddTableStyles()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
@@ -384,6 +384,7 @@ Public Class frmProduct
             strSQL = vb_class.GetQuery() & " ORDER BY Product.proName"
 
             grdProduct.DataSource = clsDataStore.Access.FillStatement(strSQL)
+            wp_AddTableStyles()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")

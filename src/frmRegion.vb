@@ -133,6 +133,7 @@ Public Class frmRegion
         Try
             strSQL = "SELECT regID, regName FROM Region ORDER BY regName"
             grdRegion.DataSource = clsDataStore.Access.FillStatement(strSQL)
+            wp_AddTableStyles()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
@@ -185,7 +186,6 @@ Public Class frmRegion
 
             txtName.Focus()
             wp_Fill()
-            wp_AddTableStyles()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
@@ -303,6 +303,7 @@ Public Class frmRegion
             strSQL = vb_class.GetQuery() & " ORDER BY regName"
 
             grdRegion.DataSource = clsDataStore.Access.FillStatement(strSQL)
+            wp_AddTableStyles()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")

@@ -162,6 +162,7 @@ Public Class frmTax
         Try
             strSQL = "SELECT taxID, taxName, taxPercentage, taxAmount FROM Tax ORDER BY taxName"
             grdTax.DataSource = clsDataStore.Access.FillStatement(strSQL)
+            wp_AddTableStyles()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
@@ -221,7 +222,6 @@ Public Class frmTax
 
             txtName.Focus()
             wp_Fill()
-            wp_AddTableStyles()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
@@ -339,6 +339,7 @@ Public Class frmTax
             strSQL = vb_class.GetQuery() & " ORDER BY taxName"
 
             grdTax.DataSource = clsDataStore.Access.FillStatement(strSQL)
+            wp_AddTableStyles()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
