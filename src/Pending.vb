@@ -58,9 +58,6 @@ Public Class frmCancelRBDC
     Public odt_DeliveryChallnDetails As Object
     Public txtCancelRemarks As System.Windows.Forms.TextBox
 End Class
-Public Class frmCustomer
-    Inherits System.Windows.Forms.Form
-End Class
 Public Class frmDepartmentSettings
     Inherits System.Windows.Forms.Form
 End Class
@@ -76,9 +73,6 @@ Public Class frmLBTaxDetails
     Public TaxDetails As Object
 End Class
 Public Class frmNewAMC
-    Inherits System.Windows.Forms.Form
-End Class
-Public Class frmNonStockProduct
     Inherits System.Windows.Forms.Form
 End Class
 Public Class frmNSBillRC
@@ -103,10 +97,6 @@ Public Class frmNSTermsandConditions
     Inherits System.Windows.Forms.Form
     Public TermsAndConditions As Object
 End Class
-Public Class frmParameter
-    Inherits System.Windows.Forms.Form
-    Public cboType As System.Windows.Forms.ComboBox
-End Class
 Public Class frmParentPayment
     Inherits System.Windows.Forms.Form
 End Class
@@ -117,12 +107,6 @@ Public Class frmPaymentDetails
     Public BillType As Object
     Public CustomerID As Object
     Public PayID As Object
-End Class
-Public Class frmPCompany
-    Inherits System.Windows.Forms.Form
-End Class
-Public Class frmProduct
-    Inherits System.Windows.Forms.Form
 End Class
 Public Class frmProfile
     Inherits System.Windows.Forms.Form
@@ -147,9 +131,6 @@ Public Class frmRBTaxDetails
     Public Others As Object
     Public TaxDetails As Object
 End Class
-Public Class frmRegion
-    Inherits System.Windows.Forms.Form
-End Class
 Public Class frmRegister
     Inherits System.Windows.Forms.Form
 End Class
@@ -160,9 +141,6 @@ Public Class frmReverseCalculation
     Inherits System.Windows.Forms.Form
     Public RCAmount As Object
     Public txtAmount As System.Windows.Forms.TextBox
-End Class
-Public Class frmTax
-    Inherits System.Windows.Forms.Form
 End Class
 Public Class frmWizard
     Inherits System.Windows.Forms.Form
