@@ -145,17 +145,6 @@ Public Class frmParameter
     Inherits System.Windows.Forms.Form
     Public cboType As System.Windows.Forms.ComboBox
 End Class
-Public Class frmParentPayment
-    Inherits System.Windows.Forms.Form
-End Class
-Public Class frmPaymentDetails
-    Inherits System.Windows.Forms.Form
-    Public BalanceAmount As Object
-    Public BillID As Object
-    Public BillType As Object
-    Public CustomerID As Object
-    Public PayID As Object
-End Class
 Public Class frmPCompany
     Inherits System.Windows.Forms.Form
 End Class
@@ -252,22 +241,6 @@ Partial Class frmComplaint
     Private Function wf_Isvalid() As Boolean Implements ITransaction.wf_Isvalid
     End Function
 End Class
-Partial Class frmReports
-    Private Sub wp_Add() Implements ITransaction.wp_Add
-    End Sub
-    Private Sub wp_Edit() Implements ITransaction.wp_Edit
-    End Sub
-    Private Sub wp_Delete() Implements ITransaction.wp_Delete
-    End Sub
-    Private Sub wp_Fill() Implements ITransaction.wp_Fill
-    End Sub
-    Private Sub wp_Retrieve() Implements ITransaction.wp_Retrieve
-    End Sub
-    Private Sub wp_Clear() Implements ITransaction.wp_Clear
-    End Sub
-    Private Function wf_Isvalid() As Boolean Implements ITransaction.wf_Isvalid
-    End Function
-End Class
 Partial Class frmLocalBilling_PO
     Private Sub wp_Edit() Implements ITransaction.wp_Edit
     End Sub
@@ -324,26 +297,6 @@ Partial Class frmService_Bill
     Private Sub wp_FillGridBillHeader()
     End Sub
 End Class
-Partial Class frmReports
-    Private Sub wp_FillTRBasic()
-    End Sub
-    Private Sub wp_FillTRProfessional()
-    End Sub
-    Private Sub wp_FillTreeReports()
-    End Sub
-    Private wo_Reports As ClsConditionBuilder
-    Private ws_Selection As String
-    Private ws_Query1 As String
-    Private ws_Query2 As String
-    Private ws_Query3 As String
-    Private ws_Query4 As String
-    Private ws_LBSelection As String
-    Private ws_RBSelection As String
-    Private ws_NSSelection As String
-    Private ws_ServiceSelection As String
-    Private ws_StockSelection As String
-    Private ws_DBSelection As String
-End Class
 Partial Class frmLocalBilling_PO
     Private Sub FillDocumentList()
     End Sub
@@ -359,9 +312,4 @@ Public Class clsCopyDirectory
     Public Shared Sub copyDirectory(ByVal Source As String, ByVal Destination As String)
     End Sub
 End Class
-Public Module RupeesToWords
-    Public Function RupeesToWord(ByVal Amount As Object) As String
-        Return ""
-    End Function
-End Module
 End Namespace

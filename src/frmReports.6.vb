@@ -22,7 +22,39 @@ Partial Public Class frmReports
 
 #Region " Interface Functions "
 
+    ''' <summary>
+    ''' Shows the rows of the report picked in the tree, within the chosen range.
+    ''' wp_SetFilterQuery binds most reports itself; the rest only leave their text in ws_Query,
+    ''' and are bound here.
+    ''' </summary>
+    Private Sub wp_Fill() Implements ITransaction.wp_Fill
+        Dim lo_Shown As Object
+        Try
+            ' A fresh builder for each run, so no condition of an earlier run is kept.
+            wo_Reports = New ClsConditionBuilder
+            lo_Shown = ugrdReports.DataSource
+            wp_SetFilterQuery()
+            If ugrdReports.DataSource Is lo_Shown And ws_Query <> "" Then
+                ugrdReports.DataSource = clsDataStore.Access.FillStatement(ws_Query)
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        End Try
+    End Sub
 
+    ' Reports are read only: nothing is added, edited or deleted here.
+    Private Sub wp_Add() Implements ITransaction.wp_Add
+    End Sub
+    Private Sub wp_Edit() Implements ITransaction.wp_Edit
+    End Sub
+    Private Sub wp_Delete() Implements ITransaction.wp_Delete
+    End Sub
+    Private Sub wp_Retrieve() Implements ITransaction.wp_Retrieve
+    End Sub
+    Private Sub wp_Clear() Implements ITransaction.wp_Clear
+    End Sub
+    Private Function wf_Isvalid() As Boolean Implements ITransaction.wf_Isvalid
+    End Function
 
 #End Region
 

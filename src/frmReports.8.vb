@@ -127,6 +127,186 @@ Partial Public Class frmReports
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The tree of the Basic edition: masters, service bills, service calls and cards. Tags as in
+    ''' wp_FillTRStandard.
+    ''' </summary>
+    Private Sub wp_FillTRBasic()
+        Try
+            Dim tn1, tnGroup As System.Windows.Forms.TreeNode
+            tn1 = Me.tvtreeReport.Nodes.Add(ObjectForm.comm_sw_depName & " - (" & ObjectForm.comm_sw_YearName & ")")
+            tn1.Tag = 0
+            tnGroup = tn1.Nodes.Add("Masters")
+            tnGroup.Tag = 1
+            tnGroup.Nodes.Add("Customer").Tag = 11
+            tnGroup.Nodes.Add("Employee").Tag = 12
+            tnGroup = tn1.Nodes.Add("Bill")
+            tnGroup.Tag = 4
+            tnGroup.Nodes.Add("Bill Register").Tag = 41
+            tnGroup.Nodes.Add("Bill Register (Itemwise)").Tag = 42
+            tnGroup = tn1.Nodes.Add("Service")
+            tnGroup.Tag = 8
+            tnGroup.Nodes.Add("Service Assigned").Tag = 82
+            tnGroup.Nodes.Add("Complaint").Tag = 84
+            tnGroup.Nodes.Add("Complaint Pending").Tag = 85
+            tnGroup = tn1.Nodes.Add("Card No")
+            tnGroup.Tag = 9
+            tnGroup.Nodes.Add("Active Cards").Tag = 91
+            tnGroup.Nodes.Add("Cancelled Cards").Tag = 92
+            tnGroup.Nodes.Add("All Cards").Tag = 93
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The tree of the Professional edition: the Standard reports plus stock, Local Billing,
+    ''' payments, parent company orders and installations.
+    ''' </summary>
+    Private Sub wp_FillTRProfessional()
+        Try
+            Dim tn1, tnGroup, tnProduct As System.Windows.Forms.TreeNode
+            tn1 = Me.tvtreeReport.Nodes.Add(ObjectForm.comm_sw_depName & " - (" & ObjectForm.comm_sw_YearName & ")")
+            tn1.Tag = 0
+            tnGroup = tn1.Nodes.Add("Masters")
+            tnGroup.Tag = 1
+            tnGroup.Nodes.Add("Customer").Tag = 11
+            tnGroup.Nodes.Add("Employee").Tag = 12
+            tnGroup.Nodes.Add("Parent Company").Tag = 13
+            tnGroup.Nodes.Add("Parameter").Tag = 14
+            tnProduct = tnGroup.Nodes.Add("Product")
+            tnProduct.Tag = 15
+            tnProduct.Nodes.Add("Stock").Tag = 16
+            tnProduct.Nodes.Add("Non-Stock").Tag = 17
+            tnGroup.Nodes.Add("Tax").Tag = 19
+            tnGroup = tn1.Nodes.Add("Stock")
+            tnGroup.Tag = 200
+            tnGroup.Nodes.Add("Available Stock").Tag = 2001
+            tnGroup.Nodes.Add("Datewise Stock Received").Tag = 2002
+            tnGroup = tn1.Nodes.Add("Local Billing")
+            tnGroup.Tag = 2
+            tnGroup.Nodes.Add("Bill Register").Tag = 21
+            tnGroup.Nodes.Add("Bill Register (Itemwise)").Tag = 22
+            tnGroup = tn1.Nodes.Add("Service Bill")
+            tnGroup.Tag = 4
+            tnGroup.Nodes.Add("Bill Register").Tag = 41
+            tnGroup.Nodes.Add("Bill Register (Itemwise)").Tag = 42
+            tnGroup = tn1.Nodes.Add("Tax")
+            tnGroup.Tag = 5
+            tnGroup.Nodes.Add("All Bill Tax").Tag = 51
+            tnGroup = tn1.Nodes.Add("Customer Payment")
+            tnGroup.Tag = 6
+            tnGroup.Nodes.Add("Customer Balance").Tag = 61
+            tnGroup.Nodes.Add("Bill Details").Tag = 62
+            tnGroup.Nodes.Add("Payment Details").Tag = 63
+            tnGroup = tn1.Nodes.Add("Parent Company")
+            tnGroup.Tag = 7
+            tnGroup.Nodes.Add("Order Details").Tag = 72
+            wp_AddServiceNodes(tn1)
+            tnGroup = tn1.Nodes.Add("Installation")
+            tnGroup.Tag = 300
+            tnGroup.Nodes.Add("Installation Report").Tag = 3000
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The full tree: every report that wp_SetSQLQuery knows.
+    ''' </summary>
+    Private Sub wp_FillTreeReports()
+        Try
+            Dim tn1, tnGroup, tnProduct As System.Windows.Forms.TreeNode
+            tn1 = Me.tvtreeReport.Nodes.Add(ObjectForm.comm_sw_depName & " - (" & ObjectForm.comm_sw_YearName & ")")
+            tn1.Tag = 0
+            tnGroup = tn1.Nodes.Add("Masters")
+            tnGroup.Tag = 1
+            tnGroup.Nodes.Add("Customer").Tag = 11
+            tnGroup.Nodes.Add("Employee").Tag = 12
+            tnGroup.Nodes.Add("Parent Company").Tag = 13
+            tnGroup.Nodes.Add("Parameter").Tag = 14
+            tnProduct = tnGroup.Nodes.Add("Product")
+            tnProduct.Tag = 15
+            tnProduct.Nodes.Add("Stock").Tag = 16
+            tnProduct.Nodes.Add("Non-Stock").Tag = 17
+            tnGroup.Nodes.Add("Region").Tag = 18
+            tnGroup.Nodes.Add("Tax").Tag = 19
+            tnGroup = tn1.Nodes.Add("Direct Billing")
+            tnGroup.Tag = 100
+            tnGroup.Nodes.Add("Order Register").Tag = 1001
+            tnGroup.Nodes.Add("Order Register (Itemwise)").Tag = 1002
+            tnGroup = tn1.Nodes.Add("Stock")
+            tnGroup.Tag = 200
+            tnGroup.Nodes.Add("Available Stock").Tag = 2001
+            tnGroup.Nodes.Add("Datewise Stock Received").Tag = 2002
+            tnGroup = tn1.Nodes.Add("PO / DC")
+            tnGroup.Tag = 500
+            tnGroup.Nodes.Add("Local Billing - PO Register").Tag = 5001
+            tnGroup.Nodes.Add("Local Billing - PO Details").Tag = 5002
+            tnGroup.Nodes.Add("Local Billing - DC Register").Tag = 5003
+            tnGroup.Nodes.Add("Local Billing - DC Details").Tag = 5004
+            tnGroup.Nodes.Add("Retail Billing - PO Register").Tag = 5005
+            tnGroup.Nodes.Add("Retail Billing - PO Details").Tag = 5006
+            tnGroup.Nodes.Add("Retail Billing - DC Register").Tag = 5007
+            tnGroup.Nodes.Add("Retail Billing - DC Details").Tag = 5008
+            tnGroup = tn1.Nodes.Add("Local Billing")
+            tnGroup.Tag = 2
+            tnGroup.Nodes.Add("Bill Register").Tag = 21
+            tnGroup.Nodes.Add("Bill Register (Itemwise)").Tag = 22
+            tnGroup = tn1.Nodes.Add("Retail Billing")
+            tnGroup.Tag = 10
+            tnGroup.Nodes.Add("Bill Register").Tag = 101
+            tnGroup.Nodes.Add("Bill Register (Itemwise)").Tag = 102
+            tnGroup = tn1.Nodes.Add("Non-Stock")
+            tnGroup.Tag = 3
+            tnGroup.Nodes.Add("Bill Register").Tag = 31
+            tnGroup.Nodes.Add("Bill Register (Itemwise)").Tag = 32
+            tnGroup = tn1.Nodes.Add("Service Bill")
+            tnGroup.Tag = 4
+            tnGroup.Nodes.Add("Bill Register").Tag = 41
+            tnGroup.Nodes.Add("Bill Register (Itemwise)").Tag = 42
+            tnGroup = tn1.Nodes.Add("Tax")
+            tnGroup.Tag = 5
+            tnGroup.Nodes.Add("All Bill Tax").Tag = 51
+            tnGroup = tn1.Nodes.Add("Customer Payment")
+            tnGroup.Tag = 6
+            tnGroup.Nodes.Add("Customer Balance").Tag = 61
+            tnGroup.Nodes.Add("Bill Details").Tag = 62
+            tnGroup.Nodes.Add("Payment Details").Tag = 63
+            tnGroup.Nodes.Add("Negative Balance").Tag = 64
+            tnGroup = tn1.Nodes.Add("Parent Company")
+            tnGroup.Tag = 7
+            tnGroup.Nodes.Add("Payment Details").Tag = 71
+            tnGroup.Nodes.Add("Order Details").Tag = 72
+            tnGroup.Nodes.Add("Cheque Details").Tag = 73
+            wp_AddServiceNodes(tn1)
+            tnGroup = tn1.Nodes.Add("Installation")
+            tnGroup.Tag = 300
+            tnGroup.Nodes.Add("Installation Report").Tag = 3000
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The Service (81 to 85) and Card No (91 to 93) groups of the Professional and full trees.
+    ''' </summary>
+    Private Sub wp_AddServiceNodes(ByVal tn1 As System.Windows.Forms.TreeNode)
+        Dim tnGroup As System.Windows.Forms.TreeNode
+        tnGroup = tn1.Nodes.Add("Service")
+        tnGroup.Tag = 8
+        tnGroup.Nodes.Add("Service Pending").Tag = 81
+        tnGroup.Nodes.Add("Service Assigned").Tag = 82
+        tnGroup.Nodes.Add("Service Solved").Tag = 83
+        tnGroup.Nodes.Add("Complaint").Tag = 84
+        tnGroup.Nodes.Add("Complaint Pending").Tag = 85
+        tnGroup = tn1.Nodes.Add("Card No")
+        tnGroup.Tag = 9
+        tnGroup.Nodes.Add("Active Cards").Tag = 91
+        tnGroup.Nodes.Add("Cancelled Cards").Tag = 92
+        tnGroup.Nodes.Add("All Cards").Tag = 93
+    End Sub
+
 #End Region
 
 #End Region
@@ -138,7 +318,7 @@ Partial Public Class frmReports
     ''' or the two flips cancel out. An Indeterminate state matches neither branch and leaves both
     ''' the menu and the grid unchanged.
     ''' </summary>
-    Private Sub tsmiFilter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmiFilter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiFilter.Click
         Try
             ' Toggle the state of the ultra grid's 
             ' Override.AllowRowFiltering property.
@@ -154,7 +334,7 @@ Partial Public Class frmReports
         End Try
     End Sub
 
-    Private Sub tsmiGroup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmiGroup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiGroup.Click
         Try
             ' Toggle the state of the ultra grid's 
             ' DisplayLayout.ViewStyleBand property.
@@ -174,7 +354,7 @@ Partial Public Class frmReports
         End Try
     End Sub
 
-    Private Sub tsmiAggregate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmiAggregate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiAggregate.Click
         Try
             ' Toggle the state of the ultra grid's 
             ' Override.AllowRowSummaries property.
@@ -191,7 +371,7 @@ Partial Public Class frmReports
         End Try
     End Sub
 
-    Private Sub tsbFieldChooser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsbFieldChooser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbFieldChooser.Click
 
         Try
 
@@ -227,7 +407,7 @@ Partial Public Class frmReports
 
 #Region " QuickClick_Events "
 
-    Private Sub tsmithisweek_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmithisweek_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmithisweek.Click
         Me.Cursor = Cursors.WaitCursor
         Dim FromDate, ToDate As Date
         Try
@@ -251,7 +431,7 @@ Partial Public Class frmReports
         ' still shown under the wait cursor.
         Me.Cursor = Cursors.Arrow
     End Sub
-    Private Sub btnDates_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDates_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDates.Click
         Me.Cursor = Cursors.WaitCursor
         Try
             Dim Loc As System.Drawing.Point
@@ -267,7 +447,7 @@ Partial Public Class frmReports
 
         Me.Cursor = Cursors.Arrow
     End Sub
-    Private Sub tsmiLastWeek_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmiLastWeek_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiLastWeek.Click
         Me.Cursor = Cursors.WaitCursor
         Dim FromDate, ToDate As Date
         Try
@@ -283,7 +463,7 @@ Partial Public Class frmReports
         End Try
         Me.Cursor = Cursors.Arrow
     End Sub
-    Private Sub tsmiThisMonth_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmiThisMonth_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiThisMonth.Click
         Me.Cursor = Cursors.WaitCursor
         Dim FromDate, ToDate As Date
         Try
@@ -299,7 +479,7 @@ Partial Public Class frmReports
         End Try
         Me.Cursor = Cursors.Arrow
     End Sub
-    Private Sub tsmiLastMonth_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmiLastMonth_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiLastMonth.Click
         Me.Cursor = Cursors.WaitCursor
         Dim FromDate, ToDate As Date
         Try
@@ -315,7 +495,7 @@ Partial Public Class frmReports
         End Try
         Me.Cursor = Cursors.Arrow
     End Sub
-    Private Sub tsmiThisYear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmiThisYear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiThisYear.Click
         Me.Cursor = Cursors.WaitCursor
         Dim FromDate, ToDate As Date
         Try
@@ -331,7 +511,7 @@ Partial Public Class frmReports
         End Try
         Me.Cursor = Cursors.Arrow
     End Sub
-    Private Sub tsmiLastYear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmiLastYear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiLastYear.Click
         Me.Cursor = Cursors.WaitCursor
         Dim FromDate, ToDate As Date
         Try
@@ -345,7 +525,7 @@ Partial Public Class frmReports
         End Try
         Me.Cursor = Cursors.Arrow
     End Sub
-    Private Sub tsmiAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmiAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiAll.Click
         ' The picker values are left as they were, so choosing a date range again shows the last
         ' range until a new one is picked.
         Me.rbShowAll.Checked = True

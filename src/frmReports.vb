@@ -21,6 +21,105 @@ Partial Public Class frmReports
     Private ws_SerialNo2 As String
     Private ws_SerialNo3 As String
     Private ws_RecordNo As String
+
+    ''' <summary>
+    ''' Builds the WHERE of the date range; wp_Fill makes a fresh one for each run.
+    ''' </summary>
+    Private wo_Reports As ClsConditionBuilder
+    ''' <summary>
+    ''' The range and ORDER BY appended to ws_Query, and the parts of the union reports.
+    ''' </summary>
+    Private ws_Selection As String
+    Private ws_Query1 As String
+    Private ws_Query2 As String
+    Private ws_Query3 As String
+    Private ws_Query4 As String
+    ''' <summary>
+    ''' Number ranges for each part of the union reports (Local, Retail, Non-Stock, Service bills,
+    ''' stock and direct billing); each continues a WHERE clause or is empty.
+    ''' </summary>
+    Private ws_LBSelection As String
+    Private ws_RBSelection As String
+    Private ws_NSSelection As String
+    Private ws_ServiceSelection As String
+    Private ws_StockSelection As String
+    Private ws_DBSelection As String
+#End Region
+
+#Region "Form Events"
+
+    Private Sub frmReports_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim FromDate, ToDate As Date
+        Try
+            Me.Icon = My.Resources.GalbetiaLogo
+            wp_GetSerialNo()
+            wp_CheckRightsOnLoad()
+            ' Fills the report tree of the edition.
+            wp_SetControlEdition()
+            tvtreeReport.ExpandAll()
+            ' A date range starts on the current month.
+            wp_GetThisMonthDate(FromDate, ToDate)
+            dtpFromDate.CustomFormat = "dd/MM/yyyy"
+            dtpToDate.CustomFormat = "dd/MM/yyyy"
+            dtpFromDate.Value = FromDate
+            dtpToDate.Value = ToDate
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        End Try
+    End Sub
+
+    Private Sub frmReports_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+        Try
+            ObjectForm.objfrmReports = Nothing
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        End Try
+    End Sub
+
+    Private Sub tsbClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbClose.Click
+        Try
+            Me.Close()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Picking a report sets its filters and shows its rows; a group node does nothing.
+    ''' </summary>
+    Private Sub tvtreeReport_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles tvtreeReport.AfterSelect
+        Try
+            If e.Node.Nodes.Count = 0 Then
+                wp_SetFilter()
+                wp_Fill()
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        End Try
+    End Sub
+
+    Private Sub btnGetReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetReport.Click
+        Me.Cursor = Cursors.WaitCursor
+        Try
+            If Not IsNothing(tvtreeReport.SelectedNode) Then
+                wp_Fill()
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        End Try
+        Me.Cursor = Cursors.Arrow
+    End Sub
+
+    Private Sub tsbexporttoexcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbexporttoexcel.Click, btnEtExcel.Click
+        If Not IsNothing(tvtreeReport.SelectedNode) Then
+            wp_ExportToExcel()
+        End If
+    End Sub
+
+    Private Sub tsmiOptions_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiOptions.ButtonClick
+        tsmiOptions.ShowDropDown()
+    End Sub
+
 #End Region
 
 #Region "Functions"
