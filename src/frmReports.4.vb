@@ -87,13 +87,14 @@ Partial Public Class frmReports
             ls_DateTime = ls_DateTime.Replace("/", "_")
             ls_Time = ls_Time.Replace(":", "_")
 
-            ls_Folder = "C:\Temp\Organizer"
+            ' The Organizer folder of the user's temp folder (C:\Temp does not exist everywhere).
+            ls_Folder = IO.Path.Combine(IO.Path.GetTempPath(), "Organizer")
             If Not IO.Directory.Exists(ls_Folder) Then
                 IO.Directory.CreateDirectory(ls_Folder)
             End If
 
             ' The node text goes into the file name unchanged.
-            ls_FullFilename = ls_Folder & "\ORG_" & ls_ReportName & "_" & ls_DateTime & "_" & ls_Time & ".xls"
+            ls_FullFilename = IO.Path.Combine(ls_Folder, "ORG_" & ls_ReportName & "_" & ls_DateTime & "_" & ls_Time & ".xls")
 
             ExcelReports.Export(ugrdReports, ls_FullFilename)
 

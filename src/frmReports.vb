@@ -48,6 +48,11 @@ Partial Public Class frmReports
 
 #Region "Form Events"
 
+    Public Sub New()
+        ' The designer part carries no DesignerGenerated mark, so no constructor is made for it.
+        InitializeComponent()
+    End Sub
+
     Private Sub frmReports_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim FromDate, ToDate As Date
         Try
