@@ -148,7 +148,9 @@ Public Class frmCustomerPayment
                 If chkbxCusShowAll.CheckState = CheckState.Checked Then
                     ' When checked, this lists every customer whose billed amount is not zero.
                     ' When unchecked, it lists only customers with a positive balance. The cell
-                    ' click reads "CusID", so each query here must keep the cusId column.
+                    ' click reads "cusID" (the column name as the table declares it: SQLite names a plain
+                    ' column so, and Mono matches grid column names case-sensitively), so each query here
+                    ' must keep that column.
                     str_sqlShowAll = "SELECT cusId, cusName, cusContactPerson, cusBilledAmount, cusBilledAmountPaid, (cusBilledAmount - cusBilledAmountPaid) as Balance,cusTelephone, cusFax, cusEmail  FROM Customer WHERE cusBilledAmount<>0 ORDER BY cusName ASC"
                 ElseIf chkbxCusShowAll.CheckState = CheckState.Unchecked Then
                     str_sqlShowAll = "SELECT cusId, cusName, cusContactPerson,cusBilledAmount, cusBilledAmountPaid, (cusBilledAmount - cusBilledAmountPaid) as Balance,cusTelephone, cusFax, cusEmail FROM Customer WHERE (cusBilledAmount - cusBilledAmountPaid) > 0 ORDER BY cusName ASC"
@@ -167,7 +169,7 @@ Public Class frmCustomerPayment
         Me.Cursor = Windows.Forms.Cursors.WaitCursor
         Try
             If grdCustomerList.RowCount > 0 Then
-                wl_CusID = grdCustomerList("CusID", grdCustomerList.CurrentRow.Index).Value
+                wl_CusID = grdCustomerList("cusID", grdCustomerList.CurrentRow.Index).Value
                 ' Picking a customer resets the bill type to "None" (code 0). The payment buttons
                 ' stay off until a bill row is clicked.
                 ws_BillType = "None"
@@ -194,7 +196,7 @@ Public Class frmCustomerPayment
     Private Sub grdPendingPayment_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdPendingPayment.CellClick
         Try
             If grdPendingPayment.RowCount > 0 Then
-                wl_BillID = grdPendingPayment("bihId", grdPendingPayment.CurrentRow.Index).Value
+                wl_BillID = grdPendingPayment("bihID", grdPendingPayment.CurrentRow.Index).Value
                 ws_BillType = grdPendingPayment("Type", grdPendingPayment.CurrentRow.Index).Value
                 ' These amounts are copied from the grid as it was filled and rounded to 2 places.
                 ' wd_AmountBalance becomes the balance handed to the payment details form.
@@ -218,7 +220,7 @@ Public Class frmCustomerPayment
     Private Sub grdPaymentDetails_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdPaymentDetails.CellClick
         Try
             If grdPaymentDetails.RowCount > 0 Then
-                wl_PayID = grdPaymentDetails("PayID", grdPaymentDetails.CurrentRow.Index).Value
+                wl_PayID = grdPaymentDetails("payID", grdPaymentDetails.CurrentRow.Index).Value
                 wd_Amount = grdPaymentDetails("payAmount", grdPaymentDetails.CurrentRow.Index).Value
                 ' wd_Amount and wb_PayIsCleared drive the total updates in wp_ClearPayment and
                 ' wp_DeletePayment. They must come from the same row as wl_PayID.
@@ -289,21 +291,21 @@ Public Class frmCustomerPayment
                 ' After the refill, the customer, bill and new payment rows are found again by id
                 ' and selected. The new payment id comes back from the dialog's PayID.
                 For Each aRow In grdCustomerList.Rows
-                    If wl_CusID = aRow.Cells("CusID").Value Then
+                    If wl_CusID = aRow.Cells("cusID").Value Then
                         aRow.Selected = True
                         Exit For
                     End If
                 Next
 
                 For Each aRow In grdPendingPayment.Rows
-                    If wl_BillID = aRow.Cells("bihId").Value Then
+                    If wl_BillID = aRow.Cells("bihID").Value Then
                         aRow.Selected = True
                         Exit For
                     End If
                 Next
 
                 For Each aRow In grdPaymentDetails.Rows
-                    If objfrmpaymentdetail.PayID = aRow.Cells("payId").Value Then
+                    If objfrmpaymentdetail.PayID = aRow.Cells("payID").Value Then
                         aRow.Selected = True
                         Exit For
                     End If

@@ -145,7 +145,7 @@ Public Class frmUnclearedCheques
     Private Sub grdUnclearedCheques_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdUnclearedCheques.CellClick
         Try
             If grdUnclearedCheques.RowCount > 0 Then
-                wl_PayID = grdUnclearedCheques.Item("payId", grdUnclearedCheques.CurrentRow.Index).Value
+                wl_PayID = grdUnclearedCheques.Item("payID", grdUnclearedCheques.CurrentRow.Index).Value
                 wl_BillID = grdUnclearedCheques.Item("bihID", grdUnclearedCheques.CurrentRow.Index).Value
                 wl_BillType = grdUnclearedCheques.Item("payBillType", grdUnclearedCheques.CurrentRow.Index).Value
                 wl_CusID = grdUnclearedCheques.Item("cusID", grdUnclearedCheques.CurrentRow.Index).Value
