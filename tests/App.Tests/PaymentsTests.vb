@@ -2,7 +2,7 @@ Public Class PaymentsTests
 
     ' A customer who owes 1000 on a service bill, and the payment modes Cash (101) and Cheque (102).
     Private Shared Function OpenCustomerPayment() As frmCustomerPayment
-        FreshMain()
+        FreshDatabase()
         clsDataStore.Access.InsertStatement("INSERT INTO Customer (cusID, cusName, cusBilledAmount, cusBilledAmountPaid, CusIsActive) VALUES (1, 'Ravi Traders', 1000, 0, 1)")
         clsDataStore.Access.InsertStatement("INSERT INTO BillHeaderService (bhsID, bhsNumber, bhsDate, cusID, depID, YearID, bhsAmountBilled, bhsAmountPaid) VALUES (1, 1, '" & Format(Today, "yyyy/MM/dd") & "', 1, 100, 6, 1000, 0)")
         clsDataStore.Access.InsertStatement("INSERT INTO sysChild (lstID, pstID, lstName, lstIsActive) VALUES (101, 23, 'Cash', 1)")
@@ -71,7 +71,7 @@ Public Class PaymentsTests
 
     <Fact>
     Public Sub AParentPaymentIsRecordedAgainstAnOrderAndFoundAgain()
-        FreshMain()
+        FreshDatabase()
         clsDataStore.Access.InsertStatement("INSERT INTO ParentCompany (pcoID, pcoName, pcoBilledAmount, pcoBilledAmountPaid, pcoIsActive) VALUES (1, 'Cool Air Ltd', 2000, 0, 1)")
         clsDataStore.Access.InsertStatement("INSERT INTO OrderHeader (orhID, orhNumber, orhDate, pcoID, depID, YearID, orhBillingType_lstID, orhAmountBilled, orhAmountPaid) VALUES (1, 1, '" & Format(Today, "yyyy/MM/dd") & "', 1, 100, 6, 2, 2000, 0)")
         clsDataStore.Access.InsertStatement("INSERT INTO sysChild (lstID, pstID, lstName, lstIsActive) VALUES (102, 23, 'Cheque', 1)")

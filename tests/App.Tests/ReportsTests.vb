@@ -1,49 +1,3 @@
-''' <summary>
-''' What the Reports and Payments tests share.
-''' </summary>
-Public Module ReportsSupport
-    ''' <summary>
-    ''' A fresh database with the main window shown once, past its login (children of a hidden
-    ''' main window never load).
-    ''' </summary>
-    Public Sub FreshMain()
-        FreshDatabase()
-        If Not ow_Main.Visible Then
-            OnDialog(Of frmLogin)(Sub(d)
-                                      d.txtLogin.Text = "Admin"
-                                      d.txtPassword.Text = "demo"
-                                      d.btnOK.PerformClick()
-                                  End Sub)
-            ow_Main.Show()
-            ow_Main.tmrlogout.Stop()
-        End If
-    End Sub
-
-    ''' <summary>
-    ''' Runs Act on the next dialog of type T that shows (from the idle loop of the modal dialog).
-    ''' </summary>
-    Public Sub OnDialog(Of T As Form)(ByVal Act As Action(Of T))
-        Dim lo_Handler As EventHandler = Nothing
-        lo_Handler = Sub(s, e)
-                         Dim lo_Form As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
-                         If lo_Form IsNot Nothing Then
-                             RemoveHandler Application.Idle, lo_Handler
-                             Act(lo_Form)
-                         End If
-                     End Sub
-        AddHandler Application.Idle, lo_Handler
-    End Sub
-
-    ''' <summary>
-    ''' Clicks a row of a grid as the user does (CellClick on its first visible cell).
-    ''' </summary>
-    Public Sub ClickRow(ByVal Grid As DataGridView, ByVal Row As Integer)
-        Grid.CurrentCell = Grid.Rows(Row).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
-        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.CurrentCell.ColumnIndex, Row)})
-        Application.DoEvents()
-    End Sub
-End Module
-
 Public Class ReportsTests
 
     Private Shared Function Node(ByVal Nodes As TreeNodeCollection, ByVal Tag As Integer) As TreeNode
@@ -62,7 +16,7 @@ Public Class ReportsTests
 
     <Fact>
     Public Sub AReportShowsItsRowsFiltersByThisMonthAndExportsTheVisibleRows()
-        FreshMain()
+        FreshDatabase()
         Bill(1, Today, 1000)
         Bill(2, Today.AddYears(-1), 500)
         clsDataStore.Access.InsertStatement("INSERT INTO Customer (cusName, CusIsActive) VALUES ('Ravi Traders', 1)")
@@ -99,7 +53,7 @@ Public Class ReportsTests
 
     <Fact>
     Public Sub TheDashboardShowsTheInstallationsAndServicesOfThisMonth()
-        FreshMain()
+        FreshDatabase()
         Dim ll_Product As Long = clsDataStore.Access.InsertStatement("INSERT INTO Product (proName, proIsActive) VALUES ('Split 1.5T', 1)")
         For i As Integer = 1 To 2
             clsDataStore.Access.InsertStatement("INSERT INTO SerialNo (proID, srnSerialNumber, srnInstalledDate) VALUES (" & ll_Product & ", 'S" & i & "', '" & Format(Today, "yyyy/MM/dd") & "')")
@@ -118,7 +72,7 @@ Public Class ReportsTests
 
     <Fact>
     Public Sub ABillsPrintShowsItsAmountInWords()
-        FreshMain()
+        FreshDatabase()
         Bill(7, Today, 125050.5)
         Dim lo_Print As New frmReportLB_PO
         lo_Print.ws_POName = "Service - BILL"
