@@ -255,14 +255,6 @@ Partial Class frmReports
     Private Function wf_Isvalid() As Boolean Implements ITransaction.wf_Isvalid
     End Function
 End Class
-Partial Class frmLocalBilling_PO
-    Private Sub wp_Edit() Implements ITransaction.wp_Edit
-    End Sub
-    Private Sub wp_Fill() Implements ITransaction.wp_Fill
-    End Sub
-    Private Sub wp_Retrieve() Implements ITransaction.wp_Retrieve
-    End Sub
-End Class
 Partial Class frmNonStock_PO
     Private Sub wp_Edit() Implements ITransaction.wp_Edit
     End Sub
@@ -330,11 +322,6 @@ Partial Class frmReports
     Private ws_ServiceSelection As String
     Private ws_StockSelection As String
     Private ws_DBSelection As String
-End Class
-Partial Class frmLocalBilling_PO
-    Private Sub FillDocumentList()
-    End Sub
-    Private cboDocType As System.Windows.Forms.ComboBox
 End Class
 Partial Class frmBackupControlPanel
     Private Sub wp_CreateDirectory(ByVal Path As String)

@@ -602,12 +602,6 @@ Partial Public Class frmLocalBilling_PO
                 wp_TotalOrderAmount()
             End If
 
-            '-----------------
-
-            If cboDocType.SelectedIndex <> 9 Then
-                FillDocumentList()
-            End If
-
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         End Try
