@@ -18,21 +18,6 @@ Public Class frmCancelCard
     Public dtpCancelDate As System.Windows.Forms.DateTimePicker
     Public txtCancelRemarks As System.Windows.Forms.TextBox
 End Class
-Public Class frmCancelLBBill
-    Inherits System.Windows.Forms.Form
-    Public BillHeaderID As Object
-    Public CustomerID As Object
-    Public DCHeaderID As Object
-    Public dtpCancelDate As System.Windows.Forms.DateTimePicker
-    Public txtCancelRemarks As System.Windows.Forms.TextBox
-End Class
-Public Class frmCancelLBDC
-    Inherits System.Windows.Forms.Form
-    Public DCHeaderID As Object
-    Public dtpCancelDate As System.Windows.Forms.DateTimePicker
-    Public odt_DeliveryChallnDetails As Object
-    Public txtCancelRemarks As System.Windows.Forms.TextBox
-End Class
 Public Class frmCancelNSBill
     Inherits System.Windows.Forms.Form
     Public BillHeaderID As Object
@@ -93,17 +78,6 @@ Public Class frmDBReceivedOrderDetail
 End Class
 Public Class frmDepartmentSettings
     Inherits System.Windows.Forms.Form
-End Class
-Public Class frmLBBillProductNonStock
-    Inherits System.Windows.Forms.Form
-    Public NonStockProduct As Object
-    Public TaxDetail As Object
-End Class
-Public Class frmLBTaxDetails
-    Inherits System.Windows.Forms.Form
-    Public BillDetail As Object
-    Public Others As Object
-    Public TaxDetails As Object
 End Class
 Public Class frmNewAMC
     Inherits System.Windows.Forms.Form
@@ -180,11 +154,6 @@ Public Class frmRegister
 End Class
 Public Class frmRenewAMC
     Inherits System.Windows.Forms.Form
-End Class
-Public Class frmReverseCalculation
-    Inherits System.Windows.Forms.Form
-    Public RCAmount As Object
-    Public txtAmount As System.Windows.Forms.TextBox
 End Class
 Public Class frmSBRC
     Inherits System.Windows.Forms.Form
