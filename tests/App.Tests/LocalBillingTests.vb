@@ -1,4 +1,16 @@
 Public Class LocalBillingTests
+    Implements IDisposable
+
+    ' The dialogs the tests answered. The program closes its modal dialogs without disposing them;
+    ' left to the finalizer at unload, an owned form makes Mono's WinForms fail, so they are
+    ' disposed after each test.
+    Private ReadOnly wo_Dialogs As New List(Of Form)
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each lo_Form As Form In wo_Dialogs
+            lo_Form.Dispose()
+        Next
+    End Sub
 
     ' A customer, two products (the first makes service cards), two units of each in stock, a tax
     ' and a non-stock product.
@@ -34,7 +46,10 @@ Public Class LocalBillingTests
                          Dim lo_Form As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
                          If lo_Form IsNot Nothing Then
                              RemoveHandler Application.Idle, lo_Handler
+                             wo_Dialogs.Add(lo_Form)
                              Act(lo_Form)
+                             ' A dialog that refused the input would wait for ever: close it.
+                             If lo_Form.Visible Then lo_Form.Close()
                          End If
                      End Sub
         AddHandler Application.Idle, lo_Handler
@@ -139,5 +154,173 @@ Public Class LocalBillingTests
         Application.DoEvents()
         Assert.Contains("{LB_DC.dchID} = " & Scalar("SELECT dchID FROM dcHeader"), lf_Report())
         lo_DC.Close()
+    End Sub
+    ' A saved bill for the challan: the first unit's rate worked back from 33750 with 12.5 % tax,
+    ' two metres of copper pipe, VAT 12.5 % on the products and one term.
+    Private Function NewBill() As frmLocalBilling_Bill
+        Dim lo_DC = NewDC()
+        lo_DC.Close()
+        ow_Main.tsmiBill.PerformClick()
+        Application.DoEvents()
+        Dim lo_Bill As frmLocalBilling_Bill = objfrmLBBill
+        Commit(lo_Bill.cboDCNumber, Scalar("SELECT dchID FROM dcHeader"))
+        For li_Row As Integer = 0 To lo_Bill.grdLBDetails.RowCount - 1
+            Dim lb_First As Boolean = (li_Row = 0)
+            OnDialog(Of frmConfirmRate)(Sub(d)
+                                            If lb_First Then
+                                                d.txtConfirmRate.Text = "33750"
+                                                OnDialog(Of frmReverseCalculation)(Sub(r)
+                                                                                       Commit(r.cboTax, 1L)
+                                                                                       r.tsbSave.PerformClick()
+                                                                                   End Sub)
+                                                d.btnRC.PerformClick()
+                                            End If
+                                            d.tsbSave.PerformClick()
+                                        End Sub)
+            ClickCell(lo_Bill.grdLBDetails, li_Row, 6)
+        Next
+        lo_Bill.utcLB.Tabs("Other").Selected = True
+        OnDialog(Of frmLBBillProductNonStock)(Sub(d)
+                                                 Commit(d.cboNonStockProduct, 1L)
+                                                 d.txtQuantity.Text = "2"
+                                                 d.tsbSave.PerformClick()
+                                             End Sub)
+        lo_Bill.btnAddNonStock.PerformClick()
+        OnDialog(Of frmLBTaxDetails)(Sub(d)
+                                         d.cboTaxableItem.SelectedIndex = 0
+                                         Commit(d.cboTax, 1L)
+                                         d.tsbSave.PerformClick()
+                                         d.tsbClose.PerformClick()
+                                     End Sub)
+        lo_Bill.btnTax.PerformClick()
+        OnDialog(Of frmLBTermsandConditions)(Sub(d)
+                                                 d.txtTermsandConditions.Text = "Payment within 30 days"
+                                                 d.tsbSave.PerformClick()
+                                                 d.tsbClose.PerformClick()
+                                             End Sub)
+        lo_Bill.btnTermsAndCondition.PerformClick()
+        Return lo_Bill
+    End Function
+
+    <Fact>
+    Public Sub ABillFromTheChallanTotalsProductsNonStockAndTaxAndTakesTheNextNumberOfItsSeries()
+        wp_Seed()
+        clsDataStore.Access.UpdateStatement("UPDATE LastNo SET lnoLastNumber = 7 WHERE lnoType_lstID = 6")
+        clsDataStore.Access.UpdateStatement("UPDATE Department SET depLBBill_IsAuto = 1")
+        Dim lo_Bill = NewBill()
+        Assert.Equal("80500.5", lo_Bill.txtGrossTotal.Text)
+        Assert.Equal("10000.06", lo_Bill.txtTaxAmount.Text)
+        Assert.Equal("90500.56", lo_Bill.txtBilledAmount.Text)
+        lo_Bill.tsbSave.PerformClick()
+        Application.DoEvents()
+        Assert.Equal("Please enter the Bill Series", lo_Bill.epLBBill.GetError(lo_Bill.txtBillSeries))
+        lo_Bill.txtBillSeries.Text = "LB/26"
+        Dim lf_Report = OnReport()
+        lo_Bill.tsbSavePrint.PerformClick()
+        Application.DoEvents()
+        Assert.Contains("Bill No.  8", Messages)
+        Dim ll_BihID As Long = Scalar("SELECT bihID FROM BillHeader WHERE bihNumber = 8 AND bihBillSeries = 'LB/26'")
+        Assert.Equal(90500.56, Scalar("SELECT bihAmountBilled FROM BillHeader"))
+        Assert.Equal(10000.06, Scalar("SELECT btAmount FROM BillTax WHERE btTaxableAmount = 80000.5"))
+        Assert.Equal(500.0, Scalar("SELECT bidoAmount FROM BillDetailsOthers"))
+        Assert.Equal("Payment within 30 days", Scalar("SELECT btcDescription FROM BillTerms"))
+        Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM dcDetail WHERE bidID = 0"))
+        Assert.Equal(90500.56, Scalar("SELECT cusBilledAmount FROM Customer"))
+        Assert.Contains("{BillHeader.bihId} = " & ll_BihID, lf_Report())
+        lo_Bill.Close()
+    End Sub
+
+    <Fact>
+    Public Sub InstallingADeliveredUnitStartsItsCard()
+        wp_Seed()
+        NewDC().Close()
+        ow_Main.tsmiInstallation.PerformClick()
+        Application.DoEvents()
+        Dim lo_Inst As frmLocalBilling_Installation = objfrmLBInstallation
+        Assert.Equal(2, lo_Inst.grdLBInstallation.RowCount)
+        ClickCell(lo_Inst.grdLBInstallation, 0, 5)
+        OnDialog(Of frmInstallationDetails)(Sub(d)
+                                                d.txtSerialNo.Text = "S-101"
+                                                d.tsbSave.PerformClick()
+                                            End Sub)
+        lo_Inst.btnInstall.PerformClick()
+        Application.DoEvents()
+        Assert.Contains("Card No. 1 is Installed. ", Messages)
+        Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM SerialNo WHERE srnCardNo = 1 AND srnInstalledDate IS NOT NULL AND srnAmcExpireDate IS NOT NULL"))
+        Assert.Equal(1, lo_Inst.grdLBInstallation.RowCount)
+        lo_Inst.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ABillThenItsChallanThenItsOrderAreCancelledWithRemarksInThatOrderOnly()
+        wp_Seed()
+        NewBill().tsbSave.PerformClick()
+        Application.DoEvents()
+        TestSupport.Answer = DialogResult.Yes
+        Dim lo_Bill As frmLocalBilling_Bill = objfrmLBBill
+        ow_Main.tsmiDeliveryChallan.PerformClick()
+        Application.DoEvents()
+        Dim lo_DC As frmLocalBilling_DC = objfrmLBDeliveryChallan
+        ClickCell(lo_DC.grdLBDCHeader, 0, 2)
+        lo_DC.tsbcanceldc.PerformClick()
+        Application.DoEvents()
+        Assert.Contains("Bill already generated for the selected DC." & vbCrLf & "Please Cancel the Bill.", Messages)
+
+        ClickCell(lo_Bill.grdLBBillHeader, 0, 2)
+        OnDialog(Of frmCancelLBBill)(Sub(d)
+                                         d.txtCancelRemarks.Text = "Wrong rate"
+                                         d.tsbSave.PerformClick()
+                                     End Sub)
+        lo_Bill.tsbcancelbill.PerformClick()
+        Assert.True(lo_Bill.lblCancelRemarks.Visible)
+        Assert.Equal("Wrong rate", Scalar("SELECT bihCancelledReason FROM BillHeader WHERE bihCancelledDate IS NOT NULL"))
+        Assert.Equal(0.0, Scalar("SELECT cusBilledAmount FROM Customer"))
+        Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM dcDetail WHERE bidID <> 0"))
+
+        ClickCell(lo_DC.grdLBDCHeader, 0, 2)
+        OnDialog(Of frmCancelLBDC)(Sub(d)
+                                       d.txtCancelRemarks.Text = "Not delivered"
+                                       d.tsbSave.PerformClick()
+                                   End Sub)
+        lo_DC.tsbcanceldc.PerformClick()
+        Assert.Equal("Not delivered", Scalar("SELECT dchCancelledReason FROM dcHeader"))
+        Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM SerialNo WHERE srnDelivedDate IS NOT NULL OR srnCardNo <> 0"))
+        Assert.Equal(0L, Scalar("SELECT SUM(podQtyDelivered) FROM poDetail"))
+
+        ow_Main.tsmiPurchaseOrder.PerformClick()
+        Application.DoEvents()
+        Dim lo_PO As frmLocalBilling_PO = objfrmLBPurchaseOrder
+        ClickCell(lo_PO.grdLBPOHeader, 0, 1)
+        OnDialog(Of frmCancelLBPO)(Sub(d)
+                                       d.txtCancelRemarks.Text = "Customer withdrew"
+                                       d.tsbSave.PerformClick()
+                                   End Sub)
+        lo_PO.tsbcancelpo.PerformClick()
+        Assert.Equal("Customer withdrew", Scalar("SELECT pohCancelledReason FROM poHeader WHERE pohCancelledDate IS NOT NULL"))
+        Assert.Contains("Customer withdrew", lo_PO.lblCancelRemarks.Text)
+        lo_PO.Close()
+        lo_DC.Close()
+        lo_Bill.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AnOrderWithoutLinesOrBeyondTheTrialsTenIsNotSaved()
+        wp_Seed()
+        ow_Main.tsmiPurchaseOrder.PerformClick()
+        Application.DoEvents()
+        Dim lo_PO As frmLocalBilling_PO = objfrmLBPurchaseOrder
+        Commit(lo_PO.cboCustomer, 1L)
+        lo_PO.tsbSave.PerformClick()
+        Assert.Equal("Please enter the Products whose Order needs to be placed", lo_PO.epLBPO.GetError(lo_PO.grdLBPODetails))
+        lo_PO.Close()
+        For li_No As Integer = 1 To 10
+            clsDataStore.Access.InsertStatement("INSERT INTO poHeader(pohNumber,pohBillingType_lstID,depID,YearID) VALUES(" & li_No & ",2,100,6)")
+        Next
+        lo_PO = NewPO()
+        lo_PO.tsbSave.PerformClick()
+        Application.DoEvents()
+        Assert.Contains(Messages, Function(m) m.StartsWith("You have reached the maximum limit of 10 trial entries."))
+        Assert.Equal(10L, Scalar("SELECT COUNT(*) FROM poHeader"))
+        lo_PO.Close()
     End Sub
 End Class
