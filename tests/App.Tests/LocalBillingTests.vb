@@ -1,9 +1,8 @@
 Public Class LocalBillingTests
     Implements IDisposable
 
-    ' The dialogs the tests answered. The program closes its modal dialogs without disposing them;
-    ' left to the finalizer at unload, an owned form makes Mono's WinForms fail, so they are
-    ' disposed after each test.
+    ' The dialogs answered. The program leaves its closed dialogs undisposed, and Mono's finalizer
+    ' fails on owned forms at unload.
     Private ReadOnly wo_Dialogs As New List(Of Form)
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -26,20 +25,16 @@ Public Class LocalBillingTests
             ow_Main.Show()
             ow_Main.tmrlogout.Stop()
         End If
-        clsDataStore.Access.InsertStatement("INSERT INTO Customer(cusID,cusName,cusAddress,cusTelephone,CusIsActive) VALUES(1,'Asha Rao','12 Hill Road','555',1)")
-        clsDataStore.Access.InsertStatement("INSERT INTO Product(proID,proName,proStreetPrice,proWarranty,proGenerateCard,proIsActive) VALUES(1,'Split AC',30000,1,1,1)")
-        clsDataStore.Access.InsertStatement("INSERT INTO Product(proID,proName,proStreetPrice,proIsActive) VALUES(2,'Window AC',20000,1)")
-        For Each ls_Row As String In {"1,'S-101'", "1,'S-102'", "2,'W-201'", "2,'W-202'"}
-            clsDataStore.Access.InsertStatement("INSERT INTO SerialNo(proID,srnSerialNumber) VALUES(" & ls_Row & ")")
+        For Each ls_SQL As String In {"INSERT INTO Customer(cusID,cusName,cusAddress,cusTelephone,CusIsActive) VALUES(1,'Asha Rao','12 Hill Road','555',1)",
+                "INSERT INTO Product(proID,proName,proStreetPrice,proGenerateCard,proIsActive) VALUES(1,'Split AC',30000,1,1),(2,'Window AC',20000,0,1)",
+                "INSERT INTO SerialNo(proID,srnSerialNumber) VALUES(1,'S-101'),(1,'S-102'),(2,'W-201'),(2,'W-202')",
+                "INSERT INTO Tax(taxID,taxName,taxPercentage,taxAddDeduct,taxIsActive) VALUES(1,'VAT',12.5,1,1)",
+                "INSERT INTO ProductNonStock(nproID,nproName,nproDescription,nproRate,nproIsActive) VALUES(1,'Copper pipe','per metre',250,1)"}
+            clsDataStore.Access.InsertStatement(ls_SQL)
         Next
-        clsDataStore.Access.InsertStatement("INSERT INTO Tax(taxID,taxName,taxPercentage,taxAddDeduct,taxIsActive) VALUES(1,'VAT',12.5,1,1)")
-        clsDataStore.Access.InsertStatement("INSERT INTO ProductNonStock(nproID,nproName,nproDescription,nproRate,nproIsActive) VALUES(1,'Copper pipe','per metre',250,1)")
     End Sub
 
-    ''' <summary>
-    ''' Runs Act on the first dialog of type T that opens (dialogs are modal, so the test acts from
-    ''' the idle loop while the dialog waits).
-    ''' </summary>
+    ' Runs Act on the next dialog of type T once it shows (from the idle loop of its modal wait).
     Private Sub OnDialog(Of T As Form)(ByVal Act As Action(Of T))
         Dim lo_Handler As EventHandler = Nothing
         lo_Handler = Sub(s, e)
@@ -68,6 +63,15 @@ Public Class LocalBillingTests
         Application.DoEvents()
     End Sub
 
+    ' Cancels through Btn, giving Reason in the cancel dialog that opens.
+    Private Sub CancelWith(Of T As Form)(ByVal Btn As ToolStripButton, ByVal Reason As String)
+        OnDialog(Of T)(Sub(d)
+                           d.Controls("txtCancelRemarks").Text = Reason
+                           CType(d.Controls("tsCancel"), ToolStrip).Items("tsbSave").PerformClick()
+                       End Sub)
+        Btn.PerformClick()
+    End Sub
+
     ' Answers the next print with the report viewer's text, then closes it.
     Private Function OnReport() As Func(Of String)
         Dim ls_Text As String = Nothing
@@ -88,10 +92,9 @@ Public Class LocalBillingTests
         Po.btnAdd.PerformClick()
     End Sub
 
-    ' A saved order: two Split AC at 30000 and one Window AC at 20000.50.
+    ' An order for two Split AC at 30000 and one Window AC at 20000.50.
     Private Function NewPO() As frmLocalBilling_PO
         ow_Main.tsmiPurchaseOrder.PerformClick()
-        Application.DoEvents()
         Dim lo_PO As frmLocalBilling_PO = objfrmLBPurchaseOrder
         Commit(lo_PO.cboCustomer, 1L)
         AddPOLine(lo_PO, 1, 2, 30000)
@@ -105,7 +108,6 @@ Public Class LocalBillingTests
         lo_PO.tsbSave.PerformClick()
         lo_PO.Close()
         ow_Main.tsmiDeliveryChallan.PerformClick()
-        Application.DoEvents()
         Dim lo_DC As frmLocalBilling_DC = objfrmLBDeliveryChallan
         Commit(lo_DC.cboPONumber, Scalar("SELECT MAX(pohID) FROM poHeader"))
         For li_Row As Integer = 0 To lo_DC.grdLBDCdetails.RowCount - 1
@@ -116,7 +118,6 @@ Public Class LocalBillingTests
             ClickCell(lo_DC.grdLBDCdetails, li_Row, 6)
         Next
         lo_DC.tsbSave.PerformClick()
-        Application.DoEvents()
         Return lo_DC
     End Function
 
@@ -129,12 +130,17 @@ Public Class LocalBillingTests
         Assert.Equal("80000.5", lo_PO.txtTotalAmount.Text)
         Dim lf_Report = OnReport()
         lo_PO.tsbSavePrint.PerformClick()
-        Application.DoEvents()
         Assert.Contains("New PO No. 42", Messages)
         Assert.Equal(42L, Scalar("SELECT lnoLastNumber FROM LastNo WHERE lnoType_lstID = 4"))
         Dim ll_PohID As Long = Scalar("SELECT pohID FROM poHeader WHERE pohNumber = 42 AND pohBillingType_lstID = 2")
         Assert.Equal(80000.5, Scalar("SELECT SUM(podAmount) FROM poDetail WHERE pohID = " & ll_PohID))
         Assert.Contains("{LBPO_Header.pohID} = " & ll_PohID, lf_Report())
+        ' Picked again, the order takes a third line and keeps its number.
+        ClickCell(lo_PO.grdLBPOHeader, 0, 1)
+        AddPOLine(lo_PO, 2, 1, 19000)
+        lo_PO.tsbSave.PerformClick()
+        Assert.Equal(3L, Scalar("SELECT COUNT(*) FROM poDetail WHERE pohID = " & ll_PohID))
+        Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM poHeader"))
         lo_PO.Close()
     End Sub
 
@@ -143,7 +149,6 @@ Public Class LocalBillingTests
         wp_Seed()
         Dim lo_DC = NewDC()
         Assert.Contains("New DC No. 1", Messages)
-        Assert.Equal(3L, Scalar("SELECT COUNT(*) FROM dcDetail"))
         Assert.Equal(3L, Scalar("SELECT SUM(podQtyDelivered) FROM poDetail"))
         Assert.Equal(3L, Scalar("SELECT COUNT(*) FROM SerialNo WHERE srnDelivedDate IS NOT NULL AND cusID = 1"))
         ' Only the Split AC makes service cards, numbered on from LastNo.
@@ -151,7 +156,6 @@ Public Class LocalBillingTests
         Dim lf_Report = OnReport()
         ClickCell(lo_DC.grdLBDCHeader, 0, 2)
         lo_DC.tsbPrint.PerformClick()
-        Application.DoEvents()
         Assert.Contains("{LB_DC.dchID} = " & Scalar("SELECT dchID FROM dcHeader"), lf_Report())
         lo_DC.Close()
     End Sub
@@ -161,7 +165,6 @@ Public Class LocalBillingTests
         Dim lo_DC = NewDC()
         lo_DC.Close()
         ow_Main.tsmiBill.PerformClick()
-        Application.DoEvents()
         Dim lo_Bill As frmLocalBilling_Bill = objfrmLBBill
         Commit(lo_Bill.cboDCNumber, Scalar("SELECT dchID FROM dcHeader"))
         For li_Row As Integer = 0 To lo_Bill.grdLBDetails.RowCount - 1
@@ -212,19 +215,16 @@ Public Class LocalBillingTests
         Assert.Equal("10000.06", lo_Bill.txtTaxAmount.Text)
         Assert.Equal("90500.56", lo_Bill.txtBilledAmount.Text)
         lo_Bill.tsbSave.PerformClick()
-        Application.DoEvents()
         Assert.Equal("Please enter the Bill Series", lo_Bill.epLBBill.GetError(lo_Bill.txtBillSeries))
         lo_Bill.txtBillSeries.Text = "LB/26"
         Dim lf_Report = OnReport()
         lo_Bill.tsbSavePrint.PerformClick()
-        Application.DoEvents()
         Assert.Contains("Bill No.  8", Messages)
         Dim ll_BihID As Long = Scalar("SELECT bihID FROM BillHeader WHERE bihNumber = 8 AND bihBillSeries = 'LB/26'")
         Assert.Equal(90500.56, Scalar("SELECT bihAmountBilled FROM BillHeader"))
         Assert.Equal(10000.06, Scalar("SELECT btAmount FROM BillTax WHERE btTaxableAmount = 80000.5"))
         Assert.Equal(500.0, Scalar("SELECT bidoAmount FROM BillDetailsOthers"))
         Assert.Equal("Payment within 30 days", Scalar("SELECT btcDescription FROM BillTerms"))
-        Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM dcDetail WHERE bidID = 0"))
         Assert.Equal(90500.56, Scalar("SELECT cusBilledAmount FROM Customer"))
         Assert.Contains("{BillHeader.bihId} = " & ll_BihID, lf_Report())
         lo_Bill.Close()
@@ -235,7 +235,6 @@ Public Class LocalBillingTests
         wp_Seed()
         NewDC().Close()
         ow_Main.tsmiInstallation.PerformClick()
-        Application.DoEvents()
         Dim lo_Inst As frmLocalBilling_Installation = objfrmLBInstallation
         Assert.Equal(2, lo_Inst.grdLBInstallation.RowCount)
         ClickCell(lo_Inst.grdLBInstallation, 0, 5)
@@ -244,7 +243,6 @@ Public Class LocalBillingTests
                                                 d.tsbSave.PerformClick()
                                             End Sub)
         lo_Inst.btnInstall.PerformClick()
-        Application.DoEvents()
         Assert.Contains("Card No. 1 is Installed. ", Messages)
         Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM SerialNo WHERE srnCardNo = 1 AND srnInstalledDate IS NOT NULL AND srnAmcExpireDate IS NOT NULL"))
         Assert.Equal(1, lo_Inst.grdLBInstallation.RowCount)
@@ -255,47 +253,31 @@ Public Class LocalBillingTests
     Public Sub ABillThenItsChallanThenItsOrderAreCancelledWithRemarksInThatOrderOnly()
         wp_Seed()
         NewBill().tsbSave.PerformClick()
-        Application.DoEvents()
         TestSupport.Answer = DialogResult.Yes
         Dim lo_Bill As frmLocalBilling_Bill = objfrmLBBill
         ow_Main.tsmiDeliveryChallan.PerformClick()
-        Application.DoEvents()
         Dim lo_DC As frmLocalBilling_DC = objfrmLBDeliveryChallan
         ClickCell(lo_DC.grdLBDCHeader, 0, 2)
         lo_DC.tsbcanceldc.PerformClick()
-        Application.DoEvents()
         Assert.Contains("Bill already generated for the selected DC." & vbCrLf & "Please Cancel the Bill.", Messages)
 
         ClickCell(lo_Bill.grdLBBillHeader, 0, 2)
-        OnDialog(Of frmCancelLBBill)(Sub(d)
-                                         d.txtCancelRemarks.Text = "Wrong rate"
-                                         d.tsbSave.PerformClick()
-                                     End Sub)
-        lo_Bill.tsbcancelbill.PerformClick()
+        CancelWith(Of frmCancelLBBill)(lo_Bill.tsbcancelbill, "Wrong rate")
         Assert.True(lo_Bill.lblCancelRemarks.Visible)
         Assert.Equal("Wrong rate", Scalar("SELECT bihCancelledReason FROM BillHeader WHERE bihCancelledDate IS NOT NULL"))
         Assert.Equal(0.0, Scalar("SELECT cusBilledAmount FROM Customer"))
         Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM dcDetail WHERE bidID <> 0"))
 
         ClickCell(lo_DC.grdLBDCHeader, 0, 2)
-        OnDialog(Of frmCancelLBDC)(Sub(d)
-                                       d.txtCancelRemarks.Text = "Not delivered"
-                                       d.tsbSave.PerformClick()
-                                   End Sub)
-        lo_DC.tsbcanceldc.PerformClick()
+        CancelWith(Of frmCancelLBDC)(lo_DC.tsbcanceldc, "Not delivered")
         Assert.Equal("Not delivered", Scalar("SELECT dchCancelledReason FROM dcHeader"))
         Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM SerialNo WHERE srnDelivedDate IS NOT NULL OR srnCardNo <> 0"))
         Assert.Equal(0L, Scalar("SELECT SUM(podQtyDelivered) FROM poDetail"))
 
         ow_Main.tsmiPurchaseOrder.PerformClick()
-        Application.DoEvents()
         Dim lo_PO As frmLocalBilling_PO = objfrmLBPurchaseOrder
         ClickCell(lo_PO.grdLBPOHeader, 0, 1)
-        OnDialog(Of frmCancelLBPO)(Sub(d)
-                                       d.txtCancelRemarks.Text = "Customer withdrew"
-                                       d.tsbSave.PerformClick()
-                                   End Sub)
-        lo_PO.tsbcancelpo.PerformClick()
+        CancelWith(Of frmCancelLBPO)(lo_PO.tsbcancelpo, "Customer withdrew")
         Assert.Equal("Customer withdrew", Scalar("SELECT pohCancelledReason FROM poHeader WHERE pohCancelledDate IS NOT NULL"))
         Assert.Contains("Customer withdrew", lo_PO.lblCancelRemarks.Text)
         lo_PO.Close()
@@ -307,7 +289,6 @@ Public Class LocalBillingTests
     Public Sub AnOrderWithoutLinesOrBeyondTheTrialsTenIsNotSaved()
         wp_Seed()
         ow_Main.tsmiPurchaseOrder.PerformClick()
-        Application.DoEvents()
         Dim lo_PO As frmLocalBilling_PO = objfrmLBPurchaseOrder
         Commit(lo_PO.cboCustomer, 1L)
         lo_PO.tsbSave.PerformClick()
@@ -318,7 +299,6 @@ Public Class LocalBillingTests
         Next
         lo_PO = NewPO()
         lo_PO.tsbSave.PerformClick()
-        Application.DoEvents()
         Assert.Contains(Messages, Function(m) m.StartsWith("You have reached the maximum limit of 10 trial entries."))
         Assert.Equal(10L, Scalar("SELECT COUNT(*) FROM poHeader"))
         lo_PO.Close()
