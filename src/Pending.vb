@@ -4,29 +4,6 @@ Namespace Organizer
 Public Class frmAMCLetter_Report
     Inherits System.Windows.Forms.Form
 End Class
-Public Class frmCancelLBBill
-    Inherits System.Windows.Forms.Form
-    Public BillHeaderID As Object
-    Public CustomerID As Object
-    Public DCHeaderID As Object
-    Public dtpCancelDate As System.Windows.Forms.DateTimePicker
-    Public txtCancelRemarks As System.Windows.Forms.TextBox
-End Class
-Public Class frmCancelLBDC
-    Inherits System.Windows.Forms.Form
-    Public DCHeaderID As Object
-    Public dtpCancelDate As System.Windows.Forms.DateTimePicker
-    Public odt_DeliveryChallnDetails As Object
-    Public txtCancelRemarks As System.Windows.Forms.TextBox
-End Class
-Public Class frmCancelLBPO
-    Inherits System.Windows.Forms.Form
-    Public POHeaderID As Object
-    Public StaticID As Object
-    Public dtpCancelDate As System.Windows.Forms.DateTimePicker
-    Public odt_PODet As Object
-    Public txtCancelRemarks As System.Windows.Forms.TextBox
-End Class
 Public Class frmCancelNSBill
     Inherits System.Windows.Forms.Form
     Public BillHeaderID As Object
@@ -61,17 +38,6 @@ End Class
 Public Class frmDepartmentSettings
     Inherits System.Windows.Forms.Form
 End Class
-Public Class frmLBBillProductNonStock
-    Inherits System.Windows.Forms.Form
-    Public NonStockProduct As Object
-    Public TaxDetail As Object
-End Class
-Public Class frmLBTaxDetails
-    Inherits System.Windows.Forms.Form
-    Public BillDetail As Object
-    Public Others As Object
-    Public TaxDetails As Object
-End Class
 Public Class frmNewAMC
     Inherits System.Windows.Forms.Form
 End Class
@@ -100,11 +66,6 @@ End Class
 Public Class frmProfile
     Inherits System.Windows.Forms.Form
 End Class
-Public Class frmPurchaseOrderDetail
-    Inherits System.Windows.Forms.Form
-    Public StaticID As Object
-    Public odt_PODet As Object
-End Class
 Public Class frmRB_InstallationReport
     Inherits System.Windows.Forms.Form
     Public wl_SrnID_RB_Installation As Object
@@ -126,24 +87,11 @@ End Class
 Public Class frmRenewAMC
     Inherits System.Windows.Forms.Form
 End Class
-Public Class frmReverseCalculation
-    Inherits System.Windows.Forms.Form
-    Public RCAmount As Object
-    Public txtAmount As System.Windows.Forms.TextBox
-End Class
 Public Class frmWizard
     Inherits System.Windows.Forms.Form
 End Class
 Public Class clsBakup
     Public Backup_Path As String
-End Class
-Partial Class frmLocalBilling_PO
-    Private Sub wp_Edit() Implements ITransaction.wp_Edit
-    End Sub
-    Private Sub wp_Fill() Implements ITransaction.wp_Fill
-    End Sub
-    Private Sub wp_Retrieve() Implements ITransaction.wp_Retrieve
-    End Sub
 End Class
 Partial Class frmNonStock_PO
     Private Sub wp_Edit() Implements ITransaction.wp_Edit
@@ -166,11 +114,6 @@ End Class
 Partial Class frmNonStock_PO
     Private Sub wp_FillGridNSPODetails()
     End Sub
-End Class
-Partial Class frmLocalBilling_PO
-    Private Sub FillDocumentList()
-    End Sub
-    Private cboDocType As System.Windows.Forms.ComboBox
 End Class
 Partial Class frmBackupControlPanel
     Private Sub wp_CreateDirectory(ByVal Path As String)
