@@ -15,16 +15,6 @@ Public Class LocalBillingTests
     ' and a non-stock product.
     Private Sub wp_Seed()
         FreshDatabase()
-        ' Children of a hidden main window never load: show it once, past its login.
-        If Not ow_Main.Visible Then
-            OnDialog(Of frmLogin)(Sub(d)
-                                      d.txtLogin.Text = "Admin"
-                                      d.txtPassword.Text = "demo"
-                                      d.btnOK.PerformClick()
-                                  End Sub)
-            ow_Main.Show()
-            ow_Main.tmrlogout.Stop()
-        End If
         For Each ls_SQL As String In {"INSERT INTO Customer(cusID,cusName,cusAddress,cusTelephone,CusIsActive) VALUES(1,'Asha Rao','12 Hill Road','555',1)",
                 "INSERT INTO Product(proID,proName,proStreetPrice,proGenerateCard,proIsActive) VALUES(1,'Split AC',30000,1,1),(2,'Window AC',20000,0,1)",
                 "INSERT INTO SerialNo(proID,srnSerialNumber) VALUES(1,'S-101'),(1,'S-102'),(2,'W-201'),(2,'W-202')",
