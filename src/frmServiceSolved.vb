@@ -113,7 +113,7 @@ Public Class frmServiceSolved
         Try
             ' The RowCount check keeps an empty grid from reaching CurrentRow.
             If Me.grdSolved.RowCount > 0 Then
-                wl_SvhID = CLng(Me.grdSolved.Item("svhId", Me.grdSolved.CurrentRow.Index).Value)
+                wl_SvhID = CLng(Me.grdSolved.Item("svhID", Me.grdSolved.CurrentRow.Index).Value)
                 Me.lblDisplay.Text = CStr(grdSolved.Item("compName", Me.grdSolved.CurrentRow.Index).Value)
             End If
         Catch ex As Exception

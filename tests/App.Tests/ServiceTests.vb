@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 Public Class ServiceTests
 
     ''' <summary>
@@ -11,64 +9,15 @@ Public Class ServiceTests
             "VALUES(1, 1, 'SN-1', 'Cool', 'X1', '1.5', 5, 'Asha Rao', 'MG Road', '555-1', '" & Format(Today.AddYears(-1), "yyyy/MM/dd") & "', '" & Format(Today.AddYears(1), "yyyy/MM/dd") & "')")
     End Sub
 
-    ''' <summary>
-    ''' A fresh database with the main window shown after its login, as the program starts: MDI
-    ''' children of a hidden main window are never loaded under Mono.
-    ''' </summary>
-    Private Sub Start()
-        FreshDatabase()
-        If Not ow_Main.Visible Then
-            OnDialog(Of frmLogin)(Sub(d)
-                                      d.txtLogin.Text = "Admin"
-                                      d.txtPassword.Text = "demo"
-                                      d.btnOK.PerformClick()
-                                  End Sub)
-            ow_Main.Show()
-            Application.DoEvents()
-            ow_Main.tmrlogout.Stop()
-        End If
-    End Sub
-
-    ''' <summary>
-    ''' Clicks the first row of a grid, as a user picks it.
-    ''' </summary>
-    Private Sub Pick(ByVal Form As Object, ByVal Grid As DataGridView)
-        Grid.CurrentCell = Grid.Rows(0).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
-        Raise(Form, Grid.Name & "_CellClick", New DataGridViewCellEventArgs(Grid.CurrentCell.ColumnIndex, 0))
-    End Sub
-
-    ''' <summary>
-    ''' Calls a handler of a form that only a label click or key press would reach.
-    ''' </summary>
-    Private Sub Raise(ByVal Target As Object, ByVal Handler As String, ByVal e As EventArgs)
-        Target.GetType().GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, New Object() {Target, e})
-        Application.DoEvents()
-    End Sub
-
-    ''' <summary>
-    ''' Runs Fill on the next dialog of type T that opens, then lets it close itself.
-    ''' </summary>
-    Private Sub OnDialog(Of T As Form)(ByVal Fill As Action(Of T))
-        Dim lo_Handler As EventHandler = Nothing
-        lo_Handler = Sub(s, e)
-                         Dim lo_Form = Application.OpenForms.OfType(Of T)().FirstOrDefault()
-                         If lo_Form IsNot Nothing AndAlso lo_Form.Visible Then
-                             RemoveHandler Application.Idle, lo_Handler
-                             Fill(lo_Form)
-                         End If
-                     End Sub
-        AddHandler Application.Idle, lo_Handler
-    End Sub
-
     <Fact>
     Public Sub AComplaintForACardIsAssignedSolvedAndItsCallSlipPrinted()
-        Start()
+        FreshDatabase()
         AddCard()
         ow_Main.tsmiComplaint.PerformClick()
         Application.DoEvents()
         Dim lo_Comp As frmComplaint = objfrmComplaint
         lo_Comp.txtCardNo.Text = "1"
-        Raise(lo_Comp, "lblGO_Click", EventArgs.Empty)
+        Raise(lo_Comp.lblGO, "OnClick", EventArgs.Empty)
         Assert.Equal("Asha Rao", lo_Comp.cboCustomer.Text)
         Assert.Equal("Warranty", lo_Comp.cboWarrentyType.Text)
         lo_Comp.txtCompDetails.Text = "No cooling"
@@ -88,7 +37,7 @@ Public Class ServiceTests
         lo_Assign.tsbExcel.PerformClick()
         Application.DoEvents()
         Assert.Contains("Data exported to Excel !", Messages)
-        Pick(lo_Assign, lo_Assign.grdAssign)
+        ClickRow(lo_Assign.grdAssign, 0)
         OnDialog(Of frmAssignDetails)(Sub(d)
                                           d.cboTechnician.SelectedValue = 1L
                                           d.tsbSave.PerformClick()
@@ -104,12 +53,12 @@ Public Class ServiceTests
         ow_Main.tsmiSolved.PerformClick()
         Application.DoEvents()
         Dim lo_Solved As frmServiceSolved = objfrmServiceSolved
-        Pick(lo_Solved, lo_Solved.grdSolved)
+        ClickRow(lo_Solved.grdSolved, 0)
         lo_Solved.tsbCallSlip.PerformClick()
         Application.DoEvents()
         Assert.Contains("{CALL_SLIP.svhID} = 1", CType(objfrmCallSlip.crViewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).RecordSelectionFormula)
         objfrmCallSlip.Close()
-        Pick(lo_Solved, lo_Solved.grdSolved)
+        ClickRow(lo_Solved.grdSolved, 0)
         OnDialog(Of frmSolvedDetails)(Sub(d)
                                           d.txtWorkDone.Text = "Gas refilled"
                                           d.tsbSave.PerformClick()
@@ -123,7 +72,7 @@ Public Class ServiceTests
 
     <Fact>
     Public Sub TheTrialRefusesAnEleventhComplaintAndAComplaintNeedsNameAddressAndTelephone()
-        Start()
+        FreshDatabase()
         ow_Main.tsmiComplaint.PerformClick()
         Application.DoEvents()
         Dim lo_Comp As frmComplaint = objfrmComplaint
@@ -146,7 +95,7 @@ Public Class ServiceTests
 
     <Fact>
     Public Sub AServiceBillWithTwoLinesTaxAndTermsIsSavedAndAnotherCancelled()
-        Start()
+        FreshDatabase()
         AddCard()
         clsDataStore.Access.InsertStatement("INSERT INTO ProductNonStock(nproName, nproRate, nproIsActive) VALUES('Gas refill', 100, 1)")
         clsDataStore.Access.InsertStatement("INSERT INTO Tax(taxName, taxPercentage, taxIsActive) VALUES('Service Tax', 10, 1)")
@@ -154,7 +103,7 @@ Public Class ServiceTests
         Application.DoEvents()
         Dim lo_Bill As frmService_Bill = objfrmServiceBill
         lo_Bill.cboCustomer.SelectedValue = 1L
-        Raise(lo_Bill, "cboCustomer_SelectionChangeCommitted", EventArgs.Empty)
+        Raise(lo_Bill.cboCustomer, "OnSelectionChangeCommitted", EventArgs.Empty)
         Assert.Equal("MG Road", lo_Bill.txtBillingAddress.Text)
         For Each ls_Qty As String In New String() {"2", "1"}
             OnDialog(Of frmSBProductNonStock)(Sub(d)
@@ -191,7 +140,7 @@ Public Class ServiceTests
 
         ' A second bill of 100, then cancelled: its amount comes off the customer again.
         lo_Bill.cboCustomer.SelectedValue = 1L
-        Raise(lo_Bill, "cboCustomer_SelectionChangeCommitted", EventArgs.Empty)
+        Raise(lo_Bill.cboCustomer, "OnSelectionChangeCommitted", EventArgs.Empty)
         OnDialog(Of frmSBProductNonStock)(Sub(d)
                                               d.cboNonStockProduct.SelectedValue = 1L
                                               d.txtQuantity.Text = "1"
@@ -203,7 +152,7 @@ Public Class ServiceTests
         Application.DoEvents()
         Assert.Equal(430.0, CDbl(Scalar("SELECT cusBilledAmount FROM Customer WHERE cusID = 1")))
         lo_Bill.txtSBBillNo.Text = "2"
-        Raise(lo_Bill, "txtSBBillNo_KeyPress", New KeyPressEventArgs(ChrW(13)))
+        Raise(lo_Bill.txtSBBillNo, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
         TestSupport.Answer = DialogResult.Yes
         OnDialog(Of frmCancelSBBill)(Sub(d)
                                          d.txtCancelRemarks.Text = "Duplicate"
