@@ -1,9 +1,6 @@
 Namespace Organizer
 ' Bare declarations of the classes that are not written yet (see DESIGN.md); each area deletes
 ' its entries when it writes the real class.
-Public Class frmAMCLetter_Report
-    Inherits System.Windows.Forms.Form
-End Class
 Public Class frmCancelLBBill
     Inherits System.Windows.Forms.Form
     Public BillHeaderID As Object
@@ -74,9 +71,6 @@ Public Class frmLBTaxDetails
     Public BillDetail As Object
     Public Others As Object
     Public TaxDetails As Object
-End Class
-Public Class frmNewAMC
-    Inherits System.Windows.Forms.Form
 End Class
 Public Class frmNonStockProduct
     Inherits System.Windows.Forms.Form
@@ -151,9 +145,6 @@ Public Class frmRegion
     Inherits System.Windows.Forms.Form
 End Class
 Public Class frmRegister
-    Inherits System.Windows.Forms.Form
-End Class
-Public Class frmRenewAMC
     Inherits System.Windows.Forms.Form
 End Class
 Public Class frmReverseCalculation
