@@ -263,7 +263,7 @@ Partial Public Class frmCardNo
                 & "FROM (dcHeader LEFT JOIN BillHeader ON dcHeader.dchID = BillHeader.dchID) RIGHT JOIN ((SerialNo " _
                 & "LEFT JOIN Customer ON SerialNo.cusID = Customer.cusID) LEFT JOIN dcDetail ON SerialNo.dcdID = " _
                 & "dcDetail.dcdID) ON dcHeader.dchID = dcDetail.dchID WHERE  SerialNo.srnCardNo = " _
-                & "" & wl_CardNo & "AND BillHeader.bihCancelledReason IS NULL "
+                & "" & wl_CardNo & " AND BillHeader.bihCancelledReason IS NULL "
 
             clsDataStore.Access.FillStatement(ws_SQL, dt_SerialNo)
 

@@ -57,7 +57,7 @@ Public Class frmChangeAMCDate
     End Sub
     Private Sub frmChangeAMCDate_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            ' Setting the start raises TextChanged, which recomputes the expiry, so the stored
+            ' Setting the start raises ValueChanged, which recomputes the expiry, so the stored
             ' expiry must be assigned after it. An empty or non-date string throws here and skips
             ' the caps below.
             dtpAMCDate.Value = CDate(ws_AMCDate)
@@ -93,7 +93,7 @@ Public Class frmChangeAMCDate
         End Try
     End Sub
 
-    Private Sub dtpAMCDate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpAMCDate.TextChanged
+    Private Sub dtpAMCDate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpAMCDate.ValueChanged
         Try
             ' Start plus one year less a day: a start on the 10th gives an expiry on the 9th a
             ' year later.

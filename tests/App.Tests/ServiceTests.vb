@@ -166,4 +166,78 @@ Public Class ServiceTests
         lo_Bill.Close()
     End Sub
 
+    <Fact>
+    Public Sub ANewAMCCardIsRenewedAsALinkedCardAndItsLetterShowsIt()
+        FreshDatabase()
+        clsDataStore.Access.InsertStatement("INSERT INTO Customer(cusName, cusAddress, cusTelephone, cusIsActive) VALUES('Asha Rao', 'MG Road', '555-1', 1)")
+        ow_Main.tsmiNewAMC.PerformClick()
+        Application.DoEvents()
+        Dim lo_New As frmNewAMC = objfrmNewAMC
+        lo_New.tsbSave.PerformClick()
+        Assert.Equal("Please select a Customer", lo_New.epNewAMC.GetError(lo_New.cboCustomer))
+        Assert.Equal("Please enter a Serial No", lo_New.epNewAMC.GetError(lo_New.txtSerialNo))
+        lo_New.cboCustomer.SelectedValue = 1L
+        Raise(lo_New.cboCustomer, "OnSelectionChangeCommitted", EventArgs.Empty)
+        Assert.Equal("MG Road", lo_New.txtAddress.Text)
+        lo_New.txtSerialNo.Text = "SN-9"
+        lo_New.dtpAMCDate.Value = Today.AddYears(-1)
+        lo_New.txtAMCAmount.Text = "1500"
+        lo_New.tsbSave.PerformClick()
+        Application.DoEvents()
+        Assert.Contains("New Card No. 1", Messages)
+        Assert.Equal(1L, CLng(Scalar("SELECT lnoLastNumber FROM LastNo WHERE lnoType_lstID = 7")))
+        Assert.Equal(Today.AddDays(-1), CDate(Scalar("SELECT srnAmcExpireDate FROM SerialNo WHERE srnCardNo = 1 AND srnBillingType_lstID = 4 AND cusID = 1")))
+        lo_New.Close()
+
+        ' Renew: the expired card is on the list; its new period starts the day after it ended.
+        ow_Main.tsmiRenewAMC.PerformClick()
+        Application.DoEvents()
+        Dim lo_Renew As frmRenewAMC = objfrmRenewAMC
+        ClickRow(lo_Renew.grdRenewAMC, 0)
+        Assert.Equal("SN-9", lo_Renew.txtSerialNo.Text)
+        Assert.Equal(Today, lo_Renew.dtpAMCDate.Value.Date)
+        lo_Renew.txtAMCAmount.Text = "1600"
+        lo_Renew.tsbSave.PerformClick()
+        Application.DoEvents()
+        Assert.Contains("Card No. 1 is renewed as Card No. 2", Messages)
+        Assert.Equal(0, lo_Renew.grdRenewAMC.RowCount)
+        Assert.Equal(1600.0, CDbl(Scalar("SELECT srnAmcAmount FROM SerialNo WHERE srnCardNo = 2 AND srnold_SrnID = 1 AND srnSerialNumber = 'SN-9' AND srnCancelledDate IS NULL")))
+        Assert.Equal("Renewed as Card No. 2", Scalar("SELECT srnCancelledReason FROM SerialNo WHERE srnCardNo = 1"))
+
+        ' The AMC letter of the renewed card, then of the cards expiring in a range.
+        lo_Renew.txtCardNo.Text = "2"
+        Raise(lo_Renew.txtCardNo, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+        lo_Renew.tsbAMCLetter.PerformClick()
+        Application.DoEvents()
+        Dim lo_Letter As frmAMCLetter_Report = objfrmAMCLetterReport
+        Assert.Equal("{AMC_Letter.srnID} = 2", CType(lo_Letter.crViewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).RecordSelectionFormula)
+        lo_Letter.btnshow.PerformClick()
+        Assert.StartsWith("ISNULL({AMC_Letter.srnCancelledDate}) AND {AMC_Letter.srnAmcExpireDate} >= Date(", CType(lo_Letter.crViewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).RecordSelectionFormula)
+        lo_Letter.Close()
+        lo_Renew.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ACardsAMCDatesAreChangedAndSaved()
+        FreshDatabase()
+        AddCard()
+        ow_Main.tsmiCardNO.PerformClick()
+        Application.DoEvents()
+        Dim lo_Card As frmCardNo = objfrmCardNo
+        lo_Card.txtCardNo.Text = "1"
+        Raise(lo_Card.txtCardNo, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+        Assert.Equal("SN-1", lo_Card.txtSerialNo.Text)
+        OnDialog(Of frmChangeAMCDate)(Sub(d)
+                                          d.dtpAMCDate.Value = New Date(2026, 3, 10)
+                                          d.tsbSave.PerformClick()
+                                      End Sub)
+        lo_Card.btnDate.PerformClick()
+        lo_Card.tsbSave.PerformClick()
+        Application.DoEvents()
+        Assert.Contains("Record Saved ", Messages)
+        Assert.Equal(New Date(2026, 3, 10), CDate(Scalar("SELECT srnAmcDate FROM SerialNo WHERE srnID = 1")))
+        Assert.Equal(New Date(2027, 3, 9), CDate(Scalar("SELECT srnAmcExpireDate FROM SerialNo WHERE srnID = 1")))
+        lo_Card.Close()
+    End Sub
+
 End Class
