@@ -1,9 +1,6 @@
 Namespace Organizer
 ' Bare declarations of the classes that are not written yet (see DESIGN.md); each area deletes
 ' its entries when it writes the real class.
-Public Class frmAMCLetter_Report
-    Inherits System.Windows.Forms.Form
-End Class
 Public Class frmCancelNSBill
     Inherits System.Windows.Forms.Form
     Public BillHeaderID As Object
@@ -36,9 +33,6 @@ Public Class frmCancelRBDC
     Public txtCancelRemarks As System.Windows.Forms.TextBox
 End Class
 Public Class frmDepartmentSettings
-    Inherits System.Windows.Forms.Form
-End Class
-Public Class frmNewAMC
     Inherits System.Windows.Forms.Form
 End Class
 Public Class frmNSBillRC
@@ -82,9 +76,6 @@ Public Class frmRBTaxDetails
     Public TaxDetails As Object
 End Class
 Public Class frmRegister
-    Inherits System.Windows.Forms.Form
-End Class
-Public Class frmRenewAMC
     Inherits System.Windows.Forms.Form
 End Class
 Public Class frmWizard

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 Public Class ServiceTests
 
     ''' <summary>
@@ -11,64 +9,15 @@ Public Class ServiceTests
             "VALUES(1, 1, 'SN-1', 'Cool', 'X1', '1.5', 5, 'Asha Rao', 'MG Road', '555-1', '" & Format(Today.AddYears(-1), "yyyy/MM/dd") & "', '" & Format(Today.AddYears(1), "yyyy/MM/dd") & "')")
     End Sub
 
-    ''' <summary>
-    ''' A fresh database with the main window shown after its login, as the program starts: MDI
-    ''' children of a hidden main window are never loaded under Mono.
-    ''' </summary>
-    Private Sub Start()
-        FreshDatabase()
-        If Not ow_Main.Visible Then
-            OnDialog(Of frmLogin)(Sub(d)
-                                      d.txtLogin.Text = "Admin"
-                                      d.txtPassword.Text = "demo"
-                                      d.btnOK.PerformClick()
-                                  End Sub)
-            ow_Main.Show()
-            Application.DoEvents()
-            ow_Main.tmrlogout.Stop()
-        End If
-    End Sub
-
-    ''' <summary>
-    ''' Clicks the first row of a grid, as a user picks it.
-    ''' </summary>
-    Private Sub Pick(ByVal Form As Object, ByVal Grid As DataGridView)
-        Grid.CurrentCell = Grid.Rows(0).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
-        Raise(Form, Grid.Name & "_CellClick", New DataGridViewCellEventArgs(Grid.CurrentCell.ColumnIndex, 0))
-    End Sub
-
-    ''' <summary>
-    ''' Calls a handler of a form that only a label click or key press would reach.
-    ''' </summary>
-    Private Sub Raise(ByVal Target As Object, ByVal Handler As String, ByVal e As EventArgs)
-        Target.GetType().GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, New Object() {Target, e})
-        Application.DoEvents()
-    End Sub
-
-    ''' <summary>
-    ''' Runs Fill on the next dialog of type T that opens, then lets it close itself.
-    ''' </summary>
-    Private Sub OnDialog(Of T As Form)(ByVal Fill As Action(Of T))
-        Dim lo_Handler As EventHandler = Nothing
-        lo_Handler = Sub(s, e)
-                         Dim lo_Form = Application.OpenForms.OfType(Of T)().FirstOrDefault()
-                         If lo_Form IsNot Nothing AndAlso lo_Form.Visible Then
-                             RemoveHandler Application.Idle, lo_Handler
-                             Fill(lo_Form)
-                         End If
-                     End Sub
-        AddHandler Application.Idle, lo_Handler
-    End Sub
-
     <Fact>
     Public Sub AComplaintForACardIsAssignedSolvedAndItsCallSlipPrinted()
-        Start()
+        FreshDatabase()
         AddCard()
         ow_Main.tsmiComplaint.PerformClick()
         Application.DoEvents()
         Dim lo_Comp As frmComplaint = objfrmComplaint
         lo_Comp.txtCardNo.Text = "1"
-        Raise(lo_Comp, "lblGO_Click", EventArgs.Empty)
+        Raise(lo_Comp.lblGO, "OnClick", EventArgs.Empty)
         Assert.Equal("Asha Rao", lo_Comp.cboCustomer.Text)
         Assert.Equal("Warranty", lo_Comp.cboWarrentyType.Text)
         lo_Comp.txtCompDetails.Text = "No cooling"
@@ -88,7 +37,7 @@ Public Class ServiceTests
         lo_Assign.tsbExcel.PerformClick()
         Application.DoEvents()
         Assert.Contains("Data exported to Excel !", Messages)
-        Pick(lo_Assign, lo_Assign.grdAssign)
+        ClickRow(lo_Assign.grdAssign, 0)
         OnDialog(Of frmAssignDetails)(Sub(d)
                                           d.cboTechnician.SelectedValue = 1L
                                           d.tsbSave.PerformClick()
@@ -104,12 +53,12 @@ Public Class ServiceTests
         ow_Main.tsmiSolved.PerformClick()
         Application.DoEvents()
         Dim lo_Solved As frmServiceSolved = objfrmServiceSolved
-        Pick(lo_Solved, lo_Solved.grdSolved)
+        ClickRow(lo_Solved.grdSolved, 0)
         lo_Solved.tsbCallSlip.PerformClick()
         Application.DoEvents()
         Assert.Contains("{CALL_SLIP.svhID} = 1", CType(objfrmCallSlip.crViewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).RecordSelectionFormula)
         objfrmCallSlip.Close()
-        Pick(lo_Solved, lo_Solved.grdSolved)
+        ClickRow(lo_Solved.grdSolved, 0)
         OnDialog(Of frmSolvedDetails)(Sub(d)
                                           d.txtWorkDone.Text = "Gas refilled"
                                           d.tsbSave.PerformClick()
@@ -123,7 +72,7 @@ Public Class ServiceTests
 
     <Fact>
     Public Sub TheTrialRefusesAnEleventhComplaintAndAComplaintNeedsNameAddressAndTelephone()
-        Start()
+        FreshDatabase()
         ow_Main.tsmiComplaint.PerformClick()
         Application.DoEvents()
         Dim lo_Comp As frmComplaint = objfrmComplaint
@@ -146,7 +95,7 @@ Public Class ServiceTests
 
     <Fact>
     Public Sub AServiceBillWithTwoLinesTaxAndTermsIsSavedAndAnotherCancelled()
-        Start()
+        FreshDatabase()
         AddCard()
         clsDataStore.Access.InsertStatement("INSERT INTO ProductNonStock(nproName, nproRate, nproIsActive) VALUES('Gas refill', 100, 1)")
         clsDataStore.Access.InsertStatement("INSERT INTO Tax(taxName, taxPercentage, taxIsActive) VALUES('Service Tax', 10, 1)")
@@ -154,7 +103,7 @@ Public Class ServiceTests
         Application.DoEvents()
         Dim lo_Bill As frmService_Bill = objfrmServiceBill
         lo_Bill.cboCustomer.SelectedValue = 1L
-        Raise(lo_Bill, "cboCustomer_SelectionChangeCommitted", EventArgs.Empty)
+        Raise(lo_Bill.cboCustomer, "OnSelectionChangeCommitted", EventArgs.Empty)
         Assert.Equal("MG Road", lo_Bill.txtBillingAddress.Text)
         For Each ls_Qty As String In New String() {"2", "1"}
             OnDialog(Of frmSBProductNonStock)(Sub(d)
@@ -191,7 +140,7 @@ Public Class ServiceTests
 
         ' A second bill of 100, then cancelled: its amount comes off the customer again.
         lo_Bill.cboCustomer.SelectedValue = 1L
-        Raise(lo_Bill, "cboCustomer_SelectionChangeCommitted", EventArgs.Empty)
+        Raise(lo_Bill.cboCustomer, "OnSelectionChangeCommitted", EventArgs.Empty)
         OnDialog(Of frmSBProductNonStock)(Sub(d)
                                               d.cboNonStockProduct.SelectedValue = 1L
                                               d.txtQuantity.Text = "1"
@@ -203,7 +152,7 @@ Public Class ServiceTests
         Application.DoEvents()
         Assert.Equal(430.0, CDbl(Scalar("SELECT cusBilledAmount FROM Customer WHERE cusID = 1")))
         lo_Bill.txtSBBillNo.Text = "2"
-        Raise(lo_Bill, "txtSBBillNo_KeyPress", New KeyPressEventArgs(ChrW(13)))
+        Raise(lo_Bill.txtSBBillNo, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
         TestSupport.Answer = DialogResult.Yes
         OnDialog(Of frmCancelSBBill)(Sub(d)
                                          d.txtCancelRemarks.Text = "Duplicate"
@@ -215,6 +164,80 @@ Public Class ServiceTests
         Assert.Equal("Duplicate", Scalar("SELECT bhsCancelledReason FROM BillHeaderService WHERE bhsNumber = 2"))
         Assert.Equal(330.0, CDbl(Scalar("SELECT cusBilledAmount FROM Customer WHERE cusID = 1")))
         lo_Bill.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ANewAMCCardIsRenewedAsALinkedCardAndItsLetterShowsIt()
+        FreshDatabase()
+        clsDataStore.Access.InsertStatement("INSERT INTO Customer(cusName, cusAddress, cusTelephone, cusIsActive) VALUES('Asha Rao', 'MG Road', '555-1', 1)")
+        ow_Main.tsmiNewAMC.PerformClick()
+        Application.DoEvents()
+        Dim lo_New As frmNewAMC = objfrmNewAMC
+        lo_New.tsbSave.PerformClick()
+        Assert.Equal("Please select a Customer", lo_New.epNewAMC.GetError(lo_New.cboCustomer))
+        Assert.Equal("Please enter a Serial No", lo_New.epNewAMC.GetError(lo_New.txtSerialNo))
+        lo_New.cboCustomer.SelectedValue = 1L
+        Raise(lo_New.cboCustomer, "OnSelectionChangeCommitted", EventArgs.Empty)
+        Assert.Equal("MG Road", lo_New.txtAddress.Text)
+        lo_New.txtSerialNo.Text = "SN-9"
+        lo_New.dtpAMCDate.Value = Today.AddYears(-1)
+        lo_New.txtAMCAmount.Text = "1500"
+        lo_New.tsbSave.PerformClick()
+        Application.DoEvents()
+        Assert.Contains("New Card No. 1", Messages)
+        Assert.Equal(1L, CLng(Scalar("SELECT lnoLastNumber FROM LastNo WHERE lnoType_lstID = 7")))
+        Assert.Equal(Today.AddDays(-1), CDate(Scalar("SELECT srnAmcExpireDate FROM SerialNo WHERE srnCardNo = 1 AND srnBillingType_lstID = 4 AND cusID = 1")))
+        lo_New.Close()
+
+        ' Renew: the expired card is on the list; its new period starts the day after it ended.
+        ow_Main.tsmiRenewAMC.PerformClick()
+        Application.DoEvents()
+        Dim lo_Renew As frmRenewAMC = objfrmRenewAMC
+        ClickRow(lo_Renew.grdRenewAMC, 0)
+        Assert.Equal("SN-9", lo_Renew.txtSerialNo.Text)
+        Assert.Equal(Today, lo_Renew.dtpAMCDate.Value.Date)
+        lo_Renew.txtAMCAmount.Text = "1600"
+        lo_Renew.tsbSave.PerformClick()
+        Application.DoEvents()
+        Assert.Contains("Card No. 1 is renewed as Card No. 2", Messages)
+        Assert.Equal(0, lo_Renew.grdRenewAMC.RowCount)
+        Assert.Equal(1600.0, CDbl(Scalar("SELECT srnAmcAmount FROM SerialNo WHERE srnCardNo = 2 AND srnold_SrnID = 1 AND srnSerialNumber = 'SN-9' AND srnCancelledDate IS NULL")))
+        Assert.Equal("Renewed as Card No. 2", Scalar("SELECT srnCancelledReason FROM SerialNo WHERE srnCardNo = 1"))
+
+        ' The AMC letter of the renewed card, then of the cards expiring in a range.
+        lo_Renew.txtCardNo.Text = "2"
+        Raise(lo_Renew.txtCardNo, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+        lo_Renew.tsbAMCLetter.PerformClick()
+        Application.DoEvents()
+        Dim lo_Letter As frmAMCLetter_Report = objfrmAMCLetterReport
+        Assert.Equal("{AMC_Letter.srnID} = 2", CType(lo_Letter.crViewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).RecordSelectionFormula)
+        lo_Letter.btnshow.PerformClick()
+        Assert.StartsWith("ISNULL({AMC_Letter.srnCancelledDate}) AND {AMC_Letter.srnAmcExpireDate} >= Date(", CType(lo_Letter.crViewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).RecordSelectionFormula)
+        lo_Letter.Close()
+        lo_Renew.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ACardsAMCDatesAreChangedAndSaved()
+        FreshDatabase()
+        AddCard()
+        ow_Main.tsmiCardNO.PerformClick()
+        Application.DoEvents()
+        Dim lo_Card As frmCardNo = objfrmCardNo
+        lo_Card.txtCardNo.Text = "1"
+        Raise(lo_Card.txtCardNo, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+        Assert.Equal("SN-1", lo_Card.txtSerialNo.Text)
+        OnDialog(Of frmChangeAMCDate)(Sub(d)
+                                          d.dtpAMCDate.Value = New Date(2026, 3, 10)
+                                          d.tsbSave.PerformClick()
+                                      End Sub)
+        lo_Card.btnDate.PerformClick()
+        lo_Card.tsbSave.PerformClick()
+        Application.DoEvents()
+        Assert.Contains("Record Saved ", Messages)
+        Assert.Equal(New Date(2026, 3, 10), CDate(Scalar("SELECT srnAmcDate FROM SerialNo WHERE srnID = 1")))
+        Assert.Equal(New Date(2027, 3, 9), CDate(Scalar("SELECT srnAmcExpireDate FROM SerialNo WHERE srnID = 1")))
+        lo_Card.Close()
     End Sub
 
 End Class
