@@ -35,7 +35,7 @@ Module BasCommon
         ow_Main = My.Forms.frmMain
         objfrmmain = ow_Main
         My.Forms.frmSplash.Show()
-        Application.Run()
+        Application.Run(New ApplicationContext)
     End Sub
 
     ''' <summary>

@@ -10,16 +10,15 @@ Public Class frmMain
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If frmLogin.ShowDialog(Me) <> System.Windows.Forms.DialogResult.OK Then
-            Application.Exit()
-            Exit Sub
+            End
         End If
         tmrlogout.Start()
     End Sub
 
     Private Sub frmMain_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         tmrlogout.Stop()
-        If log_usrID <> 0 Then wp_DeletesessionID()
-        Application.Exit()
+        If log_usrID <> 0 And gs_SessionID <> "" Then wp_DeletesessionID()
+        Application.ExitThread()
     End Sub
 
     ''' <summary>
