@@ -9,9 +9,9 @@ Public Class frmMain
     End Sub
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If frmLogin.ShowDialog(Me) <> System.Windows.Forms.DialogResult.OK Then
-            End
-        End If
+        Using lo_Login As New frmLogin
+            If lo_Login.ShowDialog(Me) <> System.Windows.Forms.DialogResult.OK Then End
+        End Using
         tmrlogout.Start()
     End Sub
 
