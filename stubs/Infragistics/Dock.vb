@@ -65,11 +65,9 @@ Namespace Infragistics.Win.UltraWinDock
     Public Class DockAreaPane
         Inherits DockablePaneBase
 
-        Public ReadOnly Property DockedLocation As DockedLocation
         Public ReadOnly Property Panes As New List(Of DockablePaneBase)
 
         Public Sub New(ByVal dockedLocation As DockedLocation, ByVal id As Guid)
-            Me.DockedLocation = dockedLocation
         End Sub
     End Class
 

@@ -32,7 +32,7 @@ Namespace Infragistics.Win.UltraWinTabControl
             Tabs = New UltraTabsCollection(Me)
         End Sub
 
-        Public ReadOnly Property SelectedTab As UltraTab
+        Friend ReadOnly Property SelectedTab As UltraTab
             Get
                 Return wo_SelectedTab
             End Get
