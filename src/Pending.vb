@@ -41,22 +41,6 @@ Public Class frmCancelLBPO
     Public odt_PODet As Object
     Public txtCancelRemarks As System.Windows.Forms.TextBox
 End Class
-Public Class frmCancelNSBill
-    Inherits System.Windows.Forms.Form
-    Public BillHeaderID As Object
-    Public CustomerID As Object
-    Public DCHeaderID As Object
-    Public dtpCancelDate As System.Windows.Forms.DateTimePicker
-    Public txtCancelRemarks As System.Windows.Forms.TextBox
-End Class
-Public Class frmCancelNSDC
-    Inherits System.Windows.Forms.Form
-    Public NDCDetails As Object
-    Public NDCHeaderID As Object
-    Public NPOID As Object
-    Public dtpCancelDate As System.Windows.Forms.DateTimePicker
-    Public txtCancelRemarks As System.Windows.Forms.TextBox
-End Class
 Public Class frmCancelRBBill
     Inherits System.Windows.Forms.Form
     Public BillHeaderID As Object
@@ -123,9 +107,6 @@ Public Class frmNSBillRC
     Inherits System.Windows.Forms.Form
     Public RCAmount As Object
     Public txtAmount As System.Windows.Forms.TextBox
-End Class
-Public Class frmNSPOProductNonStock
-    Inherits System.Windows.Forms.Form
 End Class
 Public Class frmNSQtyDelivered
     Inherits System.Windows.Forms.Form
@@ -276,14 +257,6 @@ Partial Class frmLocalBilling_PO
     Private Sub wp_Retrieve() Implements ITransaction.wp_Retrieve
     End Sub
 End Class
-Partial Class frmNonStock_PO
-    Private Sub wp_Edit() Implements ITransaction.wp_Edit
-    End Sub
-    Private Sub wp_Fill() Implements ITransaction.wp_Fill
-    End Sub
-    Private Sub wp_Retrieve() Implements ITransaction.wp_Retrieve
-    End Sub
-End Class
 Partial Class frmAdmin
     Private Sub wp_Verify()
     End Sub
@@ -310,10 +283,6 @@ Partial Class frmDirectBilling_Order
     Private Sub wp_FillGridDBOrder()
     End Sub
     Private Sub wp_FillOrdDetails()
-    End Sub
-End Class
-Partial Class frmNonStock_PO
-    Private Sub wp_FillGridNSPODetails()
     End Sub
 End Class
 Partial Class frmService_Bill
