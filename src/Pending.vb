@@ -103,25 +103,6 @@ End Class
 Public Class frmNonStockProduct
     Inherits System.Windows.Forms.Form
 End Class
-Public Class frmNSBillRC
-    Inherits System.Windows.Forms.Form
-    Public RCAmount As Object
-    Public txtAmount As System.Windows.Forms.TextBox
-End Class
-Public Class frmNSQtyDelivered
-    Inherits System.Windows.Forms.Form
-    Public ProName As Object
-    Public Quantity As Object
-End Class
-Public Class frmNSTaxDetails
-    Inherits System.Windows.Forms.Form
-    Public BillDetail As Object
-    Public TaxDetails As Object
-End Class
-Public Class frmNSTermsandConditions
-    Inherits System.Windows.Forms.Form
-    Public TermsAndConditions As Object
-End Class
 Public Class frmParameter
     Inherits System.Windows.Forms.Form
     Public cboType As System.Windows.Forms.ComboBox
