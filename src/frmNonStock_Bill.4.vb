@@ -113,7 +113,7 @@ Partial Public Class frmNonStock_Bill
                 wp_CheckRightsOnGridClick()
             End If
             If grdNSBillHeader.RowCount > 0 Then
-                wl_NBihID = grdNSBillHeader.Item("nbihId", grdNSBillHeader.CurrentRow.Index).Value
+                wl_NBihID = grdNSBillHeader.Item("nbihID", grdNSBillHeader.CurrentRow.Index).Value
                 wp_Retrieve()
             End If
         Catch ex As Exception
@@ -133,7 +133,7 @@ Partial Public Class frmNonStock_Bill
                 wp_CheckRightsOnGridClick()
             End If
             If grdNSBillHeader.RowCount > 0 Then
-                wl_NBihID = grdNSBillHeader.Item("nbihId", grdNSBillHeader.CurrentRow.Index).Value
+                wl_NBihID = grdNSBillHeader.Item("nbihID", grdNSBillHeader.CurrentRow.Index).Value
                 wp_Retrieve()
             End If
         Catch ex As Exception

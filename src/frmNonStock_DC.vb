@@ -966,7 +966,7 @@ Public Class frmNonStock_DC
             For Each ldr_DCDetailRow In odt_DCDetails.Rows
 
                 ' Lines left without a delivered quantity are skipped.
-                If ldr_DCDetailRow.Item("DeliveredQuantity") <> "" Then
+                If ldr_DCDetailRow.Item("DeliveredQuantity").ToString <> "" Then
 
                     ll_PodID = ldr_DCDetailRow.Item("npodID")
                     ll_ProID = ldr_DCDetailRow.Item("nProID")
@@ -1056,7 +1056,7 @@ Public Class frmNonStock_DC
 
                 ' Only lines with ndcdID 0 and a quantity are inserted. Saved lines keep their
                 ' stored quantity, and their PO totals are not touched.
-                If ldr_DCDetailRow.Item("DeliveredQuantity") <> "" And ldr_DCDetailRow.Item("ndcdID") = 0 Then
+                If ldr_DCDetailRow.Item("DeliveredQuantity").ToString <> "" And ldr_DCDetailRow.Item("ndcdID") = 0 Then
 
                     ll_PodID = ldr_DCDetailRow.Item("npodID")
                     ll_ProID = ldr_DCDetailRow.Item("nProID")
