@@ -258,7 +258,7 @@ Partial Class frmNSTaxDetails
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(429, 350)
+        Me.ClientSize = New System.Drawing.Size(429, 385)
         Me.ControlBox = False
         Me.Controls.Add(Me.lblTax)
         Me.Controls.Add(Me.cboTax)
