@@ -56,15 +56,6 @@ Public Class NonStockTests
     ''' </summary>
     Private Sub Start()
         FreshDatabase()
-        If Not ow_Main.Visible Then
-            OnDialog(Of frmLogin)(Sub(l)
-                                      l.txtLogin.Text = "Admin"
-                                      l.txtPassword.Text = "demo"
-                                      l.btnOK.PerformClick()
-                                  End Sub)
-            ow_Main.Show()
-            Application.DoEvents()
-        End If
         For Each lo_Child In ow_Main.MdiChildren
             lo_Child.Close()
         Next
