@@ -170,10 +170,6 @@ Public Class frmPurchaseOrderDetail
     Public StaticID As Object
     Public odt_PODet As Object
 End Class
-Public Class frmRB_InstallationReport
-    Inherits System.Windows.Forms.Form
-    Public wl_SrnID_RB_Installation As Object
-End Class
 Public Class frmRBNonStockRC
     Inherits System.Windows.Forms.Form
     Public RCAmount As Object
