@@ -57,21 +57,6 @@ Public Class frmCancelNSDC
     Public dtpCancelDate As System.Windows.Forms.DateTimePicker
     Public txtCancelRemarks As System.Windows.Forms.TextBox
 End Class
-Public Class frmCancelRBBill
-    Inherits System.Windows.Forms.Form
-    Public BillHeaderID As Object
-    Public CustomerID As Object
-    Public DCHeaderID As Object
-    Public dtpCancelDate As System.Windows.Forms.DateTimePicker
-    Public txtCancelRemarks As System.Windows.Forms.TextBox
-End Class
-Public Class frmCancelRBDC
-    Inherits System.Windows.Forms.Form
-    Public DCHeaderID As Object
-    Public dtpCancelDate As System.Windows.Forms.DateTimePicker
-    Public odt_DeliveryChallnDetails As Object
-    Public txtCancelRemarks As System.Windows.Forms.TextBox
-End Class
 Public Class frmCancelSMOrder
     Inherits System.Windows.Forms.Form
     Public OrderID As Object
@@ -169,17 +154,6 @@ Public Class frmPurchaseOrderDetail
     Inherits System.Windows.Forms.Form
     Public StaticID As Object
     Public odt_PODet As Object
-End Class
-Public Class frmRBNonStockRC
-    Inherits System.Windows.Forms.Form
-    Public RCAmount As Object
-    Public txtAmount As System.Windows.Forms.TextBox
-End Class
-Public Class frmRBTaxDetails
-    Inherits System.Windows.Forms.Form
-    Public BillDetail As Object
-    Public Others As Object
-    Public TaxDetails As Object
 End Class
 Public Class frmRegion
     Inherits System.Windows.Forms.Form
