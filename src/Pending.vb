@@ -33,14 +33,6 @@ Public Class frmCancelLBDC
     Public odt_DeliveryChallnDetails As Object
     Public txtCancelRemarks As System.Windows.Forms.TextBox
 End Class
-Public Class frmCancelLBPO
-    Inherits System.Windows.Forms.Form
-    Public POHeaderID As Object
-    Public StaticID As Object
-    Public dtpCancelDate As System.Windows.Forms.DateTimePicker
-    Public odt_PODet As Object
-    Public txtCancelRemarks As System.Windows.Forms.TextBox
-End Class
 Public Class frmCancelNSBill
     Inherits System.Windows.Forms.Form
     Public BillHeaderID As Object
@@ -149,11 +141,6 @@ Public Class frmProduct
 End Class
 Public Class frmProfile
     Inherits System.Windows.Forms.Form
-End Class
-Public Class frmPurchaseOrderDetail
-    Inherits System.Windows.Forms.Form
-    Public StaticID As Object
-    Public odt_PODet As Object
 End Class
 Public Class frmRegion
     Inherits System.Windows.Forms.Form
