@@ -4,20 +4,6 @@ Namespace Organizer
 Public Class frmAMCLetter_Report
     Inherits System.Windows.Forms.Form
 End Class
-Public Class frmAssignDetails
-    Inherits System.Windows.Forms.Form
-    Public ComplainID As Object
-    Public CustomerID As Object
-    Public SerialNoID As Object
-    Public ServiceDate As Object
-    Public ServiceReminderID As Object
-End Class
-Public Class frmCancelCard
-    Inherits System.Windows.Forms.Form
-    Public SerialNoID As Object
-    Public dtpCancelDate As System.Windows.Forms.DateTimePicker
-    Public txtCancelRemarks As System.Windows.Forms.TextBox
-End Class
 Public Class frmCancelLBBill
     Inherits System.Windows.Forms.Form
     Public BillHeaderID As Object
@@ -49,33 +35,6 @@ Public Class frmCancelNSDC
     Public dtpCancelDate As System.Windows.Forms.DateTimePicker
     Public txtCancelRemarks As System.Windows.Forms.TextBox
 End Class
-Public Class frmCancelSMOrder
-    Inherits System.Windows.Forms.Form
-    Public OrderID As Object
-    Public ParentCompanyID As Object
-    Public dtpCancelDate As System.Windows.Forms.DateTimePicker
-    Public txtCancelRemarks As System.Windows.Forms.TextBox
-End Class
-Public Class frmChangeTechnician
-    Inherits System.Windows.Forms.Form
-    Public ServiceHistoryID As Object
-End Class
-Public Class frmCustomer
-    Inherits System.Windows.Forms.Form
-End Class
-Public Class frmDBOrderDetails
-    Inherits System.Windows.Forms.Form
-    Public StaticID As Object
-    Public odt_OrderDet As Object
-End Class
-Public Class frmDBReceivedOrderDetail
-    Inherits System.Windows.Forms.Form
-    Public CustomerID As Object
-    Public DeliveredQty As Object
-    Public OrderDetID As Object
-    Public OrderedQty As Object
-    Public ProductID As Object
-End Class
 Public Class frmDepartmentSettings
     Inherits System.Windows.Forms.Form
 End Class
@@ -91,9 +50,6 @@ Public Class frmLBTaxDetails
     Public TaxDetails As Object
 End Class
 Public Class frmNewAMC
-    Inherits System.Windows.Forms.Form
-End Class
-Public Class frmNonStockProduct
     Inherits System.Windows.Forms.Form
 End Class
 Public Class frmNSBillRC
@@ -118,10 +74,6 @@ Public Class frmNSTermsandConditions
     Inherits System.Windows.Forms.Form
     Public TermsAndConditions As Object
 End Class
-Public Class frmParameter
-    Inherits System.Windows.Forms.Form
-    Public cboType As System.Windows.Forms.ComboBox
-End Class
 Public Class frmParentPayment
     Inherits System.Windows.Forms.Form
 End Class
@@ -133,16 +85,7 @@ Public Class frmPaymentDetails
     Public CustomerID As Object
     Public PayID As Object
 End Class
-Public Class frmPCompany
-    Inherits System.Windows.Forms.Form
-End Class
-Public Class frmProduct
-    Inherits System.Windows.Forms.Form
-End Class
 Public Class frmProfile
-    Inherits System.Windows.Forms.Form
-End Class
-Public Class frmRegion
     Inherits System.Windows.Forms.Form
 End Class
 Public Class frmRegister
@@ -156,58 +99,11 @@ Public Class frmReverseCalculation
     Public RCAmount As Object
     Public txtAmount As System.Windows.Forms.TextBox
 End Class
-Public Class frmSBRC
-    Inherits System.Windows.Forms.Form
-    Public RCAmount As Object
-    Public txtAmount As System.Windows.Forms.TextBox
-End Class
-Public Class frmSerialNoDetail
-    Inherits System.Windows.Forms.Form
-    Public DeliveryDate As Object
-    Public InvoiceNo As Object
-    Public ParentInvoiceDate As Object
-    Public Remarks As Object
-    Public SerialNo As Object
-    Public SrnID As Object
-End Class
-Public Class frmSMReceivedOrderDetail
-    Inherits System.Windows.Forms.Form
-    Public DeliveryDate As Object
-    Public InvoiceDate As Object
-    Public InvoiceNo As Object
-    Public OrderID As Object
-    Public ProductID As Object
-    Public Remarks As Object
-    Public SerialNo As Object
-End Class
-Public Class frmSolvedDetails
-    Inherits System.Windows.Forms.Form
-    Public ServiceHistoryID As Object
-End Class
-Public Class frmTax
-    Inherits System.Windows.Forms.Form
-End Class
 Public Class frmWizard
     Inherits System.Windows.Forms.Form
 End Class
 Public Class clsBakup
     Public Backup_Path As String
-End Class
-Partial Class frmComplaint
-    Private Sub wp_Add() Implements ITransaction.wp_Add
-    End Sub
-    Private Sub wp_Edit() Implements ITransaction.wp_Edit
-    End Sub
-    Private Sub wp_Delete() Implements ITransaction.wp_Delete
-    End Sub
-    Private Sub wp_Fill() Implements ITransaction.wp_Fill
-    End Sub
-    Private Sub wp_Retrieve() Implements ITransaction.wp_Retrieve
-    End Sub
-    Private Sub wp_Clear() Implements ITransaction.wp_Clear
-    End Sub
-    Private Function wf_Isvalid() As Boolean Implements ITransaction.wf_Isvalid
-    End Function
 End Class
 Partial Class frmReports
     Private Sub wp_Add() Implements ITransaction.wp_Add
@@ -251,34 +147,8 @@ Partial Class frmAdmin
     Private Sub wp_VerityFromButton()
     End Sub
 End Class
-Partial Class frmCardNo
-    Private Sub wp_FillGridCardNo()
-    End Sub
-    Private Sub wp_CheckRightsOnNew()
-    End Sub
-    Private Sub wp_CheckRightsView()
-    End Sub
-    Private Sub wp_SetControlEdition()
-    End Sub
-End Class
-Partial Class frmDirectBilling_Order
-    Private Sub wp_DataTable()
-    End Sub
-    Private Sub wp_FillGridDBOrder()
-    End Sub
-    Private Sub wp_FillOrdDetails()
-    End Sub
-End Class
 Partial Class frmNonStock_PO
     Private Sub wp_FillGridNSPODetails()
-    End Sub
-End Class
-Partial Class frmService_Bill
-    Private Sub wp_CheckBillSeries()
-    End Sub
-    Private Sub wp_FillGridBillDetails()
-    End Sub
-    Private Sub wp_FillGridBillHeader()
     End Sub
 End Class
 Partial Class frmReports
