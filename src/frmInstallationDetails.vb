@@ -262,7 +262,7 @@ Public Class frmInstallationDetails : Inherits System.Windows.Forms.Form : Imple
             ' Apostrophes are removed, not doubled, so the stored serial never contains one.
             ws_SerialNo = Trim(txtSerialNo.Text.Replace("'", ""))
             ls_sql = "SELECT count(srnID) FROM SerialNo " & _
-                     "WHERE srnSerialNumber = '" & ws_SerialNo & "'"
+                     "WHERE srnSerialNumber = '" & ws_SerialNo & "' AND srnID <> " & wl_SrnID
             wf_CheckSerialNo = clsDataStore.Access.GetSingleValue(ls_sql)
             Return wf_CheckSerialNo
         Catch ex As Exception

@@ -1,15 +1,13 @@
-Imports System.Reflection
-
 Public Class RetailBillingTests
 
     ''' <summary>A customer, a product with two units in stock, a non-stock product and a tax.</summary>
     Private Shared Sub Stock()
         FreshDatabase()
-        ow_Main.Show()
         Sql("INSERT INTO Customer (cusName, cusAddress, cusTelephone, cusIsActive) VALUES ('Asha Rao', '12 Hill Road', '555-0101', True)")
         Sql("INSERT INTO Product (proName, proStreetPrice, proGenerateCard, proIsActive) VALUES ('Split AC', 30000, True, True)")
-        Sql("INSERT INTO SerialNo (proID, srnSerialNumber) VALUES (1, 'SN-1')")
-        Sql("INSERT INTO SerialNo (proID, srnSerialNumber) VALUES (1, 'SN-2')")
+        ' As Stock Maintenance receives them.
+        Sql("INSERT INTO SerialNo (proID, srnSerialNumber, srnRemarks) VALUES (1, 'SN-1', '')")
+        Sql("INSERT INTO SerialNo (proID, srnSerialNumber, srnRemarks) VALUES (1, 'SN-2', '')")
         Sql("INSERT INTO ProductNonStock (nproName, nproRate, nproIsActive) VALUES ('Copper pipe', 225, True)")
         Sql("INSERT INTO Tax (taxName, taxPercentage, taxAddDeduct, taxIsActive) VALUES ('VAT', 12.5, True, True)")
     End Sub
@@ -18,33 +16,15 @@ Public Class RetailBillingTests
         clsDataStore.Access.InsertStatement(Text)
     End Sub
 
-    ''' <summary>Runs Act on the next form of type T that opens (dialogs shown with ShowDialog).</summary>
-    Private Shared Sub WhenShown(Of T As Form)(ByVal Act As Action(Of T))
-        Dim lo_Handler As EventHandler = Nothing
-        lo_Handler = Sub(s, e)
-                         Dim lo_Form As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
-                         If lo_Form Is Nothing OrElse Not lo_Form.Visible Then Exit Sub
-                         RemoveHandler Application.Idle, lo_Handler
-                         Act(lo_Form)
-                     End Sub
-        AddHandler Application.Idle, lo_Handler
-    End Sub
-
     ''' <summary>Picks a value as the user does, so that SelectionChangeCommitted is raised.</summary>
     Private Shared Sub Pick(ByVal Cbo As ComboBox, ByVal Value As Long)
         Cbo.SelectedValue = Value
-        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Cbo, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Sub ClickRow(ByVal Grid As DataGridView, ByVal Row As Integer)
-        Dim li_Col As Integer = Grid.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible).Index
-        Grid.CurrentCell = Grid(li_Col, Row)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(li_Col, Row)})
+        Raise(Cbo, "OnSelectionChangeCommitted", EventArgs.Empty)
     End Sub
 
     Private Shared Function Report(ByVal Print As ToolStripButton) As String
         Dim ls_Text As String = Nothing
-        WhenShown(Of frmReportLB_PO)(Sub(r)
+        OnDialog(Of frmReportLB_PO)(Sub(r)
                                          ls_Text = r.rptViewer.Text
                                          r.Close()
                                      End Sub)
@@ -59,17 +39,13 @@ Public Class RetailBillingTests
         ow_Main.tsmiRBPurchaseOrder.PerformClick()
         Dim lo_PO = objfrmRBPurchaseOrder
         Pick(lo_PO.cboCustomer, 1)
-        WhenShown(Of frmPurchaseOrderDetail)(Sub(d)
+        OnDialog(Of frmPurchaseOrderDetail)(Sub(d)
                                                  Pick(d.cboProduct, 1)
                                                  d.txtQuantity.Text = "2"
                                                  d.tsbSave.PerformClick()
                                              End Sub)
         lo_PO.btnAdd.PerformClick()
-        Console.WriteLine("DBG rows=" & lo_PO.grdRBPODetails.Rows.Count & " cus=" & lo_PO.cboCustomer.Text & "|" & lo_PO.txtBillingName.Text & " save=" & lo_PO.tsbSave.Enabled & " vis=" & lo_PO.Visible)
         lo_PO.tsbSave.PerformClick()
-        For Each c As Control In lo_PO.Controls
-            Console.WriteLine("DBG err " & c.Name & "=" & lo_PO.epRBPO.GetError(c))
-        Next
         Assert.Contains("New PO No. 1", Messages)
         Assert.Equal(1L, Scalar("SELECT lnoLastNumber FROM LastNo WHERE lnoType_lstID = 12"))
         ClickRow(lo_PO.grdRBPOHeader, 0)
@@ -80,7 +56,7 @@ Public Class RetailBillingTests
         Dim lo_DC = objfrmRBDeliveryChallan
         Pick(lo_DC.cboPONumber, 1)
         Assert.Equal(2, lo_DC.grdRBDCdetails.RowCount)
-        WhenShown(Of frmProductSerialNoDetail)(Sub(d)
+        OnDialog(Of frmProductSerialNoDetail)(Sub(d)
                                                    ClickRow(d.grdProSerialNoDetails, 0)
                                                    d.tsbSave.PerformClick()
                                                End Sub)
@@ -96,20 +72,21 @@ Public Class RetailBillingTests
         ow_Main.tsmiRBBill.PerformClick()
         Dim lo_Bill = objfrmRBBill
         Pick(lo_Bill.cboDCNumber, 1)
-        WhenShown(Of frmConfirmRate)(Sub(d) d.tsbSave.PerformClick())
+        OnDialog(Of frmConfirmRate)(Sub(d) d.tsbSave.PerformClick())
         ClickRow(lo_Bill.grdRBDetails, 0)
-        WhenShown(Of frmRBBillProductNonStock)(Sub(d)
+        OnDialog(Of frmRBBillProductNonStock)(Sub(d)
                                                    Pick(d.cboNonStockProduct, 1)
                                                    d.txtQuantity.Text = "2"
-                                                   WhenShown(Of frmRBNonStockRC)(Sub(r)
+                                                   OnDialog(Of frmRBNonStockRC)(Sub(r)
                                                                                      r.txtPercentage.Text = "12.5"
                                                                                      r.tsbSave.PerformClick()
                                                                                  End Sub)
                                                    d.btnRC.PerformClick()
                                                    d.tsbSave.PerformClick()
                                                End Sub)
+        lo_Bill.utcRB.Tabs("Other").Selected = True
         lo_Bill.btnAddNonStock.PerformClick()
-        WhenShown(Of frmRBTaxDetails)(Sub(d)
+        OnDialog(Of frmRBTaxDetails)(Sub(d)
                                           Pick(d.cboTax, 1)
                                           d.cboTaxableItem.SelectedIndex = 2
                                           d.tsbSave.PerformClick()
@@ -137,7 +114,10 @@ Public Class RetailBillingTests
         lo_Inst.tsbPrint.PerformClick()
         Assert.Contains("{LB_RB_InstallationReport.pohBillingType_lstID} = 7 AND {LB_RB_InstallationReport.srnID} = 1", objfrmRBInstallationReport.crViewer.Text)
         objfrmRBInstallationReport.Close()
-        WhenShown(Of frmInstallationDetails)(Sub(d) d.tsbSave.PerformClick())
+        OnDialog(Of frmInstallationDetails)(Sub(d)
+                                                 d.txtSerialNo.Text = "SN-1"
+                                                 d.tsbSave.PerformClick()
+                                             End Sub)
         lo_Inst.btnInstall.PerformClick()
         Assert.False(IsDBNull(Scalar("SELECT srnInstalledDate FROM SerialNo WHERE srnSerialNumber = 'SN-1'")))
         Assert.Equal(0, lo_Inst.grdRBInstallation.RowCount)
