@@ -61,7 +61,7 @@ Public Class frmCancelRBDC
                 If ldr_row("dcdID") <> 0 And ldr_row("srnID") <> 0 Then
                     ls_sql = "UPDATE SerialNo SET srnDelivedDate = NULL, podID = 0, cusID = 0, srnDeliveredRemarks = '', srnCardNo = 0, regID = 0,srnInstalledDate = NULL, srnBillingType_lstID = 7 WHERE srnID = " & ldr_row("srnID")
                     OAccessTrans.UpdateStatement(ls_sql)
-                    ls_sql = "Delete * From ServiceReminder Where srnID = " & ldr_row("srnID")
+                    ls_sql = "DELETE FROM ServiceReminder WHERE srnID = " & ldr_row("srnID")
                     OAccessTrans.DeleteStatement(ls_sql)
                     ls_sql = "UPDATE poDetail SET podQtyDelivered = podQtyDelivered - 1 WHERE podID = " & ldr_row("podID")
                     OAccessTrans.UpdateStatement(ls_sql)

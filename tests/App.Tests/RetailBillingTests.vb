@@ -2,7 +2,7 @@ Public Class RetailBillingTests
 
     ''' <summary>A customer, a product with two units in stock, a non-stock product and a tax.</summary>
     Private Shared Sub Stock()
-        FreshDatabase()
+        Fresh()
         Sql("INSERT INTO Customer (cusName, cusAddress, cusTelephone, cusIsActive) VALUES ('Asha Rao', '12 Hill Road', '555-0101', True)")
         Sql("INSERT INTO Product (proName, proStreetPrice, proGenerateCard, proIsActive) VALUES ('Split AC', 30000, True, True)")
         ' As Stock Maintenance receives them.
@@ -10,6 +10,14 @@ Public Class RetailBillingTests
         Sql("INSERT INTO SerialNo (proID, srnSerialNumber, srnRemarks) VALUES (1, 'SN-2', '')")
         Sql("INSERT INTO ProductNonStock (nproName, nproRate, nproIsActive) VALUES ('Copper pipe', 225, True)")
         Sql("INSERT INTO Tax (taxName, taxPercentage, taxAddDeduct, taxIsActive) VALUES ('VAT', 12.5, True, True)")
+    End Sub
+
+    ''' <summary>A new database, and no form left open by an earlier test.</summary>
+    Private Shared Sub Fresh()
+        FreshDatabase()
+        For Each lo_Form As Form In ow_Main.MdiChildren
+            lo_Form.Close()
+        Next
     End Sub
 
     Private Shared Sub Sql(ByVal Text As String)
@@ -121,5 +129,80 @@ Public Class RetailBillingTests
         lo_Inst.btnInstall.PerformClick()
         Assert.False(IsDBNull(Scalar("SELECT srnInstalledDate FROM SerialNo WHERE srnSerialNumber = 'SN-1'")))
         Assert.Equal(0, lo_Inst.grdRBInstallation.RowCount)
+    End Sub
+
+    <Fact>
+    Public Sub CancellingABillAndThenItsDcGivesBackTheBalanceAndTheStock()
+        Stock()
+        ' Unit SN-1 delivered on DC 1 and billed on bill 1, as the forms save them.
+        Sql("INSERT INTO poHeader (pohNumber, pohDate, cusID, depID, YearID, pohBillingType_lstID, pohBillingName) VALUES (1, '2026/04/10', 1, 100, 6, 7, 'Asha Rao')")
+        Sql("INSERT INTO poDetail (pohID, proID, podQty, podQtyDelivered, podRate, podAmount) VALUES (1, 1, 1, 1, 30000, 30000)")
+        Sql("INSERT INTO dcHeader (dchNumber, dchDate, pohID, cusID, depID, YearID, dchBillingType_lstID, dchDeliveryName) VALUES (1, '2026/04/10', 1, 1, 100, 6, 7, 'Asha Rao')")
+        Sql("INSERT INTO dcDetail (dchID, srnID, proID, podID, bidID) VALUES (1, 1, 1, 1, 1)")
+        Sql("UPDATE SerialNo SET cusID = 1, podID = 1, dcdID = 1, bidID = 1, srnCardNo = 1, srnBillingType_lstID = 7, srnDelivedDate = '2026/04/10' WHERE srnID = 1")
+        Sql("INSERT INTO ServiceReminder (cusID, srnID, svrDate) VALUES (1, 1, '2026/07/10')")
+        Sql("INSERT INTO BillHeader (bihNumber, bihDate, dchID, cusID, depID, YearID, bihBillingType_lstID, bihName, bihGrossAmount, bihAmountBilled) VALUES (1, '2026/04/11', 1, 1, 100, 6, 7, 'Asha Rao', 30000, 30000)")
+        Sql("INSERT INTO BillDetails (bihID, dcdID, proID, bidQty, bidRate, bidAmount) VALUES (1, 1, 1, 1, 30000, 30000)")
+        Sql("UPDATE Customer SET cusBilledAmount = 30000")
+
+        ' A billed DC and a paid bill cannot be cancelled.
+        ow_Main.tsmiRBDeliveryChallan.PerformClick()
+        Dim lo_DC = objfrmRBDeliveryChallan
+        ClickRow(lo_DC.grdRBDCHeader, 0)
+        lo_DC.tsbrbcanceldc.PerformClick()
+        Assert.Contains("Bill already generated for the selected DC." & vbCrLf & "Please Cancel the Bill.", Messages)
+        ow_Main.tsmiRBBill.PerformClick()
+        Dim lo_Bill = objfrmRBBill
+        ClickRow(lo_Bill.grdRBBillHeader, 0)
+        Sql("INSERT INTO Payment (cusID, bihID, payBillType, payAmount) VALUES (1, 1, 1, 100)")
+        lo_Bill.tsbrbcancelbill.PerformClick()
+        Assert.Contains("Payment has already done for the selected Bill." & vbCrLf & "Hence, selected Bill cannot be cancelled. ", Messages)
+        Sql("DELETE FROM Payment")
+
+        ' The bill: a reason is required; the customer's balance drops and the DC can be billed again.
+        Dim ls_Error As String = Nothing
+        OnDialog(Of frmCancelRBBill)(Sub(d)
+                                         d.tsbSave.PerformClick()
+                                         ls_Error = d.epCancel.GetError(d.txtCancelRemarks)
+                                         d.txtCancelRemarks.Text = "Wrong rate"
+                                         d.tsbSave.PerformClick()
+                                     End Sub)
+        lo_Bill.tsbrbcancelbill.PerformClick()
+        Assert.Equal("Please enter the Reason for cancelling the Bill", ls_Error)
+        Assert.Equal("Wrong rate", Scalar("SELECT bihCancelledReason FROM BillHeader"))
+        Assert.Equal(0.0, Scalar("SELECT cusBilledAmount FROM Customer"))
+        Assert.Equal(0L, Scalar("SELECT bidID FROM dcDetail"))
+        Assert.True(lo_Bill.lblCancelRemarks.Visible)
+
+        ' Then the DC: the unit goes back to stock and the PO line is open again.
+        OnDialog(Of frmCancelRBDC)(Sub(d)
+                                       d.txtCancelRemarks.Text = "Customer refused"
+                                       d.tsbSave.PerformClick()
+                                   End Sub)
+        lo_DC.tsbrbcanceldc.PerformClick()
+        Assert.Equal("Customer refused", Scalar("SELECT dchCancelledReason FROM dcHeader"))
+        Assert.True(IsDBNull(Scalar("SELECT srnDelivedDate FROM SerialNo WHERE srnID = 1")))
+        Assert.Equal(0L, Scalar("SELECT srnCardNo FROM SerialNo WHERE srnID = 1"))
+        Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM ServiceReminder"))
+        Assert.Equal(0L, Scalar("SELECT podQtyDelivered FROM poDetail"))
+        Assert.True(lo_DC.lblCancelRemarks.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub TheTrialKeepsToTenPosDcsAndBills()
+        Fresh()
+        For li As Integer = 1 To 10
+            Sql("INSERT INTO poHeader (pohNumber, pohBillingType_lstID) VALUES (" & li & ", 7)")
+            Sql("INSERT INTO dcHeader (dchNumber, dchBillingType_lstID) VALUES (" & li & ", 7)")
+            Sql("INSERT INTO BillHeader (bihNumber, bihBillingType_lstID) VALUES (" & li & ", 7)")
+        Next
+        ow_Main.tsmiRBPurchaseOrder.PerformClick()
+        objfrmRBPurchaseOrder.tsbSave.PerformClick()
+        ow_Main.tsmiRBDeliveryChallan.PerformClick()
+        objfrmRBDeliveryChallan.tsbSave.PerformClick()
+        ow_Main.tsmiRBBill.PerformClick()
+        objfrmRBBill.tsbSave.PerformClick()
+        Assert.Equal(3, Messages.Where(Function(m) m.StartsWith("You have reached the maximum limit of 10 trial entries.")).Count())
+        Assert.Equal(30L, Scalar("SELECT (SELECT COUNT(*) FROM poHeader) + (SELECT COUNT(*) FROM dcHeader) + (SELECT COUNT(*) FROM BillHeader)"))
     End Sub
 End Class
