@@ -56,7 +56,7 @@ Public Class frmCancelRBBill
 
     ''' <summary>
     ''' Marks the bill cancelled, takes its billed amount off the customer's billed total and frees
-    ''' its challan lines so that they can be billed again, as deleting the bill does.
+    ''' its challan lines and units so that they can be billed again.
     ''' </summary>
     Private Sub wp_Add() Implements ITransaction.wp_Add
         Dim ls_sql As String
@@ -71,6 +71,8 @@ Public Class frmCancelRBBill
             ls_sql = "UPDATE Customer SET cusBilledAmount = " & Math.Round(ld_CusAmount - ld_BillAmount, 2) & " WHERE cusID = " & wl_CusID
             OAccessTrans.UpdateStatement(ls_sql)
             ls_sql = "UPDATE dcDetail SET bidID = 0 WHERE dchID = " & wl_DchID & " AND bidID IN (SELECT bidID FROM BillDetails WHERE bihID = " & wl_BihID & ")"
+            OAccessTrans.UpdateStatement(ls_sql)
+            ls_sql = "UPDATE SerialNo SET bidID = 0 WHERE bidID IN (SELECT bidID FROM BillDetails WHERE bihID = " & wl_BihID & ")"
             OAccessTrans.UpdateStatement(ls_sql)
             OAccessTrans.CommitTransaction()
         Catch ex As Exception
@@ -113,8 +115,10 @@ Public Class frmCancelRBBill
     Private Sub tsbSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbSave.Click
         Try
             If wf_Isvalid() Then
-                wp_Add()
-                Me.Close()
+                If MessageBox.Show("Are you sure you want to Cancel this Bill ?", "About to Cancel", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+                    wp_Add()
+                    Me.Close()
+                End If
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")

@@ -108,8 +108,10 @@ Public Class frmCancelRBDC
     Private Sub tsbSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbSave.Click
         Try
             If wf_Isvalid() Then
-                wp_Add()
-                Me.Close()
+                If MessageBox.Show("Are you sure you want to Cancel this DC ?", "About to Cancel", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+                    wp_Add()
+                    Me.Close()
+                End If
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")

@@ -158,6 +158,7 @@ Public Class RetailBillingTests
         lo_Bill.tsbrbcancelbill.PerformClick()
         Assert.Contains("Payment has already done for the selected Bill." & vbCrLf & "Hence, selected Bill cannot be cancelled. ", Messages)
         Sql("DELETE FROM Payment")
+        Answer = DialogResult.Yes
 
         ' The bill: a reason is required; the customer's balance drops and the DC can be billed again.
         Dim ls_Error As String = Nothing
@@ -171,7 +172,7 @@ Public Class RetailBillingTests
         Assert.Equal("Please enter the Reason for cancelling the Bill", ls_Error)
         Assert.Equal("Wrong rate", Scalar("SELECT bihCancelledReason FROM BillHeader"))
         Assert.Equal(0.0, Scalar("SELECT cusBilledAmount FROM Customer"))
-        Assert.Equal(0L, Scalar("SELECT bidID FROM dcDetail"))
+        Assert.Equal(0L, Scalar("SELECT bidID FROM dcDetail") + Scalar("SELECT bidID FROM SerialNo WHERE srnID = 1"))
         Assert.True(lo_Bill.lblCancelRemarks.Visible)
 
         ' Then the DC: the unit goes back to stock and the PO line is open again.
