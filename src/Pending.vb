@@ -1,41 +1,11 @@
 Namespace Organizer
 ' Bare declarations of the classes that are not written yet (see DESIGN.md); each area deletes
 ' its entries when it writes the real class.
-Public Class frmCancelRBBill
-    Inherits System.Windows.Forms.Form
-    Public BillHeaderID As Object
-    Public CustomerID As Object
-    Public DCHeaderID As Object
-    Public dtpCancelDate As System.Windows.Forms.DateTimePicker
-    Public txtCancelRemarks As System.Windows.Forms.TextBox
-End Class
-Public Class frmCancelRBDC
-    Inherits System.Windows.Forms.Form
-    Public DCHeaderID As Object
-    Public dtpCancelDate As System.Windows.Forms.DateTimePicker
-    Public odt_DeliveryChallnDetails As Object
-    Public txtCancelRemarks As System.Windows.Forms.TextBox
-End Class
 Public Class frmDepartmentSettings
     Inherits System.Windows.Forms.Form
 End Class
 Public Class frmProfile
     Inherits System.Windows.Forms.Form
-End Class
-Public Class frmRB_InstallationReport
-    Inherits System.Windows.Forms.Form
-    Public wl_SrnID_RB_Installation As Object
-End Class
-Public Class frmRBNonStockRC
-    Inherits System.Windows.Forms.Form
-    Public RCAmount As Object
-    Public txtAmount As System.Windows.Forms.TextBox
-End Class
-Public Class frmRBTaxDetails
-    Inherits System.Windows.Forms.Form
-    Public BillDetail As Object
-    Public Others As Object
-    Public TaxDetails As Object
 End Class
 Public Class frmRegister
     Inherits System.Windows.Forms.Form
