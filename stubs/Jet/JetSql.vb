@@ -31,6 +31,7 @@ Namespace System.Data.OleDb
                 End Function)
 
             masked = Regex.Replace(masked, "@@IDENTITY", "last_insert_rowid()", wc_Options)
+            masked = Regex.Replace(masked, "^\s*DELETE\s+\*\s+FROM\b", "DELETE FROM", wc_Options)
             ' A Yes/No field holds 1 for True here, as Mono.Data.Sqlite reads it back.
             masked = Regex.Replace(masked, "\b(True|False)\b",
                 Function(m As Match) If(m.Value.ToLower() = "true", "1", "0"), wc_Options)

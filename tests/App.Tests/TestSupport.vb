@@ -100,6 +100,9 @@ Public Module TestSupport
     ''' </summary>
     Private Sub CloseMessageBoxes(ByVal sender As Object, ByVal e As EventArgs)
         For Each lo_Form As Form In Application.OpenForms.Cast(Of Form).ToList()
+            ' The program leaves closed dialogs to the finalizer, which under Mono fails at unload
+            ' (an owned form's layout after its fonts are gone): they are left undisposed instead.
+            GC.SuppressFinalize(lo_Form)
             If lo_Form.GetType().Name = "MessageBoxForm" Then
                 Dim lo_Field = lo_Form.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Messages.Add(If(lo_Field Is Nothing, lo_Form.Text, CStr(lo_Field.GetValue(lo_Form))))
