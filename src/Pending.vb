@@ -167,9 +167,6 @@ End Class
 Public Class frmWizard
     Inherits System.Windows.Forms.Form
 End Class
-Public Class clsBakup
-    Public Backup_Path As String
-End Class
 Partial Class frmReports
     Private Sub wp_Add() Implements ITransaction.wp_Add
     End Sub
@@ -240,16 +237,6 @@ Partial Class frmLocalBilling_PO
     Private Sub FillDocumentList()
     End Sub
     Private cboDocType As System.Windows.Forms.ComboBox
-End Class
-Partial Class frmBackupControlPanel
-    Private Sub wp_CreateDirectory(ByVal Path As String)
-    End Sub
-    Private Sub wp_DeleteDirectory(ByVal Path As String)
-    End Sub
-End Class
-Public Class clsCopyDirectory
-    Public Shared Sub copyDirectory(ByVal Source As String, ByVal Destination As String)
-    End Sub
 End Class
 Public Module RupeesToWords
     Public Function RupeesToWord(ByVal Amount As Object) As String

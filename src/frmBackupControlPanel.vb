@@ -146,6 +146,30 @@ Public Class frmBackupControlPanel
     End Sub
 
 
+    ''' <summary>
+    ''' Makes the BkTemp folder under the backup path in which Verify writes its test file.
+    ''' </summary>
+    Private Sub wp_CreateDirectory(ByVal Path As String)
+        Try
+            System.IO.Directory.CreateDirectory(Path & "\BkTemp")
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Removes the BkTemp folder that wp_CreateDirectory made, with what is left in it.
+    ''' </summary>
+    Private Sub wp_DeleteDirectory(ByVal Path As String)
+        Try
+            If System.IO.Directory.Exists(Path & "\BkTemp") Then
+                System.IO.Directory.Delete(Path & "\BkTemp", True)
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        End Try
+    End Sub
+
     Private Sub wp_VerifyNotepadContent()
         Dim myFile As IO.StreamReader
         Dim myUserString As String = ""

@@ -231,6 +231,37 @@ Public Class frmMain
         frmAdminSql.ShowDialog()
     End Sub
 
+    Private Sub tsmiBackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiBackup.Click
+        Me.Cursor = Cursors.WaitCursor
+        Try
+            Dim lo_Bakup As New clsBakup
+            lo_Bakup.wp_ReadBackupPath()
+            If lo_Bakup.wf_Backup() Then
+                MsgBox("Backup completed successfully at " & lo_Bakup.wf_BackupFolder(), MsgBoxStyle.Information, "ORGANiZER")
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        End Try
+        Me.Cursor = Cursors.Arrow
+    End Sub
+
+    Private Sub tsmiRestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiRestore.Click
+        Try
+            Dim lo_Bakup As New clsBakup
+            lo_Bakup.wp_ReadBackupPath()
+            If MessageBox.Show("The data of " & comm_sw_depName & " will be replaced by its backup." & vbCrLf & "Are you sure you want to Restore ?", "About to Restore", _
+                 MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                Me.Cursor = Cursors.WaitCursor
+                If lo_Bakup.wf_Restore() Then
+                    MsgBox("Restore completed successfully from " & lo_Bakup.wf_BackupFolder(), MsgBoxStyle.Information, "ORGANiZER")
+                End If
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        End Try
+        Me.Cursor = Cursors.Arrow
+    End Sub
+
     Private Sub tsmiSwitchCompany_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiSwitchCompany.Click
         frmSwitchCompany.ShowDialog()
     End Sub
