@@ -199,16 +199,6 @@ Partial Class frmNonStock_PO
     Private Sub wp_Retrieve() Implements ITransaction.wp_Retrieve
     End Sub
 End Class
-Partial Class frmAdmin
-    Private Sub wp_Verify()
-    End Sub
-    Private Sub wp_VerifyLaptop()
-    End Sub
-    Private Sub wp_Verify_Laptop_FromButton()
-    End Sub
-    Private Sub wp_VerityFromButton()
-    End Sub
-End Class
 Partial Class frmNonStock_PO
     Private Sub wp_FillGridNSPODetails()
     End Sub

@@ -590,6 +590,95 @@ Public Class frmAdmin
         End Try
     End Function
 
+    ''' <summary>
+    ''' Adds " Caption ...  OK" or "... Not OK" to Msg as the file is found or not.
+    ''' </summary>
+    Private Function wf_VerifyFile(ByVal Caption As String, ByVal FileName As String, ByRef Msg As String) As Boolean
+        wf_VerifyFile = File.Exists(FileName)
+        If wf_VerifyFile = True Then
+            Msg = Msg & " " & Caption & " ...  OK " & vbCrLf
+        Else
+            Msg = Msg & " " & Caption & " ...   Not OK" & vbCrLf
+        End If
+    End Function
+
+    Private Sub wp_ShowVerify(ByVal Result As Boolean, ByVal Msg As String)
+        If Result = True Then
+            MsgBox(Msg, MsgBoxStyle.Information, "ORGANiZER")
+        Else
+            MsgBox(Msg, MsgBoxStyle.Critical, "ORGANiZER")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Verify button: the database and company paths typed on the form hold DB\AirCare.mdb and
+    ''' Department.mdb.
+    ''' </summary>
+    Private Sub wp_VerityFromButton()
+        Dim ls_Msg As String = ""
+        Dim lb_DB As Boolean
+        Try
+            lb_DB = wf_VerifyFile("Database Path", Trim(txtDBPath.Text) & "\DB\AirCare.mdb", ls_Msg)
+            wp_ShowVerify(wf_VerifyFile("Company Path", Trim(txtDepPath.Text) & "\Department.mdb", ls_Msg) And lb_DB, ls_Msg)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Verify button of the offline edition: as wp_VerityFromButton, and the offline paths too
+    ''' while offline is checked.
+    ''' </summary>
+    Private Sub wp_Verify_Laptop_FromButton()
+        Dim ls_Msg As String = ""
+        Dim lb_Result As Boolean
+        Try
+            lb_Result = wf_VerifyFile("Database Path", Trim(txtDBPath.Text) & "\DB\AirCare.mdb", ls_Msg)
+            lb_Result = wf_VerifyFile("Company Path", Trim(txtDepPath.Text) & "\Department.mdb", ls_Msg) And lb_Result
+            If chkLaptop.CheckState = CheckState.Checked Then
+                lb_Result = wf_VerifyFile("Offline Database Path", Trim(txtLaptop_Local.Text) & "\DB\AirCare.mdb", ls_Msg) And lb_Result
+                lb_Result = wf_VerifyFile("Offline Company Path", Trim(txtLaptop_Dep_Local.Text) & "\Department.mdb", ls_Msg) And lb_Result
+            End If
+            wp_ShowVerify(lb_Result, ls_Msg)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' After Save: verifies the paths as Organizer.ini now holds them.
+    ''' </summary>
+    Private Sub wp_Verify()
+        Dim ls_Msg As String = "Settings Saved" & vbCrLf & vbCrLf
+        Dim lb_DB As Boolean
+        Try
+            lb_DB = wf_VerifyFile("Database Path", wf_ReadINI_DBPath() & "\DB\AirCare.mdb", ls_Msg)
+            wp_ShowVerify(wf_VerifyFile("Company Path", wf_ReadINI_DepartmentPath() & "\Department.mdb", ls_Msg) And lb_DB, ls_Msg)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' After Save in the offline edition: as wp_Verify, and the offline paths too while offline is
+    ''' on.
+    ''' </summary>
+    Private Sub wp_VerifyLaptop()
+        Dim ls_Msg As String = "Settings Saved" & vbCrLf & vbCrLf
+        Dim lb_Result As Boolean
+        Try
+            lb_Result = wf_VerifyFile("Database Path", wf_ReadINI_DBPath() & "\DB\AirCare.mdb", ls_Msg)
+            lb_Result = wf_VerifyFile("Company Path", wf_ReadINI_DepartmentPath() & "\Department.mdb", ls_Msg) And lb_Result
+            If bg_Laptop = True Then
+                lb_Result = wf_VerifyFile("Offline Database Path", wf_ReadINI_Laptop_Local() & "\DB\AirCare.mdb", ls_Msg) And lb_Result
+                lb_Result = wf_VerifyFile("Offline Company Path", wf_ReadINI_Laptop_Local_Multidepartment() & "\Department.mdb", ls_Msg) And lb_Result
+            End If
+            wp_ShowVerify(lb_Result, ls_Msg)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        End Try
+    End Sub
+
     Private Sub wp_ReadINISettings()
         Try
             txtDBPath.Text = wf_ReadINI_DBPath()
@@ -636,7 +725,7 @@ Public Class frmAdmin
         End Try
     End Sub
 
-    Private Sub tsmistonline_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmistonline.Click
+    Private Sub tsmistonline_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmistonline.Click, temistonlinesetting.ButtonClick
         Try
             ' This form is closed before the SQL settings form is shown, so the two are never open
             ' together.

@@ -319,7 +319,7 @@ Public Class frmAdminSql
     ''' <summary>
     ''' This dialog closes first, then frmAdmin is shown in its place.
     ''' </summary>
-    Private Sub tssstoff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tssstoff.Click
+    Private Sub tssstoff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tssstoff.Click, tsmistoffline.ButtonClick
         Try
             Me.Close()
             frmAdmin.Show()
