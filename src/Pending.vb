@@ -124,9 +124,6 @@ End Class
 Public Class frmProduct
     Inherits System.Windows.Forms.Form
 End Class
-Public Class frmProfile
-    Inherits System.Windows.Forms.Form
-End Class
 Public Class frmPurchaseOrderDetail
     Inherits System.Windows.Forms.Form
     Public StaticID As Object
