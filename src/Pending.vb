@@ -61,9 +61,6 @@ End Class
 Public Class frmCustomer
     Inherits System.Windows.Forms.Form
 End Class
-Public Class frmDepartmentSettings
-    Inherits System.Windows.Forms.Form
-End Class
 Public Class frmLBBillProductNonStock
     Inherits System.Windows.Forms.Form
     Public NonStockProduct As Object
