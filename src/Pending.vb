@@ -144,9 +144,6 @@ End Class
 Public Class frmRegion
     Inherits System.Windows.Forms.Form
 End Class
-Public Class frmRegister
-    Inherits System.Windows.Forms.Form
-End Class
 Public Class frmRenewAMC
     Inherits System.Windows.Forms.Form
 End Class

@@ -270,6 +270,10 @@ Public Class frmMain
         frmSwitchYear.ShowDialog()
     End Sub
 
+    Private Sub tsmiDepartment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiDepartment.Click
+        frmRegister.ShowDialog()
+    End Sub
+
     Private Sub tsmiAddfinancialYear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiAddfinancialYear.Click
         frmAddFinYear.ShowDialog()
     End Sub
