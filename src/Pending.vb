@@ -155,9 +155,6 @@ End Class
 Public Class frmTax
     Inherits System.Windows.Forms.Form
 End Class
-Public Class frmWizard
-    Inherits System.Windows.Forms.Form
-End Class
 Partial Class frmReports
     Private Sub wp_Add() Implements ITransaction.wp_Add
     End Sub
