@@ -314,6 +314,31 @@ Public Class frmMain
         End Try
     End Sub
 
+    Private Sub tsmiGettingStarted_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiGettingStarted.Click
+        wp_ProcessInfo("http://www.galbetia.example/organizer/index.htm?Source=Organizer_" & Product_Edition & "_Exe")
+    End Sub
+
+    Private Sub tsmOTV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmOTV.Click
+        wp_ProcessInfo("http://www.galbetia.example/Organizer/video/quick_tour_service.htm")
+    End Sub
+
+    ''' <summary>
+    ''' Opens the page in the default browser, as the splash does; a failure is shown, not thrown.
+    ''' </summary>
+    Private Sub wp_ProcessInfo(ByVal ProcessName As String)
+        Me.Cursor = Cursors.WaitCursor
+        Try
+            Dim lsi_ProcessInfo As New ProcessStartInfo
+            lsi_ProcessInfo.FileName = ProcessName
+            lsi_ProcessInfo.UseShellExecute = True
+            lsi_ProcessInfo.WindowStyle = ProcessWindowStyle.Maximized
+            Process.Start(lsi_ProcessInfo)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        End Try
+        Me.Cursor = Cursors.Arrow
+    End Sub
+
     Private Sub tsmiExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiExit.Click
         Me.Close()
     End Sub
