@@ -12,7 +12,7 @@ Public Class frmLicence
     ''' </summary>
     Private wl_Edition As String = ""
     Private Sub frmLicence_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-
+        Try
         ' Runs before the saved keys are loaded, so the product key shows even when no key is
         ' saved.
         wp_showPKey()
@@ -32,6 +32,10 @@ Public Class frmLicence
                 wl_Edition = " Premium "
         End Select
 
+        Catch ex As Exception
+            ' Where the drive serial cannot be read the screen still opens, with no product key.
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        End Try
     End Sub
 
 
@@ -64,7 +68,11 @@ Public Class frmLicence
     End Sub
 
     Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
-        wp_UpdateLkey()
+        Try
+            wp_UpdateLkey()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        End Try
     End Sub
 
     Private Sub wp_UpdateLkey()   ' Updating the license key 

@@ -124,7 +124,6 @@ Public Class frmProfile
     Private Sub wp_Fill() Implements ITransaction.wp_Fill
         Try
             wp_FillGridProfile()
-            wp_AddTblStyles()
             wp_FillRights()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
@@ -258,6 +257,7 @@ Public Class frmProfile
     Private Sub wp_FillGridProfile()
         Try
             grdProfile.DataSource = clsDataStore.Access.FillStatement("SELECT proID, proName FROM Profile ORDER BY proName")
+            wp_AddTblStyles()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         End Try

@@ -3,6 +3,24 @@
 ''' data version upgrade, force logout and the INI settings, opened from the main menu.
 ''' </summary>
 Public Class AdminTests
+    Implements IDisposable
+
+    ''' <summary>
+    ''' The dialogs a test filled, disposed (the inner first) when it ends, so that none is left to
+    ''' the finalizer at the end of the run.
+    ''' </summary>
+    Private ReadOnly wl_Shown As New List(Of Form)
+
+    Private Sub Shown(Of T As Form)(ByVal Fill As Action(Of T))
+        OnDialog(Of T)(Sub(d)
+                           wl_Shown.Insert(0, d)
+                           Fill(d)
+                       End Sub)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        wl_Shown.ForEach(Sub(d) d.Dispose())
+    End Sub
 
     Private Function Exec(ByVal Sql As String) As Long
         Return clsDataStore.Access.InsertStatement(Sql)
@@ -107,7 +125,7 @@ Public Class AdminTests
     Public Sub AnAddedFinancialYearIsSwitchedTo()
         FreshDatabase()
         Try
-            OnDialog(Of frmAddFinYear)(Sub(d)
+            Shown(Of frmAddFinYear)(Sub(d)
                                            d.cboYear.SelectedIndex = 1
                                            Raise(d.cboYear, "OnSelectionChangeCommitted", EventArgs.Empty)
                                            d.btnAdd.PerformClick()
@@ -118,7 +136,7 @@ Public Class AdminTests
             Assert.Contains("New Financial Year: 2014-2015 successfully added.", Messages)
             Assert.Contains("Financial Year: 2014-2015 already exists. ", Messages)
             Dim ll_YearID As Long = CLng(Scalar("SELECT yearID FROM FinYear WHERE yearName = '2014-2015'"))
-            OnDialog(Of frmSwitchYear)(Sub(d)
+            Shown(Of frmSwitchYear)(Sub(d)
                                            d.cboSwitchYear.SelectedValue = ll_YearID
                                            d.tsbSave.PerformClick()
                                            d.Close()
@@ -142,8 +160,8 @@ Public Class AdminTests
         Assert.Contains("Backup Path not found." & vbCrLf & "Please set the Backup Path in the Control Panel.", Messages)
 
         ' Control Panel: backup on, then its properties take the path
-        OnDialog(Of frmControlPanel)(Sub(d)
-                                         OnDialog(Of frmBackupControlPanel)(Sub(b)
+        Shown(Of frmControlPanel)(Sub(d)
+                                         Shown(Of frmBackupControlPanel)(Sub(b)
                                                                                 CType(b.pgBkpSettings.SelectedObject, clsBakup).Backup_Path = ls_Backup
                                                                                 b.tsbVerify.PerformClick()
                                                                                 b.btnSave.PerformClick()
@@ -201,7 +219,7 @@ Public Class AdminTests
         Assert.Contains("Do you wish to terminate your login?", Messages.Last())
         Answer = DialogResult.OK
         Dim li_Listed As Integer
-        OnDialog(Of frmForceLogin)(Sub(d)
+        Shown(Of frmForceLogin)(Sub(d)
                                        Dim ldt_Users As DataTable = d.grdforcelogin.DataSource
                                        li_Listed = ldt_Users.Rows.Count
                                        ldt_Users.Rows(0)("Islogout") = True
@@ -221,7 +239,7 @@ Public Class AdminTests
         Dim ls_Company As String = IO.Path.Combine(IO.Path.GetTempPath(), "OrganizerCompany" & Now.Ticks)
         IO.Directory.CreateDirectory(ls_Company)
         IO.File.Copy(IO.Path.Combine(ls_App, "Department.mdb"), IO.Path.Combine(ls_Company, "Department.mdb"))
-        OnDialog(Of frmAdmin)(Sub(d)
+        Shown(Of frmAdmin)(Sub(d)
                                   d.txtDBPath.Text = ls_App & "\100"
                                   d.txtDepPath.Text = ls_Company & "\none"
                                   d.btnVerifyDatabase.PerformClick()
@@ -240,7 +258,7 @@ Public Class AdminTests
     <Fact>
     Public Sub TheFirstRunWizardAddsTheFirstCustomerAndShowsTheMainWindow()
         FreshDatabase()
-        OnDialog(Of frmWizard)(Sub(d)
+        Shown(Of frmWizard)(Sub(d)
                                    d.btnFinish.PerformClick()
                                    d.txtCusName.Text = "Asha Rao"
                                    d.btnFinish.PerformClick()
@@ -256,8 +274,8 @@ Public Class AdminTests
     <Fact>
     Public Sub TheCompanyDetailsAndRegistrationAreSaved()
         FreshDatabase()
-        OnDialog(Of frmControlPanel)(Sub(d)
-                                         OnDialog(Of frmDepartmentSettings)(Sub(s)
+        Shown(Of frmControlPanel)(Sub(d)
+                                         Shown(Of frmDepartmentSettings)(Sub(s)
                                                                                 s.txtName.Text = "Cool Air Services"
                                                                                 s.txtAddress.Text = "12 Main Road"
                                                                                 s.tsbSave.PerformClick()
@@ -271,14 +289,24 @@ Public Class AdminTests
         Assert.Equal("12 Main Road", comm_sw_depAddress)
         Assert.Equal("Cool Air Services", clsDataStore.Access.FillStatement_Department("SELECT mdepName FROM multiDepartment WHERE mdepID = 100").Rows(0)(0))
 
-        OnDialog(Of frmRegister)(Sub(d)
+        ' The licence key check stays in force: a made-up key is refused.
+        Shown(Of frmRegister)(Sub(d)
                                      d.txtName.Text = "Cool Air Services"
                                      d.txtEmail.Text = "office@coolair.example"
                                      d.tsbSave.PerformClick()
+                                     Shown(Of frmLicence)(Sub(l)
+                                                                 l.txtLicenceKey.Text = "1234-5678"
+                                                                 l.btnUpdate.PerformClick()
+                                                                 l.Close()
+                                                             End Sub)
+                                     d.tsbLicence.PerformClick()
                                      d.Close()
                                  End Sub)
         ow_Main.tsmiDepartment.PerformClick()
         Assert.Equal("office@coolair.example", Scalar("SELECT licEmail FROM LicensedTo WHERE licName = 'Cool Air Services'"))
         Assert.Equal(Today, CDate(Scalar("SELECT licRegistrationDate FROM LicensedTo")))
+        Assert.DoesNotContain("Product Registered Successfully !", Messages)
+        Assert.True(bg_IsTrial)
+        Assert.Equal("", wf_ReadIni_LicenseKey("LKey"))
     End Sub
 End Class
