@@ -230,12 +230,47 @@ Public Class frmMain
         frmAdminSql.ShowDialog()
     End Sub
 
+    Private Sub tsmiBackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiBackup.Click
+        Me.Cursor = Cursors.WaitCursor
+        Try
+            Dim lo_Bakup As New clsBakup
+            lo_Bakup.wp_ReadBackupPath()
+            If lo_Bakup.wf_Backup() Then
+                MsgBox("Backup completed successfully at " & lo_Bakup.wf_BackupFolder(), MsgBoxStyle.Information, "ORGANiZER")
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        End Try
+        Me.Cursor = Cursors.Arrow
+    End Sub
+
+    Private Sub tsmiRestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiRestore.Click
+        Try
+            Dim lo_Bakup As New clsBakup
+            lo_Bakup.wp_ReadBackupPath()
+            If MessageBox.Show("The data of " & comm_sw_depName & " will be replaced by its backup." & vbCrLf & "Are you sure you want to Restore ?", "About to Restore", _
+                 MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                Me.Cursor = Cursors.WaitCursor
+                If lo_Bakup.wf_Restore() Then
+                    MsgBox("Restore completed successfully from " & lo_Bakup.wf_BackupFolder(), MsgBoxStyle.Information, "ORGANiZER")
+                End If
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        End Try
+        Me.Cursor = Cursors.Arrow
+    End Sub
+
     Private Sub tsmiSwitchCompany_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiSwitchCompany.Click
         frmSwitchCompany.ShowDialog()
     End Sub
 
     Private Sub tsmiSwitchYear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiSwitchYear.Click
         frmSwitchYear.ShowDialog()
+    End Sub
+
+    Private Sub tsmiDepartment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiDepartment.Click
+        frmRegister.ShowDialog()
     End Sub
 
     Private Sub tsmiAddfinancialYear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiAddfinancialYear.Click
@@ -276,6 +311,31 @@ Public Class frmMain
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         End Try
+    End Sub
+
+    Private Sub tsmiGettingStarted_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiGettingStarted.Click
+        wp_ProcessInfo("http://www.galbetia.example/organizer/index.htm?Source=Organizer_" & Product_Edition & "_Exe")
+    End Sub
+
+    Private Sub tsmOTV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmOTV.Click
+        wp_ProcessInfo("http://www.galbetia.example/Organizer/video/quick_tour_service.htm")
+    End Sub
+
+    ''' <summary>
+    ''' Opens the page in the default browser, as the splash does; a failure is shown, not thrown.
+    ''' </summary>
+    Private Sub wp_ProcessInfo(ByVal ProcessName As String)
+        Me.Cursor = Cursors.WaitCursor
+        Try
+            Dim lsi_ProcessInfo As New ProcessStartInfo
+            lsi_ProcessInfo.FileName = ProcessName
+            lsi_ProcessInfo.UseShellExecute = True
+            lsi_ProcessInfo.WindowStyle = ProcessWindowStyle.Maximized
+            Process.Start(lsi_ProcessInfo)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        End Try
+        Me.Cursor = Cursors.Arrow
     End Sub
 
     Private Sub tsmiExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiExit.Click
