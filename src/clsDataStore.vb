@@ -14,6 +14,29 @@ Public Class clsDataStore
         End If
         Return dbfact
     End Function
+    ''' <summary>
+    ''' Adds Values to the command as its parameters, in the order of the ? marks in its SQL
+    ''' (named @p1, @p2 ... for SQL Server, which takes no ? marks).
+    ''' </summary>
+    Private Shared Sub wp_AddValues(ByVal Command As System.Data.Common.DbCommand, ByVal Values() As Object)
+        Dim li_Index As Integer = 0
+        For Each lo_Value As Object In Values
+            Dim lo_Parameter As System.Data.Common.DbParameter = Command.CreateParameter
+            lo_Parameter.Value = If(lo_Value, DBNull.Value)
+            Command.Parameters.Add(lo_Parameter)
+        Next
+        If TypeOf Command Is System.Data.SqlClient.SqlCommand Then
+            For Each lo_Parameter As System.Data.Common.DbParameter In Command.Parameters
+                li_Index += 1
+                lo_Parameter.ParameterName = "@p" & li_Index
+            Next
+            li_Index = 0
+            Command.CommandText = System.Text.RegularExpressions.Regex.Replace(Command.CommandText, "\?", Function(m)
+                                                                                                                li_Index += 1
+                                                                                                                Return "@p" & li_Index
+                                                                                                            End Function)
+        End If
+    End Sub
     ''Access Data Store
     Public Class Access
 
@@ -22,7 +45,7 @@ Public Class clsDataStore
         ''' Opens a new connection per call, so two calls never share a transaction; use the
         ''' Transaction class when inserts must commit together.
         ''' </summary>
-        Public Shared Function InsertStatement(ByVal sqlQuery As String) As Long
+        Public Shared Function InsertStatement(ByVal sqlQuery As String, ByVal ParamArray Values() As Object) As Long
             Dim returnValue As Integer
 
             Dim objConnection As System.data.Common.DbConnection = wf_DBProvider().CreateConnection
@@ -32,11 +55,13 @@ Public Class clsDataStore
                 objConnection.ConnectionString = wf_connection()
                 objConnection.Open()
                 objCommand.CommandText = sqlQuery
+                wp_AddValues(objCommand, Values)
                 objCommand.Connection = objConnection
                 objCommand.ExecuteNonQuery()
                 ' @@IDENTITY is tracked per connection on both Jet and SQL Server. It must run on
                 ' the same open connection, straight after the insert, or it reports some other
                 ' insert's key.
+                objCommand.Parameters.Clear()
                 objCommand.CommandText = "SELECT @@IDENTITY"
                 returnValue = objCommand.ExecuteScalar
                 Return returnValue
@@ -53,13 +78,14 @@ Public Class clsDataStore
         ''' Returns the provider's count of affected rows; a statement that is not INSERT, UPDATE or
         ''' DELETE returns -1 on SqlClient.
         ''' </summary>
-        Public Shared Function UpdateStatement(ByVal sqlQuery As String) As Integer
+        Public Shared Function UpdateStatement(ByVal sqlQuery As String, ByVal ParamArray Values() As Object) As Integer
             Dim objConnection As System.data.Common.DbConnection = wf_DBProvider().CreateConnection
             Dim objCommand As System.data.Common.DbCommand = wf_DBProvider.CreateCommand
             Try
                 objConnection.ConnectionString = wf_connection()
                 objConnection.Open()
                 objCommand.CommandText = sqlQuery
+                wp_AddValues(objCommand, Values)
                 objCommand.Connection = objConnection
                 Return (objCommand.ExecuteNonQuery)
             Catch err As Exception
@@ -72,7 +98,7 @@ Public Class clsDataStore
             End Try
         End Function
 
-        Public Shared Function DeleteStatement(ByVal sqlQuery As String) As Integer
+        Public Shared Function DeleteStatement(ByVal sqlQuery As String, ByVal ParamArray Values() As Object) As Integer
             Dim returnValue As Integer
 
             Dim objConnection As System.data.Common.DbConnection = wf_DBProvider().CreateConnection
@@ -81,6 +107,7 @@ Public Class clsDataStore
                 objConnection.ConnectionString = wf_connection()
                 objConnection.Open()
                 objCommand.CommandText = sqlQuery
+                wp_AddValues(objCommand, Values)
                 objCommand.Connection = objConnection
                 returnValue = objCommand.ExecuteNonQuery
                 Return returnValue
@@ -93,7 +120,7 @@ Public Class clsDataStore
                 objConnection = Nothing
             End Try
         End Function
-        Public Shared Function FillStatement(ByVal sqlQuery As String) As System.Data.DataTable
+        Public Shared Function FillStatement(ByVal sqlQuery As String, ByVal ParamArray Values() As Object) As System.Data.DataTable
             Dim objDatatable As New System.Data.DataTable
             Dim objConnection As System.data.Common.DbConnection = wf_DBProvider().CreateConnection
             Dim objDataAdapter As System.data.Common.DbDataAdapter = wf_DBProvider.CreateDataAdapter
@@ -102,6 +129,7 @@ Public Class clsDataStore
                 objConnection.ConnectionString = wf_connection()
                 objConnection.Open()
                 objCommand.CommandText = sqlQuery
+                wp_AddValues(objCommand, Values)
                 objCommand.Connection = objConnection
                 objDataAdapter.SelectCommand = objCommand
                 objDataAdapter.Fill(objDatatable)
@@ -207,7 +235,7 @@ Public Class clsDataStore
         ''' Returns the first column of the first row. The result is Nothing when the query yields
         ''' no rows and DBNull when that value is NULL, so callers must check for both.
         ''' </summary>
-        Public Shared Function GetSingleValue(ByVal sqlQuery As String) As Object
+        Public Shared Function GetSingleValue(ByVal sqlQuery As String, ByVal ParamArray Values() As Object) As Object
 
             Dim objConnection As System.data.Common.DbConnection = wf_DBProvider().CreateConnection
             Dim objCommand As System.data.Common.DbCommand = wf_DBProvider.CreateCommand
@@ -215,6 +243,7 @@ Public Class clsDataStore
                 objConnection.ConnectionString = wf_connection()
                 objConnection.Open()
                 objCommand.CommandText = sqlQuery
+                wp_AddValues(objCommand, Values)
                 objCommand.Connection = objConnection
                 Return objCommand.ExecuteScalar
             Catch err As Exception
@@ -437,7 +466,7 @@ Public Class clsDataStore
                     Throw (err)
                 End Try
             End Sub
-            Public Function InsertStatement(ByVal sqlQuery As String) As Long
+            Public Function InsertStatement(ByVal sqlQuery As String, ByVal ParamArray Values() As Object) As Long
                 Dim localOpen As Boolean = False
                 Dim returnValue As Integer
 
@@ -456,10 +485,13 @@ Public Class clsDataStore
                     End If
 
                     objCommand.CommandText = sqlQuery
+
+                    wp_AddValues(objCommand, Values)
                     objCommand.Connection = oConnection
                     objCommand.ExecuteNonQuery()
                     ' Must follow the insert on oConnection with no other statement in between,
                     ' for the same per-connection reason as the shared InsertStatement.
+                    objCommand.Parameters.Clear()
                     objCommand.CommandText = "SELECT @@IDENTITY"
                     returnValue = objCommand.ExecuteScalar
                     Return returnValue
@@ -476,7 +508,7 @@ Public Class clsDataStore
                     objCommand.Dispose()
                 End Try
             End Function
-            Public Function UpdateStatement(ByVal sqlQuery As String) As Integer
+            Public Function UpdateStatement(ByVal sqlQuery As String, ByVal ParamArray Values() As Object) As Integer
                 Dim localOpen As Boolean = False
                 Dim objCommand As System.Data.Common.DbCommand = wf_DBProvider.CreateCommand
                 Try
@@ -490,6 +522,8 @@ Public Class clsDataStore
                     End If
 
                     objCommand.CommandText = sqlQuery
+
+                    wp_AddValues(objCommand, Values)
                     objCommand.Connection = oConnection
                     UpdateStatement = objCommand.ExecuteNonQuery
                 Catch err As Exception
@@ -535,7 +569,7 @@ Public Class clsDataStore
                     objCommand.Dispose()
                 End Try
             End Function
-            Public Function DeleteStatement(ByVal sqlQuery As String) As Integer
+            Public Function DeleteStatement(ByVal sqlQuery As String, ByVal ParamArray Values() As Object) As Integer
                 Dim localOpen As Boolean = False
                 Dim returnValue As Integer
 
@@ -550,6 +584,7 @@ Public Class clsDataStore
                         objCommand.Transaction = oTransaction
                     End If
                     objCommand.CommandText = sqlQuery
+                    wp_AddValues(objCommand, Values)
                     objCommand.Connection = oConnection
                     returnValue = objCommand.ExecuteNonQuery
                     Return returnValue
@@ -564,7 +599,7 @@ Public Class clsDataStore
                     objCommand.Dispose()
                 End Try
             End Function
-            Public Function FillStatement(ByVal sqlQuery As String) As System.Data.DataTable
+            Public Function FillStatement(ByVal sqlQuery As String, ByVal ParamArray Values() As Object) As System.Data.DataTable
                 Dim localOpen As Boolean = False
                 Dim objDataAdapter As System.Data.Common.DbDataAdapter = wf_DBProvider.CreateDataAdapter
                 Dim objCommand As System.Data.Common.DbCommand = wf_DBProvider.CreateCommand
@@ -583,6 +618,7 @@ Public Class clsDataStore
                         objDataAdapter.SelectCommand.Transaction = oTransaction
                     End If
                     objDataAdapter.SelectCommand.CommandText = sqlQuery
+                    wp_AddValues(objDataAdapter.SelectCommand, Values)
                     objDataAdapter.SelectCommand.Connection = oConnection
                     objDataAdapter.Fill(objDatatable)
                     Return objDatatable
@@ -673,7 +709,7 @@ Public Class clsDataStore
                     objCommand.Dispose()
                 End Try
             End Function
-            Public Function GetSingleValue(ByVal sqlQuery As String) As Object
+            Public Function GetSingleValue(ByVal sqlQuery As String, ByVal ParamArray Values() As Object) As Object
                 Dim localOpen As Boolean = False
 
                 Dim objCommand As System.Data.Common.DbCommand = wf_DBProvider.CreateCommand
@@ -687,6 +723,7 @@ Public Class clsDataStore
                         objCommand.Transaction = oTransaction
                     End If
                     objCommand.CommandText = sqlQuery
+                    wp_AddValues(objCommand, Values)
                     objCommand.Connection = oConnection
                     Return objCommand.ExecuteScalar
                 Catch err As Exception

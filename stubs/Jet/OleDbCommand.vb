@@ -1,6 +1,7 @@
 ' Stand-in for the Jet (Access) OLE DB provider's System.Data.OleDb.OleDbCommand. The command text is
 ' Jet SQL; JetSql translates it for SQLite when it runs, and a Mono.Data.Sqlite command runs it on the
-' connection's SQLite file. Positional ? parameters are passed on as they are.
+' connection's SQLite file. Positional ? parameters are passed on; a date among them is passed as the
+' yyyy-MM-dd text that the dates of the SQL are kept as.
 Namespace System.Data.OleDb
 
     Public Class OleDbCommand
@@ -112,18 +113,31 @@ Namespace System.Data.OleDb
         Public Overrides Function ExecuteNonQuery() As Integer
             If JetSql.AlterColumn(ws_CommandText, Inner) Then Return 0
             Inner.CommandText = JetSql.Translate(ws_CommandText)
+            wp_DateValues()
             Return Inner.ExecuteNonQuery()
         End Function
 
         Public Overrides Function ExecuteScalar() As Object
             Inner.CommandText = JetSql.Translate(ws_CommandText)
+            wp_DateValues()
             Return Inner.ExecuteScalar()
         End Function
 
         Protected Overrides Function ExecuteDbDataReader(ByVal behavior As CommandBehavior) As System.Data.Common.DbDataReader
             Inner.CommandText = JetSql.Translate(ws_CommandText)
+            wp_DateValues()
             Return Inner.ExecuteReader(behavior)
         End Function
+
+        Private Sub wp_DateValues()
+            For Each lo_Parameter As Mono.Data.Sqlite.SqliteParameter In Inner.Parameters
+                If TypeOf lo_Parameter.Value Is Date Then
+                    Dim ld_Value As Date = CDate(lo_Parameter.Value)
+                    lo_Parameter.DbType = DbType.String
+                    lo_Parameter.Value = ld_Value.ToString(If(ld_Value.TimeOfDay.Ticks = 0, "yyyy-MM-dd", "yyyy-MM-dd HH:mm:ss"), Globalization.CultureInfo.InvariantCulture)
+                End If
+            Next
+        End Sub
 
         Protected Overrides Sub Dispose(ByVal disposing As Boolean)
             If disposing Then Inner.Dispose()
