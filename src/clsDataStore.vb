@@ -16,7 +16,7 @@ Public Class clsDataStore
     End Function
     ''' <summary>
     ''' Adds Values to the command as its parameters, in the order of the ? marks in its SQL
-    ''' (named @p1, @p2 ... for SQL Server, which takes no ? marks).
+    ''' (named @p1, @p2 ... for SQL Server, which takes no ? marks; a ? inside quotes is text).
     ''' </summary>
     Private Shared Sub wp_AddValues(ByVal Command As System.Data.Common.DbCommand, ByVal Values() As Object)
         Dim li_Index As Integer = 0
@@ -31,7 +31,7 @@ Public Class clsDataStore
                 lo_Parameter.ParameterName = "@p" & li_Index
             Next
             li_Index = 0
-            Command.CommandText = System.Text.RegularExpressions.Regex.Replace(Command.CommandText, "\?", Function(m)
+            Command.CommandText = System.Text.RegularExpressions.Regex.Replace(Command.CommandText, "\?(?=(?:[^']*'[^']*')*[^']*$)", Function(m)
                                                                                                                 li_Index += 1
                                                                                                                 Return "@p" & li_Index
                                                                                                             End Function)
