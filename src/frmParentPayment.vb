@@ -63,25 +63,24 @@ Public Class frmParentPayment
     Private Sub wp_Add() Implements ITransaction.wp_Add
         Dim ls_SQL As String
         Dim ld_Amount As Double
-        Dim ls_ChequeDate As String
+        Dim lo_ChequeDate As Object
         Try
             ld_Amount = Math.Round(CDbl(Trim(txtAmount.Text)), 2)
             If dtpChequeDate.Checked Then
-                ls_ChequeDate = "'" & Format(dtpChequeDate.Value.Date, "yyyy/MM/dd") & "'"
+                lo_ChequeDate = dtpChequeDate.Value.Date
             Else
-                ls_ChequeDate = "NULL"
+                lo_ChequeDate = Nothing
             End If
 
             OAccessTrans.BeginTransaction()
             ls_SQL = "INSERT INTO ParentPayment (orhID, pcoID, ppaPaymentType_lstID, ppaChequeNumber, ppaChequeDate, " & _
-                     "ppaBankName, ppaAmount, ppaIsCleared) VALUES (" & wl_OrhID & ", " & wl_PcoID & ", " & CLng(cboPaymentType.SelectedValue) & _
-                     ", '" & Trim(txtChequeNo.Text).Replace("'", "''") & "', " & ls_ChequeDate & ", '" & _
-                     Trim(txtBankName.Text).Replace("'", "''") & "', " & ld_Amount & ", " & ClsValueParser.BooleanValue(Trim(txtChequeNo.Text) = "") & ")"
-            OAccessTrans.InsertStatement(ls_SQL)
-            ls_SQL = "UPDATE OrderHeader SET orhAmountPaid = orhAmountPaid + " & ld_Amount & " WHERE orhID = " & wl_OrhID
-            OAccessTrans.UpdateStatement(ls_SQL)
-            ls_SQL = "UPDATE ParentCompany SET pcoBilledAmountPaid = pcoBilledAmountPaid + " & ld_Amount & " WHERE pcoID = " & wl_PcoID
-            OAccessTrans.UpdateStatement(ls_SQL)
+                     "ppaBankName, ppaAmount, ppaIsCleared) VALUES (?, ?, ?, ?, ?, ?, ?, ?)"
+            OAccessTrans.InsertStatement(ls_SQL, wl_OrhID, wl_PcoID, CLng(cboPaymentType.SelectedValue), Trim(txtChequeNo.Text), _
+                                         lo_ChequeDate, Trim(txtBankName.Text), ld_Amount, Trim(txtChequeNo.Text) = "")
+            ls_SQL = "UPDATE OrderHeader SET orhAmountPaid = orhAmountPaid + ? WHERE orhID = ?"
+            OAccessTrans.UpdateStatement(ls_SQL, ld_Amount, wl_OrhID)
+            ls_SQL = "UPDATE ParentCompany SET pcoBilledAmountPaid = pcoBilledAmountPaid + ? WHERE pcoID = ?"
+            OAccessTrans.UpdateStatement(ls_SQL, ld_Amount, wl_PcoID)
             OAccessTrans.CommitTransaction()
         Catch ex As Exception
             OAccessTrans.RollbackTransaction()
@@ -125,16 +124,16 @@ Public Class frmParentPayment
     ''' </summary>
     Private Sub wp_Retrieve() Implements ITransaction.wp_Retrieve
         Try
-            lblDisplay.Text = clsDataStore.Access.GetSingleValue("SELECT pcoName FROM ParentCompany WHERE pcoID = " & wl_PcoID)
+            lblDisplay.Text = clsDataStore.Access.GetSingleValue("SELECT pcoName FROM ParentCompany WHERE pcoID = ?", wl_PcoID)
             grdOrders.DataSource = clsDataStore.Access.FillStatement("SELECT orhID, orhNumber AS OrderNo, orhDate AS OrderDate, " & _
                 "orhCompanyOrderNo AS CompanyOrderNo, orhAmountBilled AS AmountBilled, orhAmountPaid AS AmountPaid, " & _
-                "(orhAmountBilled - orhAmountPaid) AS Balance FROM OrderHeader WHERE pcoID = " & wl_PcoID & _
-                " AND orhBillingType_lstID = 2 AND orhCancelledDate IS NULL ORDER BY orhNumber DESC")
+                "(orhAmountBilled - orhAmountPaid) AS Balance FROM OrderHeader WHERE pcoID = ?" & _
+                " AND orhBillingType_lstID = 2 AND orhCancelledDate IS NULL ORDER BY orhNumber DESC", wl_PcoID)
             grdOrders.Columns("orhID").Visible = False
             grdPaymentDetails.DataSource = clsDataStore.Access.FillStatement("SELECT p.ppaID, c.lstName AS PaymentType, " & _
                 "p.ppaChequeNumber AS ChequeNo, p.ppaChequeDate AS ChequeDate, p.ppaBankName AS BankName, p.ppaAmount AS Amount, " & _
                 "p.ppaIsCleared AS IsCleared FROM ParentPayment AS p LEFT JOIN sysChild AS c ON p.ppaPaymentType_lstID = c.lstID " & _
-                "WHERE p.orhID = " & wl_OrhID & " ORDER BY p.ppaID")
+                "WHERE p.orhID = ? ORDER BY p.ppaID", wl_OrhID)
             grdPaymentDetails.Columns("ppaID").Visible = False
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
@@ -148,7 +147,7 @@ Public Class frmParentPayment
     Private Sub frmParentPayment_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Me.Icon = My.Resources.GalbetiaLogo
-            cboPaymentType.DataSource = clsDataStore.Access.FillStatement("SELECT lstID,lstName FROM sysChild WHERE pstID = 23 AND lstIsActive = " & ClsValueParser.BooleanValue(True) & " ORDER BY lstName")
+            cboPaymentType.DataSource = clsDataStore.Access.FillStatement("SELECT lstID,lstName FROM sysChild WHERE pstID = 23 AND lstIsActive = ? ORDER BY lstName", True)
             cboPaymentType.DisplayMember = "lstName"
             cboPaymentType.ValueMember = "lstID"
             cboPaymentType.SelectedIndex = -1

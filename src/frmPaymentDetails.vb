@@ -55,36 +55,35 @@ Public Class frmPaymentDetails
         Dim ls_SQL As String
         Dim ld_Amount As Double
         Dim lb_Cleared As Boolean
-        Dim ls_ChequeDate As String
+        Dim lo_ChequeDate As Object
         Try
             ld_Amount = Math.Round(CDbl(Trim(txtAmount.Text)), 2)
             lb_Cleared = (Trim(txtChequeNo.Text) = "")
             If dtpChequeDate.Checked Then
-                ls_ChequeDate = "'" & Format(dtpChequeDate.Value.Date, "yyyy/MM/dd") & "'"
+                lo_ChequeDate = dtpChequeDate.Value.Date
             Else
-                ls_ChequeDate = "NULL"
+                lo_ChequeDate = Nothing
             End If
 
             OAccessTrans.BeginTransaction()
             ls_SQL = "INSERT INTO Payment (cusID, bihID, payBillType, payDate, payPaymentType_lstID, payChequeNumber, " & _
-                     "payChequeDate, payBankName, payAmount, payIsCleared) VALUES (" & CustomerID & ", " & BillID & ", " & _
-                     wf_GetBillType() & ", '" & Format(dtpPayDate.Value.Date, "yyyy/MM/dd") & "', " & CLng(cboPaymentType.SelectedValue) & _
-                     ", '" & Trim(txtChequeNo.Text).Replace("'", "''") & "', " & ls_ChequeDate & ", '" & _
-                     Trim(txtBankName.Text).Replace("'", "''") & "', " & ld_Amount & ", " & ClsValueParser.BooleanValue(lb_Cleared) & ")"
-            PayID = OAccessTrans.InsertStatement(ls_SQL)
+                     "payChequeDate, payBankName, payAmount, payIsCleared) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)"
+            PayID = OAccessTrans.InsertStatement(ls_SQL, CustomerID, BillID, wf_GetBillType(), dtpPayDate.Value.Date, _
+                                                 CLng(cboPaymentType.SelectedValue), Trim(txtChequeNo.Text), lo_ChequeDate, _
+                                                 Trim(txtBankName.Text), ld_Amount, lb_Cleared)
 
             If lb_Cleared Then
-                ls_SQL = "UPDATE Customer SET cusBilledAmountPaid = cusBilledAmountPaid + " & ld_Amount & " WHERE cusID = " & CustomerID
-                OAccessTrans.UpdateStatement(ls_SQL)
+                ls_SQL = "UPDATE Customer SET cusBilledAmountPaid = cusBilledAmountPaid + ? WHERE cusID = ?"
+                OAccessTrans.UpdateStatement(ls_SQL, ld_Amount, CustomerID)
                 Select Case BillType
                     Case "Local", "Retail"
-                        ls_SQL = "UPDATE BillHeader SET bihAmountPaid = bihAmountPaid + " & ld_Amount & " WHERE bihID = " & BillID
+                        ls_SQL = "UPDATE BillHeader SET bihAmountPaid = bihAmountPaid + ? WHERE bihID = ?"
                     Case "Non-Stock"
-                        ls_SQL = "UPDATE BillHeaderNonStock SET nbihAmountPaid = nbihAmountPaid + " & ld_Amount & " WHERE nbihID = " & BillID
+                        ls_SQL = "UPDATE BillHeaderNonStock SET nbihAmountPaid = nbihAmountPaid + ? WHERE nbihID = ?"
                     Case "Service"
-                        ls_SQL = "UPDATE BillHeaderService SET bhsAmountPaid = bhsAmountPaid + " & ld_Amount & " WHERE bhsID = " & BillID
+                        ls_SQL = "UPDATE BillHeaderService SET bhsAmountPaid = bhsAmountPaid + ? WHERE bhsID = ?"
                 End Select
-                OAccessTrans.UpdateStatement(ls_SQL)
+                OAccessTrans.UpdateStatement(ls_SQL, ld_Amount, BillID)
             End If
             OAccessTrans.CommitTransaction()
         Catch ex As Exception
@@ -109,7 +108,7 @@ Public Class frmPaymentDetails
     ''' </summary>
     Private Sub wp_Fill() Implements ITransaction.wp_Fill
         Try
-            cboPaymentType.DataSource = clsDataStore.Access.FillStatement("SELECT lstID,lstName FROM sysChild WHERE pstID = 23 AND lstIsActive = " & ClsValueParser.BooleanValue(True) & " ORDER BY lstName")
+            cboPaymentType.DataSource = clsDataStore.Access.FillStatement("SELECT lstID,lstName FROM sysChild WHERE pstID = 23 AND lstIsActive = ? ORDER BY lstName", True)
             cboPaymentType.DisplayMember = "lstName"
             cboPaymentType.ValueMember = "lstID"
             cboPaymentType.SelectedIndex = -1
