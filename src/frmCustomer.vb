@@ -35,10 +35,10 @@ Public Class frmCustomer
     End Function
 
     ''' <summary>
-    ''' A text box's trimmed text, quotes doubled for the SQL string.
+    ''' A text box's trimmed text.
     ''' </summary>
     Private Function wf_Text(ByVal Box As TextBox) As String
-        Return Trim(Box.Text).Replace("'", "''")
+        Return Trim(Box.Text)
     End Function
 
     ''' <summary>
@@ -66,19 +66,11 @@ Public Class frmCustomer
                                           "cusBilledAmount," & _
                                           "cusBilledAmountPaid," & _
                                           "cusIsActive" & _
-                                          ") VALUES ('" & _
-                                          wf_Text(txtName) & "','" & _
-                                          wf_Text(txtAddress) & "','" & _
-                                          wf_Text(txtContactPerson) & "','" & _
-                                          wf_Text(txtTelephone) & "','" & _
-                                          wf_Text(txtFax) & "','" & _
-                                          wf_Text(txtEmail) & "','" & _
-                                          wf_Text(txtNotes) & "'," & _
-                                          wf_ListID(cboPriority) & "," & _
-                                          wf_ListID(cboCusType) & ",0,0," & _
-                                          ClsValueParser.BooleanValue(chkIsActive.Checked) & ")"
+                                          ") VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, 0, 0, ?)"
 
-            clsDataStore.Access.InsertStatement(StrSql)
+            clsDataStore.Access.InsertStatement(StrSql, wf_Text(txtName), wf_Text(txtAddress), wf_Text(txtContactPerson), _
+                                                wf_Text(txtTelephone), wf_Text(txtFax), wf_Text(txtEmail), wf_Text(txtNotes), _
+                                                wf_ListID(cboPriority), wf_ListID(cboCusType), chkIsActive.Checked)
             MsgBox("Record Saved!", MsgBoxStyle.Information, "ORGANiZER")
 
             wp_Clear()
@@ -97,19 +89,21 @@ Public Class frmCustomer
         Dim StrSql As String
         Try
             StrSql = "UPDATE Customer " & _
-                                  "set cusName = '" & wf_Text(txtName) & _
-                                      "', cusAddress = '" & wf_Text(txtAddress) & _
-                                      "', cusContactPerson = '" & wf_Text(txtContactPerson) & _
-                                      "', cusTelephone = '" & wf_Text(txtTelephone) & _
-                                      "', cusFax = '" & wf_Text(txtFax) & _
-                                      "', cusEmail = '" & wf_Text(txtEmail) & _
-                                      "', cusNotes = '" & wf_Text(txtNotes) & _
-                                      "', cusPriority_LstID = " & wf_ListID(cboPriority) & _
-                                      ", cusType_LstID = " & wf_ListID(cboCusType) & _
-                                      ", cusIsActive = " & ClsValueParser.BooleanValue(chkIsActive.Checked) & _
-                                      " WHERE cusID = " & wl_CusID
+                                  "set cusName = ?" & _
+                                      ", cusAddress = ?" & _
+                                      ", cusContactPerson = ?" & _
+                                      ", cusTelephone = ?" & _
+                                      ", cusFax = ?" & _
+                                      ", cusEmail = ?" & _
+                                      ", cusNotes = ?" & _
+                                      ", cusPriority_LstID = ?" & _
+                                      ", cusType_LstID = ?" & _
+                                      ", cusIsActive = ?" & _
+                                      " WHERE cusID = ?"
 
-            clsDataStore.Access.UpdateStatement(StrSql)
+            clsDataStore.Access.UpdateStatement(StrSql, wf_Text(txtName), wf_Text(txtAddress), wf_Text(txtContactPerson), _
+                                                wf_Text(txtTelephone), wf_Text(txtFax), wf_Text(txtEmail), wf_Text(txtNotes), _
+                                                wf_ListID(cboPriority), wf_ListID(cboCusType), chkIsActive.Checked, wl_CusID)
             MsgBox("Record Saved!", MsgBoxStyle.Information, "ORGANiZER")
             wp_Clear()
             wp_Fill()
@@ -168,8 +162,8 @@ Public Class frmCustomer
                     Collection_Object.Add("SELECT COUNT(1) FROM " & ls_Table & " WHERE cusID = " & CStr(wl_CusID))
                 Next
                 If clsDataStore.Access.CanDeleteStatements(Collection_Object) Then
-                    Str_SQL = "DELETE FROM Customer WHERE cusID = " & CStr(wl_CusID)
-                    clsDataStore.Access.DeleteStatement(Str_SQL)
+                    Str_SQL = "DELETE FROM Customer WHERE cusID = ?"
+                    clsDataStore.Access.DeleteStatement(Str_SQL, wl_CusID)
                     wp_Clear()
                     wp_Fill()
                 Else
@@ -213,8 +207,8 @@ Public Class frmCustomer
         Dim dtable1 As New DataTable
 
         Try
-            SQL = "SELECT * FROM Customer WHERE cusID = " & wl_CusID
-            clsDataStore.Access.FillStatement(SQL, dtable1)
+            SQL = "SELECT * FROM Customer WHERE cusID = ?"
+            dtable1 = clsDataStore.Access.FillStatement(SQL, wl_CusID)
 
             If dtable1.Rows.Count > 0 Then
                 With dtable1.Rows(0)
@@ -461,9 +455,9 @@ Public Class frmCustomer
         Dim strSQL As String
 
         Try
-            strSQL = "SELECT lstID, lstName FROM sysChild WHERE pstID = " & CLng(Type) & _
-                     " AND lstIsActive = " & ClsValueParser.BooleanValue(True) & " ORDER BY lstName"
-            Cbo.DataSource = clsDataStore.Access.FillStatement(strSQL)
+            strSQL = "SELECT lstID, lstName FROM sysChild WHERE pstID = ?" & _
+                     " AND lstIsActive = ? ORDER BY lstName"
+            Cbo.DataSource = clsDataStore.Access.FillStatement(strSQL, CLng(Type), True)
             Cbo.DisplayMember = "lstName"
             Cbo.ValueMember = "lstID"
             Cbo.SelectedIndex = -1

@@ -46,13 +46,9 @@ Public Class frmNonStockProduct
 
         Dim StrSql As String
         Try
-            StrSql = "INSERT INTO ProductNonStock(nproName, nproDescription, nproRate, nproIsActive) VALUES ('" & _
-                     Trim(txtName.Text.Replace("'", "''")) & "','" & _
-                     Trim(txtDescription.Text.Replace("'", "''")) & "'," & _
-                     Str(Val(txtRate.Text)) & "," & _
-                     ClsValueParser.BooleanValue(chkIsActive.Checked) & ")"
+            StrSql = "INSERT INTO ProductNonStock(nproName, nproDescription, nproRate, nproIsActive) VALUES (?, ?, ?, ?)"
 
-            clsDataStore.Access.InsertStatement(StrSql)
+            clsDataStore.Access.InsertStatement(StrSql, Trim(txtName.Text), Trim(txtDescription.Text), Val(txtRate.Text), chkIsActive.Checked)
             MsgBox("Record Saved!", MsgBoxStyle.Information, "ORGANiZER")
 
             wp_Clear()
@@ -71,13 +67,10 @@ Public Class frmNonStockProduct
         Dim StrSql As String
         Try
             StrSql = "UPDATE ProductNonStock " & _
-                     "set nproName = '" & Trim(txtName.Text.Replace("'", "''")) & _
-                     "', nproDescription = '" & Trim(txtDescription.Text.Replace("'", "''")) & _
-                     "', nproRate = " & Str(Val(txtRate.Text)) & _
-                     ", nproIsActive = " & ClsValueParser.BooleanValue(chkIsActive.Checked) & _
-                     " WHERE nproID = " & wl_NProID
+                     "set nproName = ?, nproDescription = ?, nproRate = ?, nproIsActive = ?" & _
+                     " WHERE nproID = ?"
 
-            clsDataStore.Access.UpdateStatement(StrSql)
+            clsDataStore.Access.UpdateStatement(StrSql, Trim(txtName.Text), Trim(txtDescription.Text), Val(txtRate.Text), chkIsActive.Checked, wl_NProID)
             MsgBox("Record Saved!", MsgBoxStyle.Information, "ORGANiZER")
             wp_Clear()
             wp_Fill()
@@ -126,8 +119,8 @@ Public Class frmNonStockProduct
                     Collection_Object.Add("SELECT COUNT(1) FROM " & ls_Table & " WHERE nproID = " & CStr(wl_NProID))
                 Next
                 If clsDataStore.Access.CanDeleteStatements(Collection_Object) Then
-                    Str_SQL = "DELETE FROM ProductNonStock WHERE nproID = " & CStr(wl_NProID)
-                    clsDataStore.Access.DeleteStatement(Str_SQL)
+                    Str_SQL = "DELETE FROM ProductNonStock WHERE nproID = ?"
+                    clsDataStore.Access.DeleteStatement(Str_SQL, wl_NProID)
                     wp_Clear()
                     wp_Fill()
                 Else
@@ -165,8 +158,8 @@ Public Class frmNonStockProduct
         Dim dtable1 As New DataTable
 
         Try
-            SQL = "SELECT * FROM ProductNonStock WHERE nproID = " & wl_NProID
-            clsDataStore.Access.FillStatement(SQL, dtable1)
+            SQL = "SELECT * FROM ProductNonStock WHERE nproID = ?"
+            dtable1 = clsDataStore.Access.FillStatement(SQL, wl_NProID)
 
             If dtable1.Rows.Count > 0 Then
                 txtName.Text = IIf(IsDBNull(dtable1.Rows(0).Item("nproName")), "", dtable1.Rows(0).Item("nproName"))

@@ -35,10 +35,10 @@ Public Class frmPCompany
     End Function
 
     ''' <summary>
-    ''' A text box's trimmed text, quotes doubled for the SQL string.
+    ''' A text box's trimmed text.
     ''' </summary>
     Private Function wf_Text(ByVal Box As TextBox) As String
-        Return Trim(Box.Text).Replace("'", "''")
+        Return Trim(Box.Text)
     End Function
 
     Private Sub wp_Add() Implements IMaster.wp_Add
@@ -56,17 +56,11 @@ Public Class frmPCompany
                                           "pcoBilledAmount," & _
                                           "pcoBilledAmountPaid," & _
                                           "pcoIsActive" & _
-                                          ") VALUES ('" & _
-                                          wf_Text(txtName) & "','" & _
-                                          wf_Text(txtAddress) & "','" & _
-                                          wf_Text(txtContactPerson) & "','" & _
-                                          wf_Text(txtTelephone) & "','" & _
-                                          wf_Text(txtFax) & "','" & _
-                                          wf_Text(txtEmail) & "','" & _
-                                          wf_Text(txtNotes) & "',0,0," & _
-                                          ClsValueParser.BooleanValue(chkIsActive.Checked) & ")"
+                                          ") VALUES (?, ?, ?, ?, ?, ?, ?, 0, 0, ?)"
 
-            clsDataStore.Access.InsertStatement(StrSql)
+            clsDataStore.Access.InsertStatement(StrSql, wf_Text(txtName), wf_Text(txtAddress), wf_Text(txtContactPerson), _
+                                                wf_Text(txtTelephone), wf_Text(txtFax), wf_Text(txtEmail), wf_Text(txtNotes), _
+                                                chkIsActive.Checked)
             MsgBox("Record Saved!", MsgBoxStyle.Information, "ORGANiZER")
 
             wp_Clear()
@@ -85,17 +79,19 @@ Public Class frmPCompany
         Dim StrSql As String
         Try
             StrSql = "UPDATE ParentCompany " & _
-                                  "set pcoName = '" & wf_Text(txtName) & _
-                                      "', pcoAddress = '" & wf_Text(txtAddress) & _
-                                      "', pcoContactPerson = '" & wf_Text(txtContactPerson) & _
-                                      "', pcoTelephone = '" & wf_Text(txtTelephone) & _
-                                      "', pcoFax = '" & wf_Text(txtFax) & _
-                                      "', pcoEmail = '" & wf_Text(txtEmail) & _
-                                      "', pcoNotes = '" & wf_Text(txtNotes) & _
-                                      "', pcoIsActive = " & ClsValueParser.BooleanValue(chkIsActive.Checked) & _
-                                      " WHERE pcoID = " & wl_PcoID
+                                  "set pcoName = ?" & _
+                                      ", pcoAddress = ?" & _
+                                      ", pcoContactPerson = ?" & _
+                                      ", pcoTelephone = ?" & _
+                                      ", pcoFax = ?" & _
+                                      ", pcoEmail = ?" & _
+                                      ", pcoNotes = ?" & _
+                                      ", pcoIsActive = ?" & _
+                                      " WHERE pcoID = ?"
 
-            clsDataStore.Access.UpdateStatement(StrSql)
+            clsDataStore.Access.UpdateStatement(StrSql, wf_Text(txtName), wf_Text(txtAddress), wf_Text(txtContactPerson), _
+                                                wf_Text(txtTelephone), wf_Text(txtFax), wf_Text(txtEmail), wf_Text(txtNotes), _
+                                                chkIsActive.Checked, wl_PcoID)
             MsgBox("Record Saved!", MsgBoxStyle.Information, "ORGANiZER")
             wp_Clear()
             wp_Fill()
@@ -149,8 +145,8 @@ Public Class frmPCompany
                 Collection_Object.Add("SELECT COUNT(1) FROM OrderHeader WHERE pcoID = " & CStr(wl_PcoID))
                 Collection_Object.Add("SELECT COUNT(1) FROM ParentPayment WHERE pcoID = " & CStr(wl_PcoID))
                 If clsDataStore.Access.CanDeleteStatements(Collection_Object) Then
-                    Str_SQL = "DELETE FROM ParentCompany WHERE pcoID = " & CStr(wl_PcoID)
-                    clsDataStore.Access.DeleteStatement(Str_SQL)
+                    Str_SQL = "DELETE FROM ParentCompany WHERE pcoID = ?"
+                    clsDataStore.Access.DeleteStatement(Str_SQL, wl_PcoID)
                     wp_Clear()
                     wp_Fill()
                 Else
@@ -194,8 +190,8 @@ Public Class frmPCompany
         Dim dtable1 As New DataTable
 
         Try
-            SQL = "SELECT * FROM ParentCompany WHERE pcoID = " & wl_PcoID
-            clsDataStore.Access.FillStatement(SQL, dtable1)
+            SQL = "SELECT * FROM ParentCompany WHERE pcoID = ?"
+            dtable1 = clsDataStore.Access.FillStatement(SQL, wl_PcoID)
 
             If dtable1.Rows.Count > 0 Then
                 With dtable1.Rows(0)

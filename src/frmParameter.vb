@@ -48,12 +48,9 @@ Public Class frmParameter
 
         Dim StrSql As String
         Try
-            StrSql = "INSERT INTO sysChild(pstID, lstName, lstIsActive) VALUES (" & _
-                     CLng(cboType.SelectedValue) & ",'" & _
-                     Trim(txtName.Text.Replace("'", "''")) & "'," & _
-                     ClsValueParser.BooleanValue(chkIsActive.Checked) & ")"
+            StrSql = "INSERT INTO sysChild(pstID, lstName, lstIsActive) VALUES (?, ?, ?)"
 
-            clsDataStore.Access.InsertStatement(StrSql)
+            clsDataStore.Access.InsertStatement(StrSql, CLng(cboType.SelectedValue), Trim(txtName.Text), chkIsActive.Checked)
             MsgBox("Record Saved!", MsgBoxStyle.Information, "ORGANiZER")
 
             wp_Clear()
@@ -72,11 +69,10 @@ Public Class frmParameter
         Dim StrSql As String
         Try
             StrSql = "UPDATE sysChild " & _
-                     "set lstName = '" & Trim(txtName.Text.Replace("'", "''")) & _
-                     "', lstIsActive = " & ClsValueParser.BooleanValue(chkIsActive.Checked) & _
-                     " WHERE lstID = " & wl_LstID
+                     "set lstName = ?, lstIsActive = ?" & _
+                     " WHERE lstID = ?"
 
-            clsDataStore.Access.UpdateStatement(StrSql)
+            clsDataStore.Access.UpdateStatement(StrSql, Trim(txtName.Text), chkIsActive.Checked, wl_LstID)
             MsgBox("Record Saved!", MsgBoxStyle.Information, "ORGANiZER")
             wp_Clear()
             wp_Fill()
@@ -125,8 +121,8 @@ Public Class frmParameter
                     Collection_Object.Add("SELECT COUNT(1) FROM " & ls_Column.Split("."c)(0) & " WHERE " & ls_Column & " = " & CStr(wl_LstID))
                 Next
                 If clsDataStore.Access.CanDeleteStatements(Collection_Object) Then
-                    Str_SQL = "DELETE FROM sysChild WHERE lstID = " & CStr(wl_LstID)
-                    clsDataStore.Access.DeleteStatement(Str_SQL)
+                    Str_SQL = "DELETE FROM sysChild WHERE lstID = ?"
+                    clsDataStore.Access.DeleteStatement(Str_SQL, wl_LstID)
                     wp_Clear()
                     wp_Fill()
                 Else
@@ -148,8 +144,8 @@ Public Class frmParameter
         Dim strSQL As String
 
         Try
-            strSQL = "SELECT lstID, lstName FROM sysChild WHERE pstID = " & wf_TypeID() & " ORDER BY lstName"
-            grdParameter.DataSource = clsDataStore.Access.FillStatement(strSQL)
+            strSQL = "SELECT lstID, lstName FROM sysChild WHERE pstID = ? ORDER BY lstName"
+            grdParameter.DataSource = clsDataStore.Access.FillStatement(strSQL, wf_TypeID())
             wp_AddTableStyles()
 
         Catch ex As Exception
@@ -164,8 +160,8 @@ Public Class frmParameter
         Dim dtable1 As New DataTable
 
         Try
-            SQL = "SELECT * FROM sysChild WHERE lstID = " & wl_LstID
-            clsDataStore.Access.FillStatement(SQL, dtable1)
+            SQL = "SELECT * FROM sysChild WHERE lstID = ?"
+            dtable1 = clsDataStore.Access.FillStatement(SQL, wl_LstID)
 
             If dtable1.Rows.Count > 0 Then
                 txtName.Text = IIf(IsDBNull(dtable1.Rows(0).Item("lstName")), "", dtable1.Rows(0).Item("lstName"))

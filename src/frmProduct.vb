@@ -74,19 +74,12 @@ Public Class frmProduct
                                           "proGenerateCard," & _
                                           "proPMServiceRequired," & _
                                           "proIsActive" & _
-                                          ") VALUES (" & _
-                                          wf_ListID(cboPCompany) & ",'" & _
-                                          Trim(txtName.Text.Replace("'", "''")) & "'," & _
-                                          wf_ListID(cboCapacity) & "," & _
-                                          wf_ListID(cboStockType) & "," & _
-                                          Str(Val(txtWarranty.Text)) & "," & _
-                                          Str(Val(txtStreetPrice.Text)) & "," & _
-                                          Str(Val(txtServiceCharges.Text)) & "," & _
-                                          ClsValueParser.BooleanValue(chkGenerateCard.Checked) & "," & _
-                                          ClsValueParser.BooleanValue(chkPMService.Checked) & "," & _
-                                          ClsValueParser.BooleanValue(chkIsActive.Checked) & ")"
+                                          ") VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)"
 
-            clsDataStore.Access.InsertStatement(StrSql)
+            clsDataStore.Access.InsertStatement(StrSql, wf_ListID(cboPCompany), Trim(txtName.Text), wf_ListID(cboCapacity), _
+                                                wf_ListID(cboStockType), Val(txtWarranty.Text), Val(txtStreetPrice.Text), _
+                                                Val(txtServiceCharges.Text), chkGenerateCard.Checked, chkPMService.Checked, _
+                                                chkIsActive.Checked)
             MsgBox("Record Saved!", MsgBoxStyle.Information, "ORGANiZER")
 
             wp_Clear()
@@ -105,19 +98,22 @@ Public Class frmProduct
         Dim StrSql As String
         Try
             StrSql = "UPDATE Product " & _
-                     "set proName = '" & Trim(txtName.Text.Replace("'", "''")) & _
-                     "', pcoID = " & wf_ListID(cboPCompany) & _
-                     ", proCapacity_lstID = " & wf_ListID(cboCapacity) & _
-                     ", proType_lstID = " & wf_ListID(cboStockType) & _
-                     ", proWarranty = " & Str(Val(txtWarranty.Text)) & _
-                     ", proStreetPrice = " & Str(Val(txtStreetPrice.Text)) & _
-                     ", proServiceCharges = " & Str(Val(txtServiceCharges.Text)) & _
-                     ", proGenerateCard = " & ClsValueParser.BooleanValue(chkGenerateCard.Checked) & _
-                     ", proPMServiceRequired = " & ClsValueParser.BooleanValue(chkPMService.Checked) & _
-                     ", proIsActive = " & ClsValueParser.BooleanValue(chkIsActive.Checked) & _
-                     " WHERE proID = " & wl_ProID
+                     "set proName = ?" & _
+                     ", pcoID = ?" & _
+                     ", proCapacity_lstID = ?" & _
+                     ", proType_lstID = ?" & _
+                     ", proWarranty = ?" & _
+                     ", proStreetPrice = ?" & _
+                     ", proServiceCharges = ?" & _
+                     ", proGenerateCard = ?" & _
+                     ", proPMServiceRequired = ?" & _
+                     ", proIsActive = ?" & _
+                     " WHERE proID = ?"
 
-            clsDataStore.Access.UpdateStatement(StrSql)
+            clsDataStore.Access.UpdateStatement(StrSql, Trim(txtName.Text), wf_ListID(cboPCompany), wf_ListID(cboCapacity), _
+                                                wf_ListID(cboStockType), Val(txtWarranty.Text), Val(txtStreetPrice.Text), _
+                                                Val(txtServiceCharges.Text), chkGenerateCard.Checked, chkPMService.Checked, _
+                                                chkIsActive.Checked, wl_ProID)
             MsgBox("Record Saved!", MsgBoxStyle.Information, "ORGANiZER")
             wp_Clear()
             wp_Fill()
@@ -173,8 +169,8 @@ Public Class frmProduct
                     Collection_Object.Add("SELECT COUNT(1) FROM " & ls_Table & " WHERE proID = " & CStr(wl_ProID))
                 Next
                 If clsDataStore.Access.CanDeleteStatements(Collection_Object) Then
-                    Str_SQL = "DELETE FROM Product WHERE proID = " & CStr(wl_ProID)
-                    clsDataStore.Access.DeleteStatement(Str_SQL)
+                    Str_SQL = "DELETE FROM Product WHERE proID = ?"
+                    clsDataStore.Access.DeleteStatement(Str_SQL, wl_ProID)
                     wp_Clear()
                     wp_Fill()
                 Else
@@ -213,8 +209,8 @@ Public Class frmProduct
         Dim dtable1 As New DataTable
 
         Try
-            SQL = "SELECT * FROM Product WHERE proID = " & wl_ProID
-            clsDataStore.Access.FillStatement(SQL, dtable1)
+            SQL = "SELECT * FROM Product WHERE proID = ?"
+            dtable1 = clsDataStore.Access.FillStatement(SQL, wl_ProID)
 
             If dtable1.Rows.Count > 0 Then
                 txtName.Text = IIf(IsDBNull(dtable1.Rows(0).Item("proName")), "", dtable1.Rows(0).Item("proName"))
@@ -261,9 +257,9 @@ Public Class frmProduct
             End If
 
             txtName.Focus()
-            wp_FillList(cboPCompany, "SELECT pcoID, pcoName FROM ParentCompany WHERE pcoIsActive = " & ClsValueParser.BooleanValue(True) & " ORDER BY pcoName")
-            wp_FillList(cboCapacity, "SELECT lstID, lstName FROM sysChild WHERE pstID = " & CLng(esysParent.Capacity) & " AND lstIsActive = " & ClsValueParser.BooleanValue(True) & " ORDER BY lstName")
-            wp_FillList(cboStockType, "SELECT lstID, lstName FROM sysChild WHERE pstID = " & CLng(esysParent.StockType) & " AND lstIsActive = " & ClsValueParser.BooleanValue(True) & " ORDER BY lstName")
+            wp_FillList(cboPCompany, "SELECT pcoID, pcoName FROM ParentCompany WHERE pcoIsActive = ? ORDER BY pcoName", True)
+            wp_FillList(cboCapacity, "SELECT lstID, lstName FROM sysChild WHERE pstID = " & CLng(esysParent.Capacity) & " AND lstIsActive = ? ORDER BY lstName", True)
+            wp_FillList(cboStockType, "SELECT lstID, lstName FROM sysChild WHERE pstID = " & CLng(esysParent.StockType) & " AND lstIsActive = ? ORDER BY lstName", True)
             wp_Clear()
             wp_Fill()
 
@@ -440,12 +436,12 @@ Public Class frmProduct
     End Sub
 
     ''' <summary>
-    ''' Fills a list from a query of ID and name, none chosen.
+    ''' Fills a list from a query of ID and name (with its ? values), none chosen.
     ''' </summary>
-    Private Sub wp_FillList(ByVal Cbo As ComboBox, ByVal SQL As String)
+    Private Sub wp_FillList(ByVal Cbo As ComboBox, ByVal SQL As String, ByVal ParamArray Values() As Object)
 
         Try
-            Dim ldt_List As DataTable = clsDataStore.Access.FillStatement(SQL)
+            Dim ldt_List As DataTable = clsDataStore.Access.FillStatement(SQL, Values)
             Cbo.DataSource = ldt_List
             Cbo.DisplayMember = ldt_List.Columns(1).ColumnName
             Cbo.ValueMember = ldt_List.Columns(0).ColumnName

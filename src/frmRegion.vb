@@ -38,11 +38,9 @@ Public Class frmRegion
 
         Dim StrSql As String
         Try
-            StrSql = "INSERT INTO Region(regName, regIsActive) VALUES ('" & _
-                     Trim(txtName.Text.Replace("'", "''")) & "'," & _
-                     ClsValueParser.BooleanValue(chkIsActive.Checked) & ")"
+            StrSql = "INSERT INTO Region(regName, regIsActive) VALUES (?, ?)"
 
-            clsDataStore.Access.InsertStatement(StrSql)
+            clsDataStore.Access.InsertStatement(StrSql, Trim(txtName.Text), chkIsActive.Checked)
             MsgBox("Record Saved!", MsgBoxStyle.Information, "ORGANiZER")
 
             wp_Clear()
@@ -61,11 +59,10 @@ Public Class frmRegion
         Dim StrSql As String
         Try
             StrSql = "UPDATE Region " & _
-                     "set regName = '" & Trim(txtName.Text.Replace("'", "''")) & _
-                     "', regIsActive = " & ClsValueParser.BooleanValue(chkIsActive.Checked) & _
-                     " WHERE regID = " & wl_RegID
+                     "set regName = ?, regIsActive = ?" & _
+                     " WHERE regID = ?"
 
-            clsDataStore.Access.UpdateStatement(StrSql)
+            clsDataStore.Access.UpdateStatement(StrSql, Trim(txtName.Text), chkIsActive.Checked, wl_RegID)
             MsgBox("Record Saved!", MsgBoxStyle.Information, "ORGANiZER")
             wp_Clear()
             wp_Fill()
@@ -108,8 +105,8 @@ Public Class frmRegion
             If MessageBox.Show("Are you sure you want to Delete this Region ?", "About to Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
                 Collection_Object.Add("SELECT COUNT(1) FROM SerialNo WHERE RegID = " & CStr(wl_RegID))
                 If clsDataStore.Access.CanDeleteStatements(Collection_Object) Then
-                    Str_SQL = "DELETE FROM Region WHERE regID = " & CStr(wl_RegID)
-                    clsDataStore.Access.DeleteStatement(Str_SQL)
+                    Str_SQL = "DELETE FROM Region WHERE regID = ?"
+                    clsDataStore.Access.DeleteStatement(Str_SQL, wl_RegID)
                     wp_Clear()
                     wp_Fill()
                 Else
@@ -147,8 +144,8 @@ Public Class frmRegion
         Dim dtable1 As New DataTable
 
         Try
-            SQL = "SELECT * FROM Region WHERE regID = " & wl_RegID
-            clsDataStore.Access.FillStatement(SQL, dtable1)
+            SQL = "SELECT * FROM Region WHERE regID = ?"
+            dtable1 = clsDataStore.Access.FillStatement(SQL, wl_RegID)
 
             If dtable1.Rows.Count > 0 Then
                 txtName.Text = IIf(IsDBNull(dtable1.Rows(0).Item("regName")), "", dtable1.Rows(0).Item("regName"))

@@ -54,14 +54,9 @@ Public Class frmTax
 
         Dim StrSql As String
         Try
-            StrSql = "INSERT INTO Tax(taxName, taxPercentage, taxAmount, taxAddDeduct, taxIsActive) VALUES ('" & _
-                     Trim(txtName.Text.Replace("'", "''")) & "'," & _
-                     Str(Val(txtPercentage.Text)) & "," & _
-                     Str(Val(txtAmount.Text)) & "," & _
-                     ClsValueParser.BooleanValue(optAdd.Checked) & "," & _
-                     ClsValueParser.BooleanValue(chkIsActive.Checked) & ")"
+            StrSql = "INSERT INTO Tax(taxName, taxPercentage, taxAmount, taxAddDeduct, taxIsActive) VALUES (?, ?, ?, ?, ?)"
 
-            clsDataStore.Access.InsertStatement(StrSql)
+            clsDataStore.Access.InsertStatement(StrSql, Trim(txtName.Text), Val(txtPercentage.Text), Val(txtAmount.Text), optAdd.Checked, chkIsActive.Checked)
             MsgBox("Record Saved!", MsgBoxStyle.Information, "ORGANiZER")
 
             wp_Clear()
@@ -80,14 +75,10 @@ Public Class frmTax
         Dim StrSql As String
         Try
             StrSql = "UPDATE Tax " & _
-                     "set taxName = '" & Trim(txtName.Text.Replace("'", "''")) & _
-                     "', taxPercentage = " & Str(Val(txtPercentage.Text)) & _
-                     ", taxAmount = " & Str(Val(txtAmount.Text)) & _
-                     ", taxAddDeduct = " & ClsValueParser.BooleanValue(optAdd.Checked) & _
-                     ", taxIsActive = " & ClsValueParser.BooleanValue(chkIsActive.Checked) & _
-                     " WHERE taxID = " & wl_TaxID
+                     "set taxName = ?, taxPercentage = ?, taxAmount = ?, taxAddDeduct = ?, taxIsActive = ?" & _
+                     " WHERE taxID = ?"
 
-            clsDataStore.Access.UpdateStatement(StrSql)
+            clsDataStore.Access.UpdateStatement(StrSql, Trim(txtName.Text), Val(txtPercentage.Text), Val(txtAmount.Text), optAdd.Checked, chkIsActive.Checked, wl_TaxID)
             MsgBox("Record Saved!", MsgBoxStyle.Information, "ORGANiZER")
             wp_Clear()
             wp_Fill()
@@ -137,8 +128,8 @@ Public Class frmTax
                     Collection_Object.Add("SELECT COUNT(1) FROM " & ls_Table & " WHERE taxID = " & CStr(wl_TaxID))
                 Next
                 If clsDataStore.Access.CanDeleteStatements(Collection_Object) Then
-                    Str_SQL = "DELETE FROM Tax WHERE taxID = " & CStr(wl_TaxID)
-                    clsDataStore.Access.DeleteStatement(Str_SQL)
+                    Str_SQL = "DELETE FROM Tax WHERE taxID = ?"
+                    clsDataStore.Access.DeleteStatement(Str_SQL, wl_TaxID)
                     wp_Clear()
                     wp_Fill()
                 Else
@@ -176,8 +167,8 @@ Public Class frmTax
         Dim dtable1 As New DataTable
 
         Try
-            SQL = "SELECT * FROM Tax WHERE taxID = " & wl_TaxID
-            clsDataStore.Access.FillStatement(SQL, dtable1)
+            SQL = "SELECT * FROM Tax WHERE taxID = ?"
+            dtable1 = clsDataStore.Access.FillStatement(SQL, wl_TaxID)
 
             If dtable1.Rows.Count > 0 Then
                 txtName.Text = IIf(IsDBNull(dtable1.Rows(0).Item("taxName")), "", dtable1.Rows(0).Item("taxName"))
