@@ -69,16 +69,16 @@ Public Class frmCancelLBBill
         Dim ld_Billed As Double, ld_CusBilled As Double
         Try
             OAccessTrans.BeginTransaction()
-            ls_SQL = "SELECT bidID FROM BillDetails WHERE bihID = " & wl_BillHeaderID
-            OAccessTrans.UpdateStatement("UPDATE dcDetail SET bidID = 0 WHERE dchID = " & wl_DCHeaderID & " AND bidID IN (" & ls_SQL & ")")
-            OAccessTrans.UpdateStatement("UPDATE SerialNo SET bidID = 0 WHERE bidID IN (" & ls_SQL & ")")
+            ls_SQL = "SELECT bidID FROM BillDetails WHERE bihID = ?"
+            OAccessTrans.UpdateStatement("UPDATE dcDetail SET bidID = 0 WHERE dchID = ? AND bidID IN (" & ls_SQL & ")", wl_DCHeaderID, wl_BillHeaderID)
+            OAccessTrans.UpdateStatement("UPDATE SerialNo SET bidID = 0 WHERE bidID IN (" & ls_SQL & ")", wl_BillHeaderID)
 
-            ld_Billed = OAccessTrans.GetSingleValue("SELECT bihAmountBilled FROM BillHeader WHERE bihID = " & wl_BillHeaderID)
-            ld_CusBilled = OAccessTrans.GetSingleValue("SELECT cusBilledAmount FROM Customer WHERE cusID = " & wl_CustomerID)
-            OAccessTrans.UpdateStatement("UPDATE Customer SET cusBilledAmount = " & Math.Round(ld_CusBilled - ld_Billed, 2) & " WHERE cusID = " & wl_CustomerID)
+            ld_Billed = OAccessTrans.GetSingleValue("SELECT bihAmountBilled FROM BillHeader WHERE bihID = ?", wl_BillHeaderID)
+            ld_CusBilled = OAccessTrans.GetSingleValue("SELECT cusBilledAmount FROM Customer WHERE cusID = ?", wl_CustomerID)
+            OAccessTrans.UpdateStatement("UPDATE Customer SET cusBilledAmount = ? WHERE cusID = ?", Math.Round(ld_CusBilled - ld_Billed, 2), wl_CustomerID)
 
-            ls_SQL = "UPDATE BillHeader SET bihCancelledDate = '" & Format(dtpCancelDate.Value.Date, "yyyy/MM/dd") & "', bihCancelledReason = '" & Trim(txtCancelRemarks.Text).Replace("'", "''") & "' WHERE bihID = " & wl_BillHeaderID
-            OAccessTrans.UpdateStatement(ls_SQL)
+            ls_SQL = "UPDATE BillHeader SET bihCancelledDate = ?, bihCancelledReason = ? WHERE bihID = ?"
+            OAccessTrans.UpdateStatement(ls_SQL, dtpCancelDate.Value.Date, Trim(txtCancelRemarks.Text), wl_BillHeaderID)
             OAccessTrans.CommitTransaction()
         Catch ex As Exception
             OAccessTrans.RollbackTransaction()

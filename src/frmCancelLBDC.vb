@@ -62,17 +62,17 @@ Public Class frmCancelLBDC
             ' Only the rows saved on the challan (dcdID set) delivered a unit.
             For Each odr As DataRow In odt_DCDetails.Rows
                 If odr("dcdID") <> 0 And odr("srnID") <> 0 Then
-                    ls_SQL = "UPDATE SerialNo SET srnDelivedDate = NULL, podID = 0, cusID = 0, srnDeliveredRemarks = '', srnCardNo = 0, regID = 0,srnInstalledDate = NULL, srnBillingType_lstID = 2 WHERE srnID = " & odr("srnID")
-                    OAccessTrans.UpdateStatement(ls_SQL)
-                    OAccessTrans.DeleteStatement("Delete From ServiceReminder Where srnID = " & odr("srnID"))
-                    ll_Qty = OAccessTrans.GetSingleValue("SELECT podQtyDelivered FROM poDetail WHERE podID = " & odr("podID"))
+                    ls_SQL = "UPDATE SerialNo SET srnDelivedDate = NULL, podID = 0, cusID = 0, srnDeliveredRemarks = '', srnCardNo = 0, regID = 0,srnInstalledDate = NULL, srnBillingType_lstID = 2 WHERE srnID = ?"
+                    OAccessTrans.UpdateStatement(ls_SQL, odr("srnID"))
+                    OAccessTrans.DeleteStatement("Delete From ServiceReminder Where srnID = ?", odr("srnID"))
+                    ll_Qty = OAccessTrans.GetSingleValue("SELECT podQtyDelivered FROM poDetail WHERE podID = ?", odr("podID"))
                     If ll_Qty > 0 Then
-                        OAccessTrans.UpdateStatement("UPDATE poDetail SET podQtyDelivered = " & ll_Qty - 1 & " WHERE podID = " & odr("podID"))
+                        OAccessTrans.UpdateStatement("UPDATE poDetail SET podQtyDelivered = ? WHERE podID = ?", ll_Qty - 1, odr("podID"))
                     End If
                 End If
             Next
-            ls_SQL = "UPDATE dcHeader SET dchCancelledDate = '" & Format(dtpCancelDate.Value.Date, "yyyy/MM/dd") & "', dchCancelledReason = '" & Trim(txtCancelRemarks.Text).Replace("'", "''") & "' WHERE dchID = " & wl_DCHeaderID
-            OAccessTrans.UpdateStatement(ls_SQL)
+            ls_SQL = "UPDATE dcHeader SET dchCancelledDate = ?, dchCancelledReason = ? WHERE dchID = ?"
+            OAccessTrans.UpdateStatement(ls_SQL, dtpCancelDate.Value.Date, Trim(txtCancelRemarks.Text), wl_DCHeaderID)
             OAccessTrans.CommitTransaction()
         Catch ex As Exception
             OAccessTrans.RollbackTransaction()

@@ -44,8 +44,8 @@ Public Class frmCancelLBPO
 
     Private Sub wp_Edit() Implements ITransaction.wp_Edit
         Dim ls_SQL As String
-        ls_SQL = "UPDATE poHeader SET pohCancelledDate = '" & Format(dtpCancelDate.Value.Date, "yyyy/MM/dd") & "', pohCancelledReason = '" & Trim(txtCancelRemarks.Text).Replace("'", "''") & "' WHERE pohID = " & wl_POHeaderID
-        clsDataStore.Access.UpdateStatement(ls_SQL)
+        ls_SQL = "UPDATE poHeader SET pohCancelledDate = ?, pohCancelledReason = ? WHERE pohID = ?"
+        clsDataStore.Access.UpdateStatement(ls_SQL, dtpCancelDate.Value.Date, Trim(txtCancelRemarks.Text), wl_POHeaderID)
     End Sub
 
     Private Sub wp_Fill() Implements ITransaction.wp_Fill

@@ -64,16 +64,16 @@ Public Class frmCancelRBBill
         Dim ld_CusAmount As Double
         Try
             OAccessTrans.BeginTransaction()
-            ls_sql = "UPDATE BillHeader SET bihCancelledDate = '" & Format(dtpCancelDate.Value.Date, "yyyy/MM/dd") & "', bihCancelledReason = '" & Trim(txtCancelRemarks.Text).Replace("'", "''") & "' WHERE bihID = " & wl_BihID
-            OAccessTrans.UpdateStatement(ls_sql)
-            ld_BillAmount = OAccessTrans.GetSingleValue("SELECT bihAmountBilled FROM BillHeader WHERE bihID = " & wl_BihID)
-            ld_CusAmount = Val(OAccessTrans.GetSingleValue("SELECT cusBilledAmount FROM Customer WHERE cusID = " & wl_CusID) & "")
-            ls_sql = "UPDATE Customer SET cusBilledAmount = " & Math.Round(ld_CusAmount - ld_BillAmount, 2) & " WHERE cusID = " & wl_CusID
-            OAccessTrans.UpdateStatement(ls_sql)
-            ls_sql = "UPDATE dcDetail SET bidID = 0 WHERE dchID = " & wl_DchID & " AND bidID IN (SELECT bidID FROM BillDetails WHERE bihID = " & wl_BihID & ")"
-            OAccessTrans.UpdateStatement(ls_sql)
-            ls_sql = "UPDATE SerialNo SET bidID = 0 WHERE bidID IN (SELECT bidID FROM BillDetails WHERE bihID = " & wl_BihID & ")"
-            OAccessTrans.UpdateStatement(ls_sql)
+            ls_sql = "UPDATE BillHeader SET bihCancelledDate = ?, bihCancelledReason = ? WHERE bihID = ?"
+            OAccessTrans.UpdateStatement(ls_sql, dtpCancelDate.Value.Date, Trim(txtCancelRemarks.Text), wl_BihID)
+            ld_BillAmount = OAccessTrans.GetSingleValue("SELECT bihAmountBilled FROM BillHeader WHERE bihID = ?", wl_BihID)
+            ld_CusAmount = Val(OAccessTrans.GetSingleValue("SELECT cusBilledAmount FROM Customer WHERE cusID = ?", wl_CusID) & "")
+            ls_sql = "UPDATE Customer SET cusBilledAmount = ? WHERE cusID = ?"
+            OAccessTrans.UpdateStatement(ls_sql, Math.Round(ld_CusAmount - ld_BillAmount, 2), wl_CusID)
+            ls_sql = "UPDATE dcDetail SET bidID = 0 WHERE dchID = ? AND bidID IN (SELECT bidID FROM BillDetails WHERE bihID = ?)"
+            OAccessTrans.UpdateStatement(ls_sql, wl_DchID, wl_BihID)
+            ls_sql = "UPDATE SerialNo SET bidID = 0 WHERE bidID IN (SELECT bidID FROM BillDetails WHERE bihID = ?)"
+            OAccessTrans.UpdateStatement(ls_sql, wl_BihID)
             OAccessTrans.CommitTransaction()
         Catch ex As Exception
             OAccessTrans.RollbackTransaction()

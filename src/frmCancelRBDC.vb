@@ -54,17 +54,17 @@ Public Class frmCancelRBDC
         Dim ldr_row As DataRow
         Try
             OAccessTrans.BeginTransaction()
-            ls_sql = "UPDATE dcHeader SET dchCancelledDate = '" & Format(dtpCancelDate.Value.Date, "yyyy/MM/dd") & "', dchCancelledReason = '" & Trim(txtCancelRemarks.Text).Replace("'", "''") & "' WHERE dchID = " & wl_DchID
-            OAccessTrans.UpdateStatement(ls_sql)
+            ls_sql = "UPDATE dcHeader SET dchCancelledDate = ?, dchCancelledReason = ? WHERE dchID = ?"
+            OAccessTrans.UpdateStatement(ls_sql, dtpCancelDate.Value.Date, Trim(txtCancelRemarks.Text), wl_DchID)
             For Each ldr_row In odt_DCDetails.Rows
                 ' Only saved lines with a serial number were delivered.
                 If ldr_row("dcdID") <> 0 And ldr_row("srnID") <> 0 Then
-                    ls_sql = "UPDATE SerialNo SET srnDelivedDate = NULL, podID = 0, cusID = 0, srnDeliveredRemarks = '', srnCardNo = 0, regID = 0,srnInstalledDate = NULL, srnBillingType_lstID = 7 WHERE srnID = " & ldr_row("srnID")
-                    OAccessTrans.UpdateStatement(ls_sql)
-                    ls_sql = "DELETE FROM ServiceReminder WHERE srnID = " & ldr_row("srnID")
-                    OAccessTrans.DeleteStatement(ls_sql)
-                    ls_sql = "UPDATE poDetail SET podQtyDelivered = podQtyDelivered - 1 WHERE podID = " & ldr_row("podID")
-                    OAccessTrans.UpdateStatement(ls_sql)
+                    ls_sql = "UPDATE SerialNo SET srnDelivedDate = NULL, podID = 0, cusID = 0, srnDeliveredRemarks = '', srnCardNo = 0, regID = 0,srnInstalledDate = NULL, srnBillingType_lstID = 7 WHERE srnID = ?"
+                    OAccessTrans.UpdateStatement(ls_sql, ldr_row("srnID"))
+                    ls_sql = "DELETE FROM ServiceReminder WHERE srnID = ?"
+                    OAccessTrans.DeleteStatement(ls_sql, ldr_row("srnID"))
+                    ls_sql = "UPDATE poDetail SET podQtyDelivered = podQtyDelivered - 1 WHERE podID = ?"
+                    OAccessTrans.UpdateStatement(ls_sql, ldr_row("podID"))
                 End If
             Next
             OAccessTrans.CommitTransaction()

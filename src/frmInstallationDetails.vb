@@ -262,8 +262,8 @@ Public Class frmInstallationDetails : Inherits System.Windows.Forms.Form : Imple
             ' Apostrophes are removed, not doubled, so the stored serial never contains one.
             ws_SerialNo = Trim(txtSerialNo.Text.Replace("'", ""))
             ls_sql = "SELECT count(srnID) FROM SerialNo " & _
-                     "WHERE srnSerialNumber = '" & ws_SerialNo & "' AND srnID <> " & wl_SrnID
-            wf_CheckSerialNo = clsDataStore.Access.GetSingleValue(ls_sql)
+                     "WHERE srnSerialNumber = ? AND srnID <> ?"
+            wf_CheckSerialNo = clsDataStore.Access.GetSingleValue(ls_sql, ws_SerialNo, wl_SrnID)
             Return wf_CheckSerialNo
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
@@ -477,8 +477,8 @@ Public Class frmInstallationDetails : Inherits System.Windows.Forms.Form : Imple
         Try
             ' A profile that may view the Region module can open it from the "+" button. Otherwise
             ' the button is disabled.
-            ls_sql = "SELECT prigCanView FROM ProfileRights WHERE modID =  " & eModules.Master_Parameter & " AND proID = " & log_ProfileID
-            l_IsVisible = clsDataStore.Access.GetSingleValue(ls_sql)
+            ls_sql = "SELECT prigCanView FROM ProfileRights WHERE modID =  " & eModules.Master_Parameter & " AND proID = ?"
+            l_IsVisible = clsDataStore.Access.GetSingleValue(ls_sql, log_ProfileID)
             If l_IsVisible = True Then
                 btnAddRegion.Enabled = True
             Else

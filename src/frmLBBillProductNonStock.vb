@@ -143,8 +143,8 @@ Public Class frmLBBillProductNonStock
         Try
 
             ' Only active products are listed, sorted by name.
-            ls_sql = "SELECT nproID, nproName FROM ProductNonStock Where nproIsActive = " & ClsValueParser.BooleanValue(True) & " ORDER BY nproName"
-            cboNonStockProduct.DataSource = clsDataStore.Access.FillStatement(ls_sql)
+            ls_sql = "SELECT nproID, nproName FROM ProductNonStock Where nproIsActive = ? ORDER BY nproName"
+            cboNonStockProduct.DataSource = clsDataStore.Access.FillStatement(ls_sql, True)
             cboNonStockProduct.DisplayMember = "nproName"
             cboNonStockProduct.ValueMember = "nproID"
 
@@ -311,8 +311,8 @@ Public Class frmLBBillProductNonStock
         Dim ls_SQL As String
         Dim dt_dttable As New DataTable
         Try
-            ls_SQL = "SELECT nproDescription,nproRate FROM ProductNonStock  WHERE nproID = " & cboNonStockProduct.SelectedValue
-            clsDataStore.Access.FillStatement(ls_SQL, dt_dttable)
+            ls_SQL = "SELECT nproDescription,nproRate FROM ProductNonStock  WHERE nproID = ?"
+            dt_dttable = clsDataStore.Access.FillStatement(ls_SQL, cboNonStockProduct.SelectedValue)
 
             ' If no row is found, description and rate keep their current values.
             If dt_dttable.Rows.Count > 0 Then
@@ -348,10 +348,9 @@ Public Class frmLBBillProductNonStock
             'To get the view rights of the currenlty logged in user
 
             ls_sql = "SELECT prigCanView FROM " & _
-                     "ProfileRights WHERE modID =  " & 21 & " AND proID = " & _
-                     log_ProfileID
+                     "ProfileRights WHERE modID =  " & 21 & " AND proID = ?"
 
-            lb_AlterView = clsDataStore.Access.GetSingleValue(ls_sql)
+            lb_AlterView = clsDataStore.Access.GetSingleValue(ls_sql, log_ProfileID)
 
             ' The master form can be reached only when the profile's view right for this module is
             ' true.

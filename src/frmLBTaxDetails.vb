@@ -107,8 +107,8 @@ Public Class frmLBTaxDetails
     Private Sub wp_Fill() Implements ITransaction.wp_Fill
         Dim ls_SQL As String
         Try
-            ls_SQL = "SELECT taxID, taxName, taxPercentage, taxAmount, taxAddDeduct FROM Tax WHERE taxIsActive = " & ClsValueParser.BooleanValue(True) & " ORDER BY taxName"
-            cboTax.DataSource = clsDataStore.Access.FillStatement(ls_SQL)
+            ls_SQL = "SELECT taxID, taxName, taxPercentage, taxAmount, taxAddDeduct FROM Tax WHERE taxIsActive = ? ORDER BY taxName"
+            cboTax.DataSource = clsDataStore.Access.FillStatement(ls_SQL, True)
             cboTax.DisplayMember = "taxName"
             cboTax.ValueMember = "taxID"
             cboTaxableItem.Items.AddRange(ws_TaxableItems)

@@ -4,7 +4,7 @@ Partial Public Class frmLocalBilling_PO
     Implements ITransaction
 
     Private Sub wp_Edit() Implements ITransaction.wp_Edit
-        Dim msPODate As String, msPayDate As String
+        Dim mdtPODate As Date, moPayDate As Object
         Dim mlBillingType As Long, mlChequeNo As Long
         Dim mdAmount As Double
         Dim msBankName As String, msBillingName As String, msBillingAddress As String, msDeliveryName As String
@@ -13,17 +13,17 @@ Partial Public Class frmLocalBilling_PO
         Dim drv_Row As DataRow
         Try
             OAccessTrans.BeginTransaction()
-            msPODate = "'" & Format(Me.dtpLBPODate.Value.Date, "yyyy/MM/dd") & "'"
+            mdtPODate = Me.dtpLBPODate.Value.Date
             If dtpPaymentDate.Checked = True Then
-                msPayDate = "'" & Format(Me.dtpPaymentDate.Value.Date, "yyyy/MM/dd") & "'"
+                moPayDate = Me.dtpPaymentDate.Value.Date
             Else
-                msPayDate = "NULL"
+                moPayDate = DBNull.Value
             End If
-            msBillingName = Trim(txtBillingName.Text.Replace("'", "''"))
-            msBillingAddress = Trim(txtBillingAddress.Text.Replace("'", "''"))
-            msDeliveryName = Trim(txtDeliveryName.Text.Replace("'", "''"))
-            msDeliveryAddress = Trim(txtDeliveryAddress.Text.Replace("'", "''"))
-            msPOSeries = Trim(txtPOSeries.Text.Replace("'", "''"))
+            msBillingName = Trim(txtBillingName.Text)
+            msBillingAddress = Trim(txtBillingAddress.Text)
+            msDeliveryName = Trim(txtDeliveryName.Text)
+            msDeliveryAddress = Trim(txtDeliveryAddress.Text)
+            msPOSeries = Trim(txtPOSeries.Text)
             If IsNothing(cboPaymentType.SelectedValue) Then
                 mlBillingType = 0
             Else
@@ -39,33 +39,33 @@ Partial Public Class frmLocalBilling_PO
             Else
                 mdAmount = Trim(txtAmount.Text)
             End If
-            msBankName = Trim(txtBankName.Text.Replace("'", "''"))
-            msRemarks = Trim(txtRemarks.Text.Replace("'", "''"))
-            msCustomerOrderNo = Trim(txtCustomerOrderNo.Text.Replace("'", "''"))
+            msBankName = Trim(txtBankName.Text)
+            msRemarks = Trim(txtRemarks.Text)
+            msCustomerOrderNo = Trim(txtCustomerOrderNo.Text)
 
             ' The order number and customer stay as first saved.
-            msSQL = "UPDATE poHeader SET pohDate = " & msPODate & ",pohPaymentType_lstID = " & mlBillingType & _
-            ", pohOrderSeries = '" & msPOSeries & "',pohPaymentNo = " & mlChequeNo & _
-            ", pohPaymentDate = " & msPayDate & ",pohAmount = " & mdAmount & _
-            ", pohBank = '" & msBankName & "',pohBillingName = '" & msBillingName & "',pohBillingAddress = '" & msBillingAddress & "',pohDeliveryName = '" & msDeliveryName & "', pohDeliveryAddress = '" & msDeliveryAddress & "',pohRemarks = '" & msRemarks & "', pohCustomerOrderNo = '" & msCustomerOrderNo & "' WHERE pohID = " & wl_PohID
-            OAccessTrans.UpdateStatement(msSQL)
+            msSQL = "UPDATE poHeader SET pohDate = ?,pohPaymentType_lstID = ?" & _
+            ", pohOrderSeries = ?,pohPaymentNo = ?" & _
+            ", pohPaymentDate = ?,pohAmount = ?" & _
+            ", pohBank = ?,pohBillingName = ?,pohBillingAddress = ?,pohDeliveryName = ?, pohDeliveryAddress = ?,pohRemarks = ?, pohCustomerOrderNo = ? WHERE pohID = ?"
+            OAccessTrans.UpdateStatement(msSQL, mdtPODate, mlBillingType, msPOSeries, mlChequeNo, moPayDate, mdAmount, _
+            msBankName, msBillingName, msBillingAddress, msDeliveryName, msDeliveryAddress, msRemarks, msCustomerOrderNo, wl_PohID)
 
             ' Lines flagged deleted are removed if saved, new lines (PodID 0) inserted, the others
             ' rewritten.
             For Each drv_Row In odt_PODetails.Rows
                 If drv_Row("IsDeleted") = True Then
                     If drv_Row("PodID") > 0 Then
-                        OAccessTrans.DeleteStatement("DELETE FROM poDetail WHERE podID = " & drv_Row("PodID"))
+                        OAccessTrans.DeleteStatement("DELETE FROM poDetail WHERE podID = ?", drv_Row("PodID"))
                     End If
                 ElseIf drv_Row("PodID") = 0 Then
-                    msSQL = "INSERT INTO poDetail(pohID,proId,podQty,podQtyDelivered,podRate,podAmount) VALUES (" _
-                    & wl_PohID & "," & drv_Row("ProID") & "," & drv_Row("PodQty") & "," & drv_Row("PodQtyDelivered") & "," & drv_Row("PodRate") & "," _
-                    & drv_Row("PodAmount") & ")"
-                    OAccessTrans.InsertStatement(msSQL)
+                    msSQL = "INSERT INTO poDetail(pohID,proId,podQty,podQtyDelivered,podRate,podAmount) VALUES (?,?,?,?,?,?)"
+                    OAccessTrans.InsertStatement(msSQL, wl_PohID, drv_Row("ProID"), drv_Row("PodQty"), drv_Row("PodQtyDelivered"), drv_Row("PodRate"), _
+                    drv_Row("PodAmount"))
                 Else
-                    msSQL = "UPDATE poDetail SET proId = " & drv_Row("ProID") & ", podQty = " & drv_Row("PodQty") & _
-                    ", podRate = " & drv_Row("PodRate") & ", podAmount = " & drv_Row("PodAmount") & " WHERE podID = " & drv_Row("PodID")
-                    OAccessTrans.UpdateStatement(msSQL)
+                    msSQL = "UPDATE poDetail SET proId = ?, podQty = ?" & _
+                    ", podRate = ?, podAmount = ? WHERE podID = ?"
+                    OAccessTrans.UpdateStatement(msSQL, drv_Row("ProID"), drv_Row("PodQty"), drv_Row("PodRate"), drv_Row("PodAmount"), drv_Row("PodID"))
                 End If
             Next
 

@@ -90,8 +90,8 @@ Public Class frmPurchaseOrderDetail
     Private Sub wp_Fill() Implements ITransaction.wp_Fill
         Dim ls_SQL As String
         Try
-            ls_SQL = "SELECT proID, proName FROM Product WHERE proIsActive = " & ClsValueParser.BooleanValue(True) & " ORDER BY proName"
-            cboProduct.DataSource = clsDataStore.Access.FillStatement(ls_SQL)
+            ls_SQL = "SELECT proID, proName FROM Product WHERE proIsActive = ? ORDER BY proName"
+            cboProduct.DataSource = clsDataStore.Access.FillStatement(ls_SQL, True)
             cboProduct.DisplayMember = "proName"
             cboProduct.ValueMember = "proID"
             If cboProduct.Items.Count > 0 Then cboProduct.SelectedIndex = -1
@@ -142,7 +142,7 @@ Public Class frmPurchaseOrderDetail
 
     Private Sub cboProduct_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboProduct.SelectionChangeCommitted
         Try
-            txtRate.Text = clsDataStore.Access.GetSingleValue("SELECT proStreetPrice FROM Product WHERE proID = " & cboProduct.SelectedValue)
+            txtRate.Text = clsDataStore.Access.GetSingleValue("SELECT proStreetPrice FROM Product WHERE proID = ?", cboProduct.SelectedValue)
             If Trim(txtQuantity.Text) = "" Then txtQuantity.Text = 1
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")

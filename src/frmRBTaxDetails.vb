@@ -106,8 +106,8 @@ Public Class frmRBTaxDetails
     Private Sub wp_Fill() Implements ITransaction.wp_Fill
         Dim ls_sql As String
         Try
-            ls_sql = "SELECT taxID, taxName, taxPercentage, taxAddDeduct FROM Tax WHERE taxIsActive = " & ClsValueParser.BooleanValue(True) & " ORDER BY taxName"
-            cboTax.DataSource = clsDataStore.Access.FillStatement(ls_sql)
+            ls_sql = "SELECT taxID, taxName, taxPercentage, taxAddDeduct FROM Tax WHERE taxIsActive = ? ORDER BY taxName"
+            cboTax.DataSource = clsDataStore.Access.FillStatement(ls_sql, True)
             cboTax.DisplayMember = "taxName"
             cboTax.ValueMember = "taxID"
             If cboTax.Items.Count > 0 Then cboTax.SelectedIndex = -1

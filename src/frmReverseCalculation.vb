@@ -49,8 +49,8 @@ Public Class frmReverseCalculation
     Private Sub wp_Fill() Implements ITransaction.wp_Fill
         Dim ls_SQL As String
         Try
-            ls_SQL = "SELECT taxID, taxName, taxPercentage FROM Tax WHERE taxIsActive = " & ClsValueParser.BooleanValue(True) & " ORDER BY taxName"
-            cboTax.DataSource = clsDataStore.Access.FillStatement(ls_SQL)
+            ls_SQL = "SELECT taxID, taxName, taxPercentage FROM Tax WHERE taxIsActive = ? ORDER BY taxName"
+            cboTax.DataSource = clsDataStore.Access.FillStatement(ls_SQL, True)
             cboTax.DisplayMember = "taxName"
             cboTax.ValueMember = "taxID"
             If cboTax.Items.Count > 0 Then cboTax.SelectedIndex = -1
