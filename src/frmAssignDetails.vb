@@ -73,11 +73,9 @@ Public Class frmAssignDetails
         Dim ls_Sql As String
         Try
             OAccessTrans.BeginTransaction()
-            ls_Sql = "INSERT INTO ServiceHistory(svhDate, cusID, srnID, compID, svhAssignedDate, svhAssigned_empId) VALUES('" & _
-                     Format(CDate(ws_ServiceDate), "yyyy/MM/dd") & "', " & wl_CusID & ", " & wl_SrnID & ", " & wl_CompID & ", '" & _
-                     Format(dtpAssignDate.Value.Date, "yyyy/MM/dd") & "', " & cboTechnician.SelectedValue & ")"
-            OAccessTrans.InsertStatement(ls_Sql)
-            OAccessTrans.DeleteStatement("DELETE FROM ServiceReminder WHERE svrID = " & wl_SvrID)
+            ls_Sql = "INSERT INTO ServiceHistory(svhDate, cusID, srnID, compID, svhAssignedDate, svhAssigned_empId) VALUES(?, ?, ?, ?, ?, ?)"
+            OAccessTrans.InsertStatement(ls_Sql, CDate(ws_ServiceDate).Date, wl_CusID, wl_SrnID, wl_CompID, dtpAssignDate.Value.Date, cboTechnician.SelectedValue)
+            OAccessTrans.DeleteStatement("DELETE FROM ServiceReminder WHERE svrID = ?", wl_SvrID)
             OAccessTrans.CommitTransaction()
             If Not IsNothing(objfrmServiceAssign) Then
                 objfrmServiceAssign.assignDate = dtpAssignDate.Text
@@ -101,7 +99,7 @@ Public Class frmAssignDetails
 
     Private Sub wp_Fill() Implements ITransaction.wp_Fill
         Try
-            cboTechnician.DataSource = clsDataStore.Access.FillStatement("SELECT empID, empName FROM Employee WHERE dsgID = 193 AND empIsActive = " & ClsValueParser.BooleanValue(True) & " ORDER BY empName")
+            cboTechnician.DataSource = clsDataStore.Access.FillStatement("SELECT empID, empName FROM Employee WHERE dsgID = 193 AND empIsActive = ? ORDER BY empName", True)
             cboTechnician.DisplayMember = "empName"
             cboTechnician.ValueMember = "empID"
             If cboTechnician.Items.Count > 0 Then cboTechnician.SelectedIndex = -1

@@ -44,9 +44,8 @@ Public Class frmCancelCard
     Private Sub wp_Edit() Implements ITransaction.wp_Edit
         Dim ls_Sql As String
         Try
-            ls_Sql = "UPDATE SerialNo SET srnCancelledDate = '" & Format(dtpCancelDate.Value.Date, "yyyy/MM/dd") & "', " & _
-                     "srnCancelledReason = '" & Trim(txtCancelRemarks.Text).Replace("'", "''") & "' WHERE srnID = " & wl_SrnID
-            clsDataStore.Access.UpdateStatement(ls_Sql)
+            ls_Sql = "UPDATE SerialNo SET srnCancelledDate = ?, srnCancelledReason = ? WHERE srnID = ?"
+            clsDataStore.Access.UpdateStatement(ls_Sql, dtpCancelDate.Value.Date, Trim(txtCancelRemarks.Text), wl_SrnID)
             wb_Saved = True
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")

@@ -57,12 +57,11 @@ Public Class frmCancelSBBill
         Dim ld_Billed As Double
         Try
             OAccessTrans.BeginTransaction()
-            ls_Sql = "UPDATE BillHeaderService SET bhsCancelledDate = '" & Format(dtpCancelDate.Value.Date, "yyyy/MM/dd") & "', " & _
-                     "bhsCancelledReason = '" & Trim(txtCancelRemarks.Text).Replace("'", "''") & "' WHERE bhsID = " & wl_BhsID
-            OAccessTrans.UpdateStatement(ls_Sql)
-            ld_Billed = Val(OAccessTrans.GetSingleValue("SELECT cusBilledAmount FROM Customer WHERE cusID = " & wl_CusID) & "") - _
-                        Val(OAccessTrans.GetSingleValue("SELECT bhsAmountBilled FROM BillHeaderService WHERE bhsID = " & wl_BhsID) & "")
-            OAccessTrans.UpdateStatement("UPDATE Customer SET cusBilledAmount = " & Math.Round(ld_Billed, 2) & " WHERE cusID = " & wl_CusID)
+            ls_Sql = "UPDATE BillHeaderService SET bhsCancelledDate = ?, bhsCancelledReason = ? WHERE bhsID = ?"
+            OAccessTrans.UpdateStatement(ls_Sql, dtpCancelDate.Value.Date, Trim(txtCancelRemarks.Text), wl_BhsID)
+            ld_Billed = Val(OAccessTrans.GetSingleValue("SELECT cusBilledAmount FROM Customer WHERE cusID = ?", wl_CusID) & "") - _
+                        Val(OAccessTrans.GetSingleValue("SELECT bhsAmountBilled FROM BillHeaderService WHERE bhsID = ?", wl_BhsID) & "")
+            OAccessTrans.UpdateStatement("UPDATE Customer SET cusBilledAmount = ? WHERE cusID = ?", Math.Round(ld_Billed, 2), wl_CusID)
             OAccessTrans.CommitTransaction()
             wb_Saved = True
         Catch ex As Exception

@@ -35,7 +35,7 @@ Partial Public Class frmCardNo
     Private Sub wp_CheckRightsView()
         Dim lb_Return As Boolean
         Try
-            lb_Return = clsDataStore.Access.GetSingleValue("SELECT prigCanView FROM ProfileRights WHERE modID = " & eModules.Master_Parameter & " AND proID = " & log_ProfileID)
+            lb_Return = clsDataStore.Access.GetSingleValue("SELECT prigCanView FROM ProfileRights WHERE modID = " & eModules.Master_Parameter & " AND proID = ?", log_ProfileID)
             btnAddRegion.Enabled = lb_Return
             btnAddWarrType.Enabled = lb_Return
         Catch ex As Exception
@@ -76,11 +76,11 @@ Partial Public Class frmCardNo
             End If
             OAccessTrans.BeginTransaction()
             If Val(OAccessTrans.GetSingleValue("SELECT lnoID FROM LastNo WHERE lnoType_lstID = " & eLastNo.CardNo) & "") = 0 Then
-                OAccessTrans.InsertStatement("INSERT INTO LastNo(depID,lnoType_lstID,lnoLastNumber,lnoDescription,YearID) VALUES(" & comm_lw_depID & ", " & eLastNo.CardNo & ",0,'CardNo'," & comm_lw_YearID & ")")
+                OAccessTrans.InsertStatement("INSERT INTO LastNo(depID,lnoType_lstID,lnoLastNumber,lnoDescription,YearID) VALUES(?, " & eLastNo.CardNo & ",0,'CardNo',?)", comm_lw_depID, comm_lw_YearID)
             End If
             ll_CardNo = OAccessTrans.GetSingleValue("SELECT lnoLastNumber FROM LastNo WHERE lnoType_lstID = " & eLastNo.CardNo) + 1
-            OAccessTrans.UpdateStatement("UPDATE SerialNo SET srnCardNo = " & ll_CardNo & " WHERE srnID = " & wl_SrnID)
-            OAccessTrans.UpdateStatement("UPDATE LastNo SET lnoLastNumber = " & ll_CardNo & " WHERE lnoType_lstID = " & eLastNo.CardNo)
+            OAccessTrans.UpdateStatement("UPDATE SerialNo SET srnCardNo = ? WHERE srnID = ?", ll_CardNo, wl_SrnID)
+            OAccessTrans.UpdateStatement("UPDATE LastNo SET lnoLastNumber = ? WHERE lnoType_lstID = " & eLastNo.CardNo, ll_CardNo)
             OAccessTrans.CommitTransaction()
             MsgBox("New Card No. " & ll_CardNo, MsgBoxStyle.Information, "Service - Card No.")
             wl_CardNo = ll_CardNo
@@ -99,7 +99,7 @@ Partial Public Class frmCardNo
         Try
             If Asc(e.KeyChar) = 13 Then
                 ls_Text = cboBillingName_Search.Text
-                cboBillingName_Search.DataSource = clsDataStore.Access.FillStatement("SELECT cusID, CusName FROM Customer WHERE CusName LIKE '%" & ls_Text.Replace("'", "''") & "%' AND cusIsActive = " & ClsValueParser.BooleanValue(True) & " ORDER BY CusName")
+                cboBillingName_Search.DataSource = clsDataStore.Access.FillStatement("SELECT cusID, CusName FROM Customer WHERE CusName LIKE ? AND cusIsActive = ? ORDER BY CusName", "%" & ls_Text & "%", True)
                 cboBillingName_Search.DisplayMember = "CusName"
                 cboBillingName_Search.ValueMember = "CusID"
                 If cboBillingName_Search.Items.Count > 0 Then cboBillingName_Search.SelectedIndex = -1

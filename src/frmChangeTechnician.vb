@@ -40,8 +40,8 @@ Public Class frmChangeTechnician
 
     Private Sub wp_Edit() Implements ITransaction.wp_Edit
         Try
-            clsDataStore.Access.UpdateStatement("UPDATE ServiceHistory SET svhAssigned_empId = " & cboTechnician.SelectedValue & _
-                ", svhAssignedDate = '" & Format(dtpAssignDate.Value.Date, "yyyy/MM/dd") & "' WHERE svhID = " & wl_SvhID)
+            clsDataStore.Access.UpdateStatement("UPDATE ServiceHistory SET svhAssigned_empId = ?, svhAssignedDate = ? WHERE svhID = ?", _
+                cboTechnician.SelectedValue, dtpAssignDate.Value.Date, wl_SvhID)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         End Try
@@ -49,7 +49,7 @@ Public Class frmChangeTechnician
 
     Private Sub wp_Fill() Implements ITransaction.wp_Fill
         Try
-            cboTechnician.DataSource = clsDataStore.Access.FillStatement("SELECT empID, empName FROM Employee WHERE dsgID = 193 AND empIsActive = " & ClsValueParser.BooleanValue(True) & " ORDER BY empName")
+            cboTechnician.DataSource = clsDataStore.Access.FillStatement("SELECT empID, empName FROM Employee WHERE dsgID = 193 AND empIsActive = ? ORDER BY empName", True)
             cboTechnician.DisplayMember = "empName"
             cboTechnician.ValueMember = "empID"
             If cboTechnician.Items.Count > 0 Then cboTechnician.SelectedIndex = -1
@@ -59,9 +59,9 @@ Public Class frmChangeTechnician
     End Sub
 
     Private Sub wp_Retrieve() Implements ITransaction.wp_Retrieve
-        Dim odt As New DataTable
+        Dim odt As DataTable
         Try
-            clsDataStore.Access.FillStatement("SELECT svhAssigned_empId, svhAssignedDate FROM ServiceHistory WHERE svhID = " & wl_SvhID, odt)
+            odt = clsDataStore.Access.FillStatement("SELECT svhAssigned_empId, svhAssignedDate FROM ServiceHistory WHERE svhID = ?", wl_SvhID)
             If odt.Rows.Count > 0 Then
                 cboTechnician.SelectedValue = odt.Rows(0)("svhAssigned_empId")
                 If Not odt.Rows(0).IsNull("svhAssignedDate") Then dtpAssignDate.Value = odt.Rows(0)("svhAssignedDate")

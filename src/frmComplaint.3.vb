@@ -44,26 +44,24 @@ Partial Public Class frmComplaint
     ''' </summary>
     Private Sub wp_Add() Implements ITransaction.wp_Add
         Dim ls_SQL As String
-        Dim ls_Date As String
+        Dim ld_Date As Date
         Try
             OAccessTrans.BeginTransaction()
             wp_GetComplaintNo()
 
-            ls_Date = "'" & Format(dtpComplaintDate.Value.Date, "yyyy/MM/dd") & "'"
+            ld_Date = dtpComplaintDate.Value.Date
             wp_SetCustomerID()
 
-            ls_SQL = "INSERT INTO Complain(compNumber, compDate, cusID, srnID, compCardNo, compPreviousComplainNo, compName, compAddress, compTelNo, compPersonCalled, compComplainType, compRemarks, compInWarrenty) VALUES(" & _
-                     wl_ComplaintNo & ", " & ls_Date & ", " & wl_CusID & ", " & wl_SrnID & ", " & wl_CardNo & ", " & Val(txtPreCompNo.Text) & ", '" & _
-                     wf_Text(cboCustomer.Text) & "', '" & wf_Text(txtAddress.Text) & "', '" & wf_Text(txtTelNo.Text) & "', '" & _
-                     wf_Text(txtPersonCalled.Text) & "', '" & wf_Text(cboComplaintType.Text) & "', '" & wf_Text(txtCompDetails.Text) & "', " & _
-                     ClsValueParser.BooleanValue(wf_InWarranty()) & ")"
-            wl_CompID = OAccessTrans.InsertStatement(ls_SQL)
+            ls_SQL = "INSERT INTO Complain(compNumber, compDate, cusID, srnID, compCardNo, compPreviousComplainNo, compName, compAddress, compTelNo, compPersonCalled, compComplainType, compRemarks, compInWarrenty) VALUES(?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)"
+            wl_CompID = OAccessTrans.InsertStatement(ls_SQL, wl_ComplaintNo, ld_Date, wl_CusID, wl_SrnID, wl_CardNo, Val(txtPreCompNo.Text), _
+                     Trim(cboCustomer.Text), Trim(txtAddress.Text), Trim(txtTelNo.Text), _
+                     Trim(txtPersonCalled.Text), Trim(cboComplaintType.Text), Trim(txtCompDetails.Text), wf_InWarranty())
 
-            ls_SQL = "INSERT INTO ServiceReminder(cusId, srnID, compID, svrDate) VALUES(" & wl_CusID & ", " & wl_SrnID & ", " & wl_CompID & ", " & ls_Date & ")"
-            OAccessTrans.InsertStatement(ls_SQL)
+            ls_SQL = "INSERT INTO ServiceReminder(cusId, srnID, compID, svrDate) VALUES(?, ?, ?, ?)"
+            OAccessTrans.InsertStatement(ls_SQL, wl_CusID, wl_SrnID, wl_CompID, ld_Date)
 
-            ls_SQL = "UPDATE LastNo SET lnoLastNumber = " & wl_ComplaintNo & " WHERE lnoType_lstID = " & eLastNo.Complaint
-            OAccessTrans.UpdateStatement(ls_SQL)
+            ls_SQL = "UPDATE LastNo SET lnoLastNumber = ? WHERE lnoType_lstID = " & eLastNo.Complaint
+            OAccessTrans.UpdateStatement(ls_SQL, wl_ComplaintNo)
 
             OAccessTrans.CommitTransaction()
             MsgBox("Complaint No. " & wl_ComplaintNo, MsgBoxStyle.Information, "Service - New Complaint No.")
@@ -73,7 +71,6 @@ Partial Public Class frmComplaint
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
             ls_SQL = Nothing
-            ls_Date = Nothing
         End Try
     End Sub
 
@@ -82,22 +79,21 @@ Partial Public Class frmComplaint
     ''' </summary>
     Private Sub wp_Edit() Implements ITransaction.wp_Edit
         Dim ls_SQL As String
-        Dim ls_Date As String
+        Dim ld_Date As Date
         Try
             OAccessTrans.BeginTransaction()
-            ls_Date = "'" & Format(dtpComplaintDate.Value.Date, "yyyy/MM/dd") & "'"
+            ld_Date = dtpComplaintDate.Value.Date
             wp_SetCustomerID()
 
-            ls_SQL = "UPDATE Complain SET compDate = " & ls_Date & ", cusID = " & wl_CusID & ", srnID = " & wl_SrnID & _
-                     ", compCardNo = " & wl_CardNo & ", compPreviousComplainNo = " & Val(txtPreCompNo.Text) & _
-                     ", compName = '" & wf_Text(cboCustomer.Text) & "', compAddress = '" & wf_Text(txtAddress.Text) & _
-                     "', compTelNo = '" & wf_Text(txtTelNo.Text) & "', compPersonCalled = '" & wf_Text(txtPersonCalled.Text) & _
-                     "', compComplainType = '" & wf_Text(cboComplaintType.Text) & "', compRemarks = '" & wf_Text(txtCompDetails.Text) & _
-                     "', compInWarrenty = " & ClsValueParser.BooleanValue(wf_InWarranty()) & " WHERE compID = " & wl_CompID
-            OAccessTrans.UpdateStatement(ls_SQL)
+            ls_SQL = "UPDATE Complain SET compDate = ?, cusID = ?, srnID = ?, compCardNo = ?, compPreviousComplainNo = ?, " & _
+                     "compName = ?, compAddress = ?, compTelNo = ?, compPersonCalled = ?, compComplainType = ?, compRemarks = ?, " & _
+                     "compInWarrenty = ? WHERE compID = ?"
+            OAccessTrans.UpdateStatement(ls_SQL, ld_Date, wl_CusID, wl_SrnID, wl_CardNo, Val(txtPreCompNo.Text), _
+                     Trim(cboCustomer.Text), Trim(txtAddress.Text), Trim(txtTelNo.Text), Trim(txtPersonCalled.Text), _
+                     Trim(cboComplaintType.Text), Trim(txtCompDetails.Text), wf_InWarranty(), wl_CompID)
 
-            ls_SQL = "UPDATE ServiceReminder SET cusId = " & wl_CusID & ", srnID = " & wl_SrnID & ", svrDate = " & ls_Date & " WHERE compID = " & wl_CompID
-            OAccessTrans.UpdateStatement(ls_SQL)
+            ls_SQL = "UPDATE ServiceReminder SET cusId = ?, srnID = ?, svrDate = ? WHERE compID = ?"
+            OAccessTrans.UpdateStatement(ls_SQL, wl_CusID, wl_SrnID, ld_Date, wl_CompID)
 
             OAccessTrans.CommitTransaction()
             MsgBox("Record Saved ", MsgBoxStyle.Information, "Service - Complaint")
@@ -106,7 +102,6 @@ Partial Public Class frmComplaint
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
             ls_SQL = Nothing
-            ls_Date = Nothing
         End Try
     End Sub
 
@@ -122,8 +117,8 @@ Partial Public Class frmComplaint
                 ocol_Collection.Add("SELECT COUNT(1) FROM ServiceHistory WHERE compID = " & wl_CompID)
                 If clsDataStore.Access.CanDeleteStatements(ocol_Collection) = True Then
                     OAccessTrans.BeginTransaction()
-                    OAccessTrans.DeleteStatement("DELETE FROM ServiceReminder WHERE compID = " & wl_CompID)
-                    OAccessTrans.DeleteStatement("DELETE FROM Complain WHERE compID = " & wl_CompID)
+                    OAccessTrans.DeleteStatement("DELETE FROM ServiceReminder WHERE compID = ?", wl_CompID)
+                    OAccessTrans.DeleteStatement("DELETE FROM Complain WHERE compID = ?", wl_CompID)
                     OAccessTrans.CommitTransaction()
                     wp_New()
                     wp_FillGridComplaint()
@@ -155,12 +150,12 @@ Partial Public Class frmComplaint
     ''' Loads complaint wl_CompID with its card, customer and service status.
     ''' </summary>
     Private Sub wp_Retrieve() Implements ITransaction.wp_Retrieve
-        Dim odt_Data As New DataTable
+        Dim odt_Data As DataTable
         Dim ll_CompID As Long = wl_CompID
         Try
             wp_Clear()
             wl_CompID = ll_CompID
-            clsDataStore.Access.FillStatement("SELECT * FROM Complain WHERE compID = " & wl_CompID, odt_Data)
+            odt_Data = clsDataStore.Access.FillStatement("SELECT * FROM Complain WHERE compID = ?", wl_CompID)
             If odt_Data.Rows.Count = 0 Then
                 wl_CompID = 0
                 MsgBox("Complaint No. does not exists !", MsgBoxStyle.Exclamation, "Invalid Complaint No.")
@@ -172,7 +167,7 @@ Partial Public Class frmComplaint
                 If Not .IsNull("compDate") Then dtpComplaintDate.Value = .Item("compDate")
                 wl_CusID = IIf(.IsNull("cusID"), 0, .Item("cusID"))
                 wl_SrnID = IIf(.IsNull("srnID"), 0, .Item("srnID"))
-                If wl_SrnID <> 0 Then wp_RetrieveCard("srnID = " & wl_SrnID)
+                If wl_SrnID <> 0 Then wp_RetrieveCard("srnID = ?", wl_SrnID)
                 wp_RetrieveCustomer(False)
                 cboCustomer.Text = .Item("compName").ToString()
                 txtAddress.Text = .Item("compAddress").ToString()
@@ -615,7 +610,7 @@ Partial Public Class frmComplaint
 
     Private Sub wp_RetrieveFromComplaintNo()
         If Not IsNumeric(txtComplaintNo.Text) Then Exit Sub
-        wl_CompID = Val(clsDataStore.Access.GetSingleValue("SELECT compID FROM Complain WHERE compNumber = " & CLng(txtComplaintNo.Text)) & "")
+        wl_CompID = Val(clsDataStore.Access.GetSingleValue("SELECT compID FROM Complain WHERE compNumber = ?", CLng(txtComplaintNo.Text)) & "")
         If wl_CompID = 0 Then
             MsgBox("Complaint No. does not exists !", MsgBoxStyle.Exclamation, "Invalid Complaint No.")
             wp_Clear()
@@ -631,7 +626,7 @@ Partial Public Class frmComplaint
     ''' </summary>
     Private Sub wp_GoCard()
         If txtCardNo.ReadOnly OrElse Not IsNumeric(txtCardNo.Text) Then Exit Sub
-        If wp_RetrieveCard("srnCardNo = " & CLng(txtCardNo.Text)) = False Then
+        If wp_RetrieveCard("srnCardNo = ?", CLng(txtCardNo.Text)) = False Then
             MsgBox("Card No. does not exists !", MsgBoxStyle.Exclamation, "Invalid Card No.")
             wp_ClearCard()
         ElseIf Not IsNothing(wo_CancelledDate) Then
@@ -640,7 +635,7 @@ Partial Public Class frmComplaint
         Else
             wp_RetrieveCustomer(False)
             ' The previous complaint is the last one logged on this card.
-            txtPreCompNo.Text = Val(clsDataStore.Access.GetSingleValue("SELECT MAX(compNumber) FROM Complain WHERE srnID = " & wl_SrnID & " AND compID <> " & wl_CompID) & "")
+            txtPreCompNo.Text = Val(clsDataStore.Access.GetSingleValue("SELECT MAX(compNumber) FROM Complain WHERE srnID = ? AND compID <> ?", wl_SrnID, wl_CompID) & "")
             If txtPreCompNo.Text = "0" Then txtPreCompNo.Clear()
             txtCardNo.SelectAll()
         End If
@@ -658,13 +653,12 @@ Partial Public Class frmComplaint
     End Sub
 
     ''' <summary>
-    ''' Fills the card fields from the SerialNo row matching Condition; for a new complaint the
-    ''' installation name, address and telephone are taken as well. Returns False when no card
-    ''' matches.
+    ''' Fills the card fields from the SerialNo row matching Condition, whose ? takes Value; for a
+    ''' new complaint the installation name, address and telephone are taken as well. Returns False
+    ''' when no card matches.
     ''' </summary>
-    Private Function wp_RetrieveCard(ByVal Condition As String) As Boolean
-        Dim odt_Card As New DataTable
-        clsDataStore.Access.FillStatement("SELECT SerialNo.*, sysChild.lstName FROM SerialNo LEFT JOIN sysChild ON SerialNo.srnWarrantyType_lstID = sysChild.lstID WHERE " & Condition, odt_Card)
+    Private Function wp_RetrieveCard(ByVal Condition As String, ByVal Value As Long) As Boolean
+        Dim odt_Card As DataTable = clsDataStore.Access.FillStatement("SELECT SerialNo.*, sysChild.lstName FROM SerialNo LEFT JOIN sysChild ON SerialNo.srnWarrantyType_lstID = sysChild.lstID WHERE " & Condition, Value)
         If odt_Card.Rows.Count = 0 Then Return False
         With odt_Card.Rows(0)
             wl_SrnID = .Item("srnID")
@@ -703,8 +697,7 @@ Partial Public Class frmComplaint
     ''' address and telephone too.
     ''' </summary>
     Private Sub wp_RetrieveCustomer(ByVal Contact As Boolean)
-        Dim odt_Cus As New DataTable
-        clsDataStore.Access.FillStatement("SELECT * FROM Customer WHERE cusID = " & wl_CusID, odt_Cus)
+        Dim odt_Cus As DataTable = clsDataStore.Access.FillStatement("SELECT * FROM Customer WHERE cusID = ?", wl_CusID)
         If odt_Cus.Rows.Count = 0 Then Exit Sub
         With odt_Cus.Rows(0)
             txtFax.Text = .Item("cusFax").ToString()
@@ -724,10 +717,9 @@ Partial Public Class frmComplaint
     ''' it, the work done, the pending reason and the record number.
     ''' </summary>
     Private Sub wp_RetrieveStatus()
-        Dim odt_Status As New DataTable
-        clsDataStore.Access.FillStatement("SELECT TOP 1 svh.svhAssignedDate, EmpAss.empName AS AssignedTo, svh.svhCompletedDate, EmpSol.empName AS SolvedBy, svh.svhRemarks, svh.svhPendingReason, svh.svhRecordNo " & _
+        Dim odt_Status As DataTable = clsDataStore.Access.FillStatement("SELECT TOP 1 svh.svhAssignedDate, EmpAss.empName AS AssignedTo, svh.svhCompletedDate, EmpSol.empName AS SolvedBy, svh.svhRemarks, svh.svhPendingReason, svh.svhRecordNo " & _
             "FROM (ServiceHistory AS svh LEFT JOIN Employee AS EmpAss ON svh.svhAssigned_empId = EmpAss.empID) LEFT JOIN Employee AS EmpSol ON svh.svhCompleted_EmpID = EmpSol.empID " & _
-            "WHERE svh.compID = " & wl_CompID & " ORDER BY svh.svhID DESC", odt_Status)
+            "WHERE svh.compID = ? ORDER BY svh.svhID DESC", wl_CompID)
         If odt_Status.Rows.Count = 0 Then Exit Sub
         With odt_Status.Rows(0)
             txtAssignedDate.Text = .Item("svhAssignedDate").ToString()
@@ -753,17 +745,13 @@ Partial Public Class frmComplaint
         Return cboWarrentyType.SelectedIndex > 0
     End Function
 
-    Private Function wf_Text(ByVal Value As String) As String
-        Return Trim(Value).Replace("'", "''")
-    End Function
-
     ''' <summary>
     ''' The next complaint number: complaint numbers run on across departments and years, as card
     ''' numbers do, because Complain has neither.
     ''' </summary>
     Private Sub wp_GetComplaintNo()
         If Val(OAccessTrans.GetSingleValue("SELECT lnoID FROM LastNo WHERE lnoType_lstID = " & eLastNo.Complaint) & "") = 0 Then
-            OAccessTrans.InsertStatement("INSERT INTO LastNo(depID,lnoType_lstID,lnoLastNumber,lnoDescription,YearID) VALUES(" & comm_lw_depID & ", " & eLastNo.Complaint & ",0,'Complaint'," & comm_lw_YearID & ")")
+            OAccessTrans.InsertStatement("INSERT INTO LastNo(depID,lnoType_lstID,lnoLastNumber,lnoDescription,YearID) VALUES(?, " & eLastNo.Complaint & ",0,'Complaint',?)", comm_lw_depID, comm_lw_YearID)
         End If
         wl_ComplaintNo = OAccessTrans.GetSingleValue("SELECT lnoLastNumber FROM LastNo WHERE lnoType_lstID = " & eLastNo.Complaint)
         wl_ComplaintNo = wl_ComplaintNo + 1
@@ -808,7 +796,7 @@ Partial Public Class frmComplaint
 
     Private Sub wp_FillComboCustomer()
         Try
-            cboCustomer.DataSource = clsDataStore.Access.FillStatement("SELECT cusID, CusName FROM Customer WHERE cusIsActive = " & ClsValueParser.BooleanValue(True) & " ORDER BY CusName")
+            cboCustomer.DataSource = clsDataStore.Access.FillStatement("SELECT cusID, CusName FROM Customer WHERE cusIsActive = ? ORDER BY CusName", True)
             cboCustomer.DisplayMember = "CusName"
             cboCustomer.ValueMember = "cusID"
             If cboCustomer.Items.Count > 0 Then cboCustomer.SelectedIndex = -1
@@ -823,7 +811,7 @@ Partial Public Class frmComplaint
     Private Sub wp_FillCboSearch(ByVal Cbo As ComboBox)
         Dim ls_Text As String = Cbo.Text
         Try
-            Cbo.DataSource = clsDataStore.Access.FillStatement("SELECT cusID, cusName FROM Customer WHERE cusName LIKE '%" & ls_Text.Replace("'", "''") & "%' AND cusIsActive = " & ClsValueParser.BooleanValue(True) & " ORDER BY cusName")
+            Cbo.DataSource = clsDataStore.Access.FillStatement("SELECT cusID, cusName FROM Customer WHERE cusName LIKE ? AND cusIsActive = ? ORDER BY cusName", "%" & ls_Text & "%", True)
             Cbo.DisplayMember = "cusName"
             Cbo.ValueMember = "cusID"
             If Cbo.Items.Count > 0 Then Cbo.SelectedIndex = -1
@@ -835,7 +823,7 @@ Partial Public Class frmComplaint
 
     Private Sub wp_FillComboComplaintType()
         Try
-            cboComplaintType.DataSource = clsDataStore.Access.FillStatement("SELECT lstID, lstName FROM sysChild WHERE pstID = " & esysParent.ComplaintType & " AND lstIsActive = " & ClsValueParser.BooleanValue(True) & " ORDER BY lstName")
+            cboComplaintType.DataSource = clsDataStore.Access.FillStatement("SELECT lstID, lstName FROM sysChild WHERE pstID = " & esysParent.ComplaintType & " AND lstIsActive = ? ORDER BY lstName", True)
             cboComplaintType.DisplayMember = "lstName"
             cboComplaintType.ValueMember = "lstID"
             If cboComplaintType.Items.Count > 0 Then cboComplaintType.SelectedIndex = -1

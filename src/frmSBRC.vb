@@ -45,7 +45,7 @@ Public Class frmSBRC
             If IsNothing(cboTax.SelectedValue) Then
                 txtRCAmount.Text = Math.Round(Val(txtAmount.Text), 2)
             Else
-                ld_Percentage = Val(clsDataStore.Access.GetSingleValue("SELECT taxPercentage FROM Tax WHERE taxID = " & cboTax.SelectedValue) & "")
+                ld_Percentage = Val(clsDataStore.Access.GetSingleValue("SELECT taxPercentage FROM Tax WHERE taxID = ?", cboTax.SelectedValue) & "")
                 txtRCAmount.Text = Math.Round(CDbl(txtAmount.Text) * 100 / (100 + ld_Percentage), 2)
             End If
         Catch ex As Exception
@@ -55,7 +55,7 @@ Public Class frmSBRC
 
     Private Sub wp_Fill() Implements ITransaction.wp_Fill
         Try
-            cboTax.DataSource = clsDataStore.Access.FillStatement("SELECT taxID, taxName FROM Tax WHERE taxIsActive = " & ClsValueParser.BooleanValue(True) & " ORDER BY taxName")
+            cboTax.DataSource = clsDataStore.Access.FillStatement("SELECT taxID, taxName FROM Tax WHERE taxIsActive = ? ORDER BY taxName", True)
             cboTax.DisplayMember = "taxName"
             cboTax.ValueMember = "taxID"
             If cboTax.Items.Count > 0 Then cboTax.SelectedIndex = -1

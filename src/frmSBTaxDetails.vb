@@ -97,7 +97,7 @@ Public Class frmSBTaxDetails
 
     Private Sub wp_Fill() Implements ITransaction.wp_Fill
         Try
-            cboTax.DataSource = clsDataStore.Access.FillStatement("SELECT taxID, taxName, taxPercentage, taxAddDeduct FROM Tax WHERE taxIsActive = " & ClsValueParser.BooleanValue(True) & " ORDER BY taxName")
+            cboTax.DataSource = clsDataStore.Access.FillStatement("SELECT taxID, taxName, taxPercentage, taxAddDeduct FROM Tax WHERE taxIsActive = ? ORDER BY taxName", True)
             cboTax.DisplayMember = "taxName"
             cboTax.ValueMember = "taxID"
             odt_Tax.DefaultView.RowFilter = "IsDeleted = FALSE"

@@ -370,7 +370,7 @@ Partial Public Class frmService_Bill
     Private Sub wp_CheckBillSeries()
         Dim lb_IsAuto As Boolean
         Try
-            lb_IsAuto = clsDataStore.Access.GetSingleValue("SELECT depSerBill_IsAuto FROM Department WHERE depID = " & comm_lw_depID)
+            lb_IsAuto = clsDataStore.Access.GetSingleValue("SELECT depSerBill_IsAuto FROM Department WHERE depID = ?", comm_lw_depID)
             lblBillSeries.Visible = lb_IsAuto
             txtBillSeries.Visible = lb_IsAuto
         Catch ex As Exception
@@ -383,7 +383,7 @@ Partial Public Class frmService_Bill
     ''' </summary>
     Private Sub wp_FillGridBillHeader()
         Try
-            grdServiceBillHeader.DataSource = clsDataStore.Access.FillStatement("SELECT TOP 10 bhsID, bhsNumber, bhsDate, bhsBillingName, bhsAmountBilled FROM BillHeaderService WHERE depID = " & comm_lw_depID & " AND YearID = " & comm_lw_YearID & " ORDER BY bhsNumber DESC")
+            grdServiceBillHeader.DataSource = clsDataStore.Access.FillStatement("SELECT TOP 10 bhsID, bhsNumber, bhsDate, bhsBillingName, bhsAmountBilled FROM BillHeaderService WHERE depID = ? AND YearID = ? ORDER BY bhsNumber DESC", comm_lw_depID, comm_lw_YearID)
             grdServiceBillHeader.ClearSelection()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
@@ -395,9 +395,16 @@ Partial Public Class frmService_Bill
     ''' </summary>
     Private Sub wp_FillGridBillDetails()
         Try
-            clsDataStore.Access.FillStatement("SELECT BillDetailService.bdsID, BillDetailService.bhsID, BillDetailService.nproID AS nProID, ProductNonStock.nproName AS nProName, " & _
+            For Each lo_Saved As DataRow In clsDataStore.Access.FillStatement("SELECT BillDetailService.bdsID, BillDetailService.bhsID, BillDetailService.nproID AS nProID, ProductNonStock.nproName AS nProName, " & _
                 "BillDetailService.bdsDescription, BillDetailService.bdsRate, BillDetailService.bdsQty, BillDetailService.bdsAmount " & _
-                "FROM BillDetailService LEFT JOIN ProductNonStock ON BillDetailService.nproID = ProductNonStock.nproID WHERE BillDetailService.bhsID = " & wl_BhsID, odt_SBillDetails)
+                "FROM BillDetailService LEFT JOIN ProductNonStock ON BillDetailService.nproID = ProductNonStock.nproID WHERE BillDetailService.bhsID = ?", wl_BhsID).Rows
+                Dim lo_Row As DataRow = odt_SBillDetails.NewRow()
+                For Each lo_Column As DataColumn In lo_Saved.Table.Columns
+                    lo_Row(lo_Column.ColumnName) = lo_Saved(lo_Column)
+                Next
+                odt_SBillDetails.Rows.Add(lo_Row)
+                lo_Row.AcceptChanges()
+            Next
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         End Try

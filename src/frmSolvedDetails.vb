@@ -49,11 +49,8 @@ Public Class frmSolvedDetails
     Private Sub wp_Edit() Implements ITransaction.wp_Edit
         Dim ls_Sql As String
         Try
-            ls_Sql = "UPDATE ServiceHistory SET svhCompletedDate = '" & Format(dtpSolvedDate.Value.Date, "yyyy/MM/dd") & "', " & _
-                     "svhCompleted_EmpID = " & cboTechnician.SelectedValue & ", " & _
-                     "svhRemarks = '" & Trim(txtWorkDone.Text).Replace("'", "''") & "', " & _
-                     "svhRecordNo = '" & Trim(txtRecordNo.Text).Replace("'", "''") & "' WHERE svhID = " & wl_SvhID
-            clsDataStore.Access.UpdateStatement(ls_Sql)
+            ls_Sql = "UPDATE ServiceHistory SET svhCompletedDate = ?, svhCompleted_EmpID = ?, svhRemarks = ?, svhRecordNo = ? WHERE svhID = ?"
+            clsDataStore.Access.UpdateStatement(ls_Sql, dtpSolvedDate.Value.Date, cboTechnician.SelectedValue, Trim(txtWorkDone.Text), Trim(txtRecordNo.Text), wl_SvhID)
             If Not IsNothing(objfrmServiceSolved) Then
                 objfrmServiceSolved.SolvedDate = dtpSolvedDate.Text
             End If
@@ -66,7 +63,7 @@ Public Class frmSolvedDetails
 
     Private Sub wp_Fill() Implements ITransaction.wp_Fill
         Try
-            cboTechnician.DataSource = clsDataStore.Access.FillStatement("SELECT empID, empName FROM Employee WHERE dsgID = 193 AND empIsActive = " & ClsValueParser.BooleanValue(True) & " ORDER BY empName")
+            cboTechnician.DataSource = clsDataStore.Access.FillStatement("SELECT empID, empName FROM Employee WHERE dsgID = 193 AND empIsActive = ? ORDER BY empName", True)
             cboTechnician.DisplayMember = "empName"
             cboTechnician.ValueMember = "empID"
             If cboTechnician.Items.Count > 0 Then cboTechnician.SelectedIndex = -1
@@ -79,9 +76,9 @@ Public Class frmSolvedDetails
     ''' The technician it was assigned to is offered as the one who solved it.
     ''' </summary>
     Private Sub wp_Retrieve() Implements ITransaction.wp_Retrieve
-        Dim odt As New DataTable
+        Dim odt As DataTable
         Try
-            clsDataStore.Access.FillStatement("SELECT svhAssigned_empId, svhRecordNo FROM ServiceHistory WHERE svhID = " & wl_SvhID, odt)
+            odt = clsDataStore.Access.FillStatement("SELECT svhAssigned_empId, svhRecordNo FROM ServiceHistory WHERE svhID = ?", wl_SvhID)
             If odt.Rows.Count > 0 Then
                 cboTechnician.SelectedValue = odt.Rows(0)("svhAssigned_empId")
                 txtRecordNo.Text = odt.Rows(0)("svhRecordNo").ToString()
