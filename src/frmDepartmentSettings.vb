@@ -30,9 +30,8 @@ Public Class frmDepartmentSettings
     Private Sub wp_Edit() Implements IMaster.wp_Edit
         Dim ls_Name As String = Trim(txtName.Text).Replace("'", "''")
         Try
-            clsDataStore.Access.UpdateStatement("UPDATE Department SET depName = '" & ls_Name & "', " & _
-                                                "depAddress = '" & Trim(txtAddress.Text).Replace("'", "''") & "', " & _
-                                                "depTaxNo = '" & Trim(txtTaxNo.Text).Replace("'", "''") & "' WHERE depID = " & comm_lw_depID)
+            clsDataStore.Access.UpdateStatement("UPDATE Department SET depName = ?, depAddress = ?, depTaxNo = ? WHERE depID = ?", _
+                                                Trim(txtName.Text), Trim(txtAddress.Text), Trim(txtTaxNo.Text), comm_lw_depID)
             clsDataStore.Access.UpdateStatement_Department("UPDATE multiDepartment SET mdepName = '" & ls_Name & "' WHERE mdepID = " & comm_lw_depID)
             wp_GetDepDetails(comm_lw_depID)
             MsgBox("Settings Saved", MsgBoxStyle.Information, "ORGANiZER")
@@ -47,7 +46,7 @@ Public Class frmDepartmentSettings
     Private Sub wp_Retrieve() Implements IMaster.wp_Retrieve
         Dim ldt_Department As New DataTable
         Try
-            clsDataStore.Access.FillStatement("SELECT depName, depAddress, depTaxNo FROM Department WHERE depID = " & comm_lw_depID, ldt_Department)
+            ldt_Department = clsDataStore.Access.FillStatement("SELECT depName, depAddress, depTaxNo FROM Department WHERE depID = ?", comm_lw_depID)
             If ldt_Department.Rows.Count > 0 Then
                 txtName.Text = IIf(IsDBNull(ldt_Department.Rows(0)("depName")), "", ldt_Department.Rows(0)("depName"))
                 txtAddress.Text = IIf(IsDBNull(ldt_Department.Rows(0)("depAddress")), "", ldt_Department.Rows(0)("depAddress"))

@@ -45,17 +45,16 @@ Public Class frmNewAMC
         Try
             OAccessTrans.BeginTransaction()
             If Val(OAccessTrans.GetSingleValue("SELECT lnoID FROM LastNo WHERE lnoType_lstID = " & eLastNo.CardNo) & "") = 0 Then
-                OAccessTrans.InsertStatement("INSERT INTO LastNo(depID,lnoType_lstID,lnoLastNumber,lnoDescription,YearID) VALUES(" & comm_lw_depID & ", " & eLastNo.CardNo & ",0,'CardNo'," & comm_lw_YearID & ")")
+                OAccessTrans.InsertStatement("INSERT INTO LastNo(depID,lnoType_lstID,lnoLastNumber,lnoDescription,YearID) VALUES(?, " & eLastNo.CardNo & ",0,'CardNo',?)", comm_lw_depID, comm_lw_YearID)
             End If
             ll_CardNo = OAccessTrans.GetSingleValue("SELECT lnoLastNumber FROM LastNo WHERE lnoType_lstID = " & eLastNo.CardNo) + 1
             ls_Sql = "INSERT INTO SerialNo(cusID, srnCardNo, srnBillingType_lstID, srnWarrantyType_lstID, srnSerialNumber, srnBrandName, SrnModelName, srnTon, " & _
-                     "srnInstallationName, srnInstallationAddress, srnInstallationTelephone, srnAmcDate, srnAmcExpireDate, srnAmcAmount, srnRemarks) VALUES(" & _
-                     cboCustomer.SelectedValue & ", " & ll_CardNo & ", 4, " & Val(cboType.SelectedValue & "") & ", '" & wf_Text(txtSerialNo) & "', '" & _
-                     wf_Text(txtBrandName) & "', '" & wf_Text(txtModelName) & "', '" & wf_Text(txtTonnage) & "', '" & wf_Text(txtName) & "', '" & _
-                     wf_Text(txtAddress) & "', '" & wf_Text(txtPhone) & "', '" & Format(dtpAMCDate.Value.Date, "yyyy/MM/dd") & "', '" & _
-                     Format(dtpAMCExpiryDate.Value.Date, "yyyy/MM/dd") & "', " & Val(txtAMCAmount.Text) & ", '" & wf_Text(txtNote) & "')"
-            OAccessTrans.InsertStatement(ls_Sql)
-            OAccessTrans.UpdateStatement("UPDATE LastNo SET lnoLastNumber = " & ll_CardNo & " WHERE lnoType_lstID = " & eLastNo.CardNo)
+                     "srnInstallationName, srnInstallationAddress, srnInstallationTelephone, srnAmcDate, srnAmcExpireDate, srnAmcAmount, srnRemarks) " & _
+                     "VALUES(?, ?, 4, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)"
+            OAccessTrans.InsertStatement(ls_Sql, CLng(cboCustomer.SelectedValue), ll_CardNo, CLng(Val(cboType.SelectedValue & "")), wf_Text(txtSerialNo), _
+                                         wf_Text(txtBrandName), wf_Text(txtModelName), wf_Text(txtTonnage), wf_Text(txtName), wf_Text(txtAddress), _
+                                         wf_Text(txtPhone), dtpAMCDate.Value.Date, dtpAMCExpiryDate.Value.Date, Val(txtAMCAmount.Text), wf_Text(txtNote))
+            OAccessTrans.UpdateStatement("UPDATE LastNo SET lnoLastNumber = ? WHERE lnoType_lstID = " & eLastNo.CardNo, ll_CardNo)
             OAccessTrans.CommitTransaction()
             MsgBox("New Card No. " & ll_CardNo, MsgBoxStyle.Information, "Service - New AMC")
             wp_Clear()
@@ -87,10 +86,10 @@ Public Class frmNewAMC
     End Sub
 
     Private Sub wp_Fill() Implements ITransaction.wp_Fill
-        cboCustomer.DataSource = clsDataStore.Access.FillStatement("SELECT cusID, cusName FROM Customer WHERE cusIsActive = " & ClsValueParser.BooleanValue(True) & " ORDER BY cusName")
+        cboCustomer.DataSource = clsDataStore.Access.FillStatement("SELECT cusID, cusName FROM Customer WHERE cusIsActive = ? ORDER BY cusName", True)
         cboCustomer.DisplayMember = "cusName"
         cboCustomer.ValueMember = "cusID"
-        cboType.DataSource = clsDataStore.Access.FillStatement("SELECT lstID, lstName FROM sysChild WHERE pstID = " & esysParent.WarrantyType & " AND lstIsActive = " & ClsValueParser.BooleanValue(True))
+        cboType.DataSource = clsDataStore.Access.FillStatement("SELECT lstID, lstName FROM sysChild WHERE pstID = " & esysParent.WarrantyType & " AND lstIsActive = ?", True)
         cboType.DisplayMember = "lstName"
         cboType.ValueMember = "lstID"
     End Sub
@@ -156,7 +155,7 @@ Public Class frmNewAMC
     Private Sub cboCustomer_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCustomer.SelectionChangeCommitted
         Dim odt As New DataTable
         Try
-            clsDataStore.Access.FillStatement("SELECT cusName, cusAddress, cusTelephone FROM Customer WHERE cusID = " & cboCustomer.SelectedValue, odt)
+            odt = clsDataStore.Access.FillStatement("SELECT cusName, cusAddress, cusTelephone FROM Customer WHERE cusID = ?", CLng(cboCustomer.SelectedValue))
             If odt.Rows.Count > 0 Then
                 txtName.Text = odt.Rows(0)("cusName").ToString()
                 txtAddress.Text = odt.Rows(0)("cusAddress").ToString()
@@ -175,7 +174,7 @@ Public Class frmNewAMC
     End Sub
 
     Private Function wf_Text(ByVal Box As TextBox) As String
-        Return Trim(Box.Text).Replace("'", "''")
+        Return Trim(Box.Text)
     End Function
 
 End Class

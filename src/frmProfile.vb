@@ -30,7 +30,7 @@ Public Class frmProfile
                 Exit Function
             End If
 
-            ll_ProID = CLng(clsDataStore.Access.GetSingleValue("SELECT proID FROM Profile WHERE proName = '" & Trim(txtName.Text.Replace("'", "''")) & "'"))
+            ll_ProID = CLng(clsDataStore.Access.GetSingleValue("SELECT proID FROM Profile WHERE proName = ?", Trim(txtName.Text)))
             If ll_ProID > 0 And ll_ProID <> wl_ProID Then
                 wf_Isvalid = False
                 epProfile.SetError(txtName, "Profile Name already exists, Please enter a different Profile Name")
@@ -48,7 +48,7 @@ Public Class frmProfile
         Dim TRN As New clsDataStore.Access.Transaction
         Try
             TRN.BeginTransaction()
-            wl_ProID = TRN.InsertStatement("INSERT INTO Profile(proName) VALUES('" & Trim(txtName.Text.Replace("'", "''")) & "')")
+            wl_ProID = TRN.InsertStatement("INSERT INTO Profile(proName) VALUES(?)", Trim(txtName.Text))
             wp_SaveRights(TRN)
             TRN.CommitTransaction()
 
@@ -64,8 +64,8 @@ Public Class frmProfile
         Dim TRN As New clsDataStore.Access.Transaction
         Try
             TRN.BeginTransaction()
-            TRN.UpdateStatement("UPDATE Profile SET proName = '" & Trim(txtName.Text.Replace("'", "''")) & "' WHERE proID = " & wl_ProID)
-            TRN.DeleteStatement("DELETE FROM ProfileRights WHERE proID = " & wl_ProID)
+            TRN.UpdateStatement("UPDATE Profile SET proName = ? WHERE proID = ?", Trim(txtName.Text), wl_ProID)
+            TRN.DeleteStatement("DELETE FROM ProfileRights WHERE proID = ?", wl_ProID)
             wp_SaveRights(TRN)
             TRN.CommitTransaction()
 
@@ -105,8 +105,8 @@ Public Class frmProfile
                  MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
 
                 TRN.BeginTransaction()
-                TRN.DeleteStatement("DELETE FROM ProfileRights WHERE proID = " & wl_ProID)
-                TRN.DeleteStatement("DELETE FROM Profile WHERE proID = " & wl_ProID)
+                TRN.DeleteStatement("DELETE FROM ProfileRights WHERE proID = ?", wl_ProID)
+                TRN.DeleteStatement("DELETE FROM Profile WHERE proID = ?", wl_ProID)
                 TRN.CommitTransaction()
 
                 wp_FillGridProfile()
@@ -132,7 +132,7 @@ Public Class frmProfile
 
     Private Sub wp_Retrieve() Implements ITransaction.wp_Retrieve
         Try
-            txtName.Text = CStr(clsDataStore.Access.GetSingleValue("SELECT proName FROM Profile WHERE proID = " & wl_ProID))
+            txtName.Text = CStr(clsDataStore.Access.GetSingleValue("SELECT proName FROM Profile WHERE proID = ?", wl_ProID))
             lblDisplay.Text = txtName.Text
             wp_FillRights()
         Catch ex As Exception
@@ -279,7 +279,7 @@ Public Class frmProfile
             Next
 
             If wl_ProID <> 0 Then
-                clsDataStore.Access.FillStatement("SELECT * FROM ProfileRights WHERE proID = " & wl_ProID, ldt_Rights)
+                ldt_Rights = clsDataStore.Access.FillStatement("SELECT * FROM ProfileRights WHERE proID = ?", wl_ProID)
                 For Each lo_Right As DataRow In ldt_Rights.Rows
                     For Each lo_Row In odt_Rights.Select("modID = " & lo_Right("modID"))
                         For Each ls_Right As String In wa_Rights
@@ -318,14 +318,9 @@ Public Class frmProfile
     ''' </summary>
     Private Sub wp_SaveRights(ByVal TRN As clsDataStore.Access.Transaction)
         For Each lo_Row As DataRow In odt_Rights.Rows
-            TRN.InsertStatement("INSERT INTO ProfileRights(proID,modID,prigCanAdd,prigCanModify,prigCanView,prigCanDelete,prigCanPrint,prigCanCancel) VALUES(" & _
-                                wl_ProID & "," & lo_Row("modID") & "," & _
-                                ClsValueParser.BooleanValue(lo_Row("prigCanAdd")) & "," & _
-                                ClsValueParser.BooleanValue(lo_Row("prigCanModify")) & "," & _
-                                ClsValueParser.BooleanValue(lo_Row("prigCanView")) & "," & _
-                                ClsValueParser.BooleanValue(lo_Row("prigCanDelete")) & "," & _
-                                ClsValueParser.BooleanValue(lo_Row("prigCanPrint")) & "," & _
-                                ClsValueParser.BooleanValue(lo_Row("prigCanCancel")) & ")")
+            TRN.InsertStatement("INSERT INTO ProfileRights(proID,modID,prigCanAdd,prigCanModify,prigCanView,prigCanDelete,prigCanPrint,prigCanCancel) VALUES(?,?,?,?,?,?,?,?)", _
+                                wl_ProID, lo_Row("modID"), CBool(lo_Row("prigCanAdd")), CBool(lo_Row("prigCanModify")), CBool(lo_Row("prigCanView")), _
+                                CBool(lo_Row("prigCanDelete")), CBool(lo_Row("prigCanPrint")), CBool(lo_Row("prigCanCancel")))
         Next
     End Sub
 

@@ -24,14 +24,14 @@ Public Class frmRegister
     End Function
 
     Private Function wf_Text(ByVal Box As TextBox) As String
-        Return "'" & Trim(Box.Text).Replace("'", "''") & "'"
+        Return Trim(Box.Text)
     End Function
 
     Private Sub wp_Add() Implements IMaster.wp_Add
         Try
-            clsDataStore.Access.InsertStatement("INSERT INTO LicensedTo(licName,licContactPerson,licAddress,licTelephone,licMobile,licEmail,licwebsite,licNotes,licRegistrationDate) VALUES(" & _
-                wf_Text(txtName) & "," & wf_Text(txtContactPerson) & "," & wf_Text(txtAddress) & "," & wf_Text(txtTelephone) & "," & _
-                wf_Text(txtMobile) & "," & wf_Text(txtEmail) & "," & wf_Text(txtWebsite) & "," & wf_Text(txtNotes) & ",'" & Format(Today, "yyyy/MM/dd") & "')")
+            clsDataStore.Access.InsertStatement("INSERT INTO LicensedTo(licName,licContactPerson,licAddress,licTelephone,licMobile,licEmail,licwebsite,licNotes,licRegistrationDate) VALUES(?,?,?,?,?,?,?,?,?)", _
+                wf_Text(txtName), wf_Text(txtContactPerson), wf_Text(txtAddress), wf_Text(txtTelephone), _
+                wf_Text(txtMobile), wf_Text(txtEmail), wf_Text(txtWebsite), wf_Text(txtNotes), Today)
             MsgBox("Record Save Sucessfully", MsgBoxStyle.Information, "ORGANiZER")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
@@ -40,10 +40,10 @@ Public Class frmRegister
 
     Private Sub wp_Edit() Implements IMaster.wp_Edit
         Try
-            clsDataStore.Access.UpdateStatement("UPDATE LicensedTo SET licName = " & wf_Text(txtName) & ", licContactPerson = " & wf_Text(txtContactPerson) & _
-                ", licAddress = " & wf_Text(txtAddress) & ", licTelephone = " & wf_Text(txtTelephone) & ", licMobile = " & wf_Text(txtMobile) & _
-                ", licEmail = " & wf_Text(txtEmail) & ", licwebsite = " & wf_Text(txtWebsite) & ", licNotes = " & wf_Text(txtNotes) & _
-                " WHERE licID = " & wl_LicID)
+            clsDataStore.Access.UpdateStatement("UPDATE LicensedTo SET licName = ?, licContactPerson = ?, licAddress = ?, licTelephone = ?, licMobile = ?, " & _
+                "licEmail = ?, licwebsite = ?, licNotes = ? WHERE licID = ?", _
+                wf_Text(txtName), wf_Text(txtContactPerson), wf_Text(txtAddress), wf_Text(txtTelephone), wf_Text(txtMobile), _
+                wf_Text(txtEmail), wf_Text(txtWebsite), wf_Text(txtNotes), wl_LicID)
             MsgBox("Record Save Sucessfully", MsgBoxStyle.Information, "ORGANiZER")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")

@@ -40,19 +40,18 @@ Public Class frmRenewAMC
         Try
             OAccessTrans.BeginTransaction()
             If Val(OAccessTrans.GetSingleValue("SELECT lnoID FROM LastNo WHERE lnoType_lstID = " & eLastNo.CardNo) & "") = 0 Then
-                OAccessTrans.InsertStatement("INSERT INTO LastNo(depID,lnoType_lstID,lnoLastNumber,lnoDescription,YearID) VALUES(" & comm_lw_depID & ", " & eLastNo.CardNo & ",0,'CardNo'," & comm_lw_YearID & ")")
+                OAccessTrans.InsertStatement("INSERT INTO LastNo(depID,lnoType_lstID,lnoLastNumber,lnoDescription,YearID) VALUES(?, " & eLastNo.CardNo & ",0,'CardNo',?)", comm_lw_depID, comm_lw_YearID)
             End If
             ll_CardNo = OAccessTrans.GetSingleValue("SELECT lnoLastNumber FROM LastNo WHERE lnoType_lstID = " & eLastNo.CardNo) + 1
             ls_Sql = "INSERT INTO SerialNo(proID, cusID, RegID, iadID, srnold_SrnID, srnSerialNumber, srnCompressorNo, srnFanMotorNo, srnBrandName, SrnModelName, srnTon, " & _
                      "srnCardNo, srnBillingType_lstID, srnWarrantyType_lstID, srnParentInvoiceNo, srnParentInvoiceDate, srnInstalledDate, srnInstalledAT, " & _
                      "srnInstallationName, srnInstallationAddress, srnInstallationTelephone, srnAmcDate, srnAmcExpireDate, srnAmcAmount, srnRemarks) " & _
                      "SELECT proID, cusID, RegID, iadID, srnID, srnSerialNumber, srnCompressorNo, srnFanMotorNo, srnBrandName, SrnModelName, srnTon, " & _
-                     ll_CardNo & ", srnBillingType_lstID, " & Val(cboType.SelectedValue & "") & ", srnParentInvoiceNo, srnParentInvoiceDate, srnInstalledDate, srnInstalledAT, " & _
-                     "srnInstallationName, srnInstallationAddress, srnInstallationTelephone, '" & Format(dtpAMCDate.Value.Date, "yyyy/MM/dd") & "', '" & _
-                     Format(dtpAMCExpiryDate.Value.Date, "yyyy/MM/dd") & "', " & Val(txtAMCAmount.Text) & ", srnRemarks FROM SerialNo WHERE srnID = " & wl_SrnID
-            OAccessTrans.InsertStatement(ls_Sql)
-            OAccessTrans.UpdateStatement("UPDATE SerialNo SET srnCancelledDate = '" & Format(Today, "yyyy/MM/dd") & "', srnCancelledReason = 'Renewed as Card No. " & ll_CardNo & "' WHERE srnID = " & wl_SrnID)
-            OAccessTrans.UpdateStatement("UPDATE LastNo SET lnoLastNumber = " & ll_CardNo & " WHERE lnoType_lstID = " & eLastNo.CardNo)
+                     "?, srnBillingType_lstID, ?, srnParentInvoiceNo, srnParentInvoiceDate, srnInstalledDate, srnInstalledAT, " & _
+                     "srnInstallationName, srnInstallationAddress, srnInstallationTelephone, ?, ?, ?, srnRemarks FROM SerialNo WHERE srnID = ?"
+            OAccessTrans.InsertStatement(ls_Sql, ll_CardNo, CLng(Val(cboType.SelectedValue & "")), dtpAMCDate.Value.Date, dtpAMCExpiryDate.Value.Date, Val(txtAMCAmount.Text), wl_SrnID)
+            OAccessTrans.UpdateStatement("UPDATE SerialNo SET srnCancelledDate = ?, srnCancelledReason = ? WHERE srnID = ?", Today, "Renewed as Card No. " & ll_CardNo, wl_SrnID)
+            OAccessTrans.UpdateStatement("UPDATE LastNo SET lnoLastNumber = ? WHERE lnoType_lstID = " & eLastNo.CardNo, ll_CardNo)
             OAccessTrans.CommitTransaction()
             MsgBox("Card No. " & wl_CardNo & " is renewed as Card No. " & ll_CardNo, MsgBoxStyle.Information, "Service - Renew AMC")
             wp_Clear()
@@ -85,7 +84,7 @@ Public Class frmRenewAMC
     End Sub
 
     Private Sub wp_Fill() Implements ITransaction.wp_Fill
-        cboType.DataSource = clsDataStore.Access.FillStatement("SELECT lstID, lstName FROM sysChild WHERE pstID = " & esysParent.WarrantyType & " AND lstIsActive = " & ClsValueParser.BooleanValue(True))
+        cboType.DataSource = clsDataStore.Access.FillStatement("SELECT lstID, lstName FROM sysChild WHERE pstID = " & esysParent.WarrantyType & " AND lstIsActive = ?", True)
         cboType.DisplayMember = "lstName"
         cboType.ValueMember = "lstID"
     End Sub
@@ -99,8 +98,8 @@ Public Class frmRenewAMC
         Dim ll_CardNo As Long = wl_CardNo
         Try
             wp_Clear()
-            clsDataStore.Access.FillStatement("SELECT srnID, srnCardNo, srnInstallationName, srnSerialNumber, srnBrandName, SrnModelName, srnTon, srnWarrantyType_lstID, srnAmcExpireDate, srnAmcAmount " & _
-                                              "FROM SerialNo WHERE srnCancelledDate IS NULL AND srnCardNo = " & ll_CardNo, odt)
+            odt = clsDataStore.Access.FillStatement("SELECT srnID, srnCardNo, srnInstallationName, srnSerialNumber, srnBrandName, SrnModelName, srnTon, srnWarrantyType_lstID, srnAmcExpireDate, srnAmcAmount " & _
+                                                    "FROM SerialNo WHERE srnCancelledDate IS NULL AND srnCardNo = ?", ll_CardNo)
             If odt.Rows.Count = 0 Then
                 MsgBox("Card No. does not exists !", MsgBoxStyle.Exclamation, "Invalid Card No.")
                 Exit Sub
@@ -217,7 +216,7 @@ Public Class frmRenewAMC
     Private Sub wp_FillGridRenewAMC()
         Try
             grdRenewAMC.DataSource = clsDataStore.Access.FillStatement("SELECT srnID, srnCardNo, srnInstallationName, srnAmcExpireDate FROM SerialNo " & _
-                "WHERE srnCardNo > 0 AND srnCancelledDate IS NULL AND srnAmcExpireDate <= '" & Format(dtpExpiringTill.Value.Date, "yyyy/MM/dd") & "' ORDER BY srnAmcExpireDate")
+                "WHERE srnCardNo > 0 AND srnCancelledDate IS NULL AND srnAmcExpireDate <= ? ORDER BY srnAmcExpireDate", dtpExpiringTill.Value.Date)
             grdRenewAMC.Columns(0).Visible = False
             grdRenewAMC.Columns(1).HeaderText = "Card No."
             grdRenewAMC.Columns(2).HeaderText = "Installation Name"

@@ -32,15 +32,12 @@ Public Class frmWizard
         Try
             TRN.BeginTransaction()
             If grpEmployee.Enabled Then
-                TRN.UpdateStatement("INSERT INTO Employee(empID,empName,empIsActive,empLogin,empPassword,proID,shwInservice) VALUES(1,'" & _
-                                    Trim(txtEmpName.Text).Replace("'", "''") & "'," & ClsValueParser.BooleanValue(True) & ",'" & _
-                                    Trim(txtLogin.Text).Replace("'", "''") & "','" & Trim(txtPassword.Text).Replace("'", "''") & "',1," & _
-                                    ClsValueParser.BooleanValue(True) & ")")
+                TRN.UpdateStatement("INSERT INTO Employee(empID,empName,empIsActive,empLogin,empPassword,proID,shwInservice) VALUES(1,?,?,?,?,1,?)", _
+                                    Trim(txtEmpName.Text), True, Trim(txtLogin.Text), Trim(txtPassword.Text), True)
             End If
             If grpCustomer.Enabled Then
-                TRN.InsertStatement("INSERT INTO Customer(cusName,cusAddress,cusTelephone,CusIsActive) VALUES('" & _
-                                    Trim(txtCusName.Text).Replace("'", "''") & "','" & Trim(txtCusAddress.Text).Replace("'", "''") & "','" & _
-                                    Trim(txtCusTelephone.Text).Replace("'", "''") & "'," & ClsValueParser.BooleanValue(True) & ")")
+                TRN.InsertStatement("INSERT INTO Customer(cusName,cusAddress,cusTelephone,CusIsActive) VALUES(?,?,?,?)", _
+                                    Trim(txtCusName.Text), Trim(txtCusAddress.Text), Trim(txtCusTelephone.Text), True)
             End If
             TRN.CommitTransaction()
             wb_Done = True
