@@ -58,16 +58,15 @@ Public Class frmCancelNSBill
         Dim ls_Sql As String
         Try
             OAccessTrans.BeginTransaction()
-            ls_Sql = "UPDATE BillHeaderNonStock SET nbihCancelledDate = '" & Format(dtpCancelDate.Value.Date, "yyyy/MM/dd") & _
-                "', nbihCancelledReason = '" & Trim(txtCancelRemarks.Text).Replace("'", "''") & "' WHERE nbihCancelledDate IS NULL AND nbihID = " & wl_BillHeaderID
-            If OAccessTrans.UpdateStatement(ls_Sql) = 0 Then
+            ls_Sql = "UPDATE BillHeaderNonStock SET nbihCancelledDate = ?, nbihCancelledReason = ? WHERE nbihCancelledDate IS NULL AND nbihID = ?"
+            If OAccessTrans.UpdateStatement(ls_Sql, dtpCancelDate.Value.Date, Trim(txtCancelRemarks.Text), wl_BillHeaderID) = 0 Then
                 MsgBox("The Bill is already cancelled.", MsgBoxStyle.Exclamation, "ORGANiZER")
             Else
-                ld_Billed = OAccessTrans.GetSingleValue("SELECT cusBilledAmount FROM Customer WHERE cusID = " & wl_CustomerID) - _
-                            OAccessTrans.GetSingleValue("SELECT nbihAmountBilled FROM BillHeaderNonStock WHERE nbihID = " & wl_BillHeaderID)
-                OAccessTrans.UpdateStatement("UPDATE Customer SET cusBilledAmount = " & Math.Round(ld_Billed, 2) & " WHERE cusID = " & wl_CustomerID)
-                OAccessTrans.UpdateStatement("UPDATE dcDetailNonStock SET nBidID = 0, ndcdBilledQty = 0 WHERE ndchID = " & wl_DCHeaderID & _
-                    " AND nBidID IN (SELECT nbidID FROM BillDetailsNonStock WHERE nbihID = " & wl_BillHeaderID & ")")
+                ld_Billed = OAccessTrans.GetSingleValue("SELECT cusBilledAmount FROM Customer WHERE cusID = ?", wl_CustomerID) - _
+                            OAccessTrans.GetSingleValue("SELECT nbihAmountBilled FROM BillHeaderNonStock WHERE nbihID = ?", wl_BillHeaderID)
+                OAccessTrans.UpdateStatement("UPDATE Customer SET cusBilledAmount = ? WHERE cusID = ?", Math.Round(ld_Billed, 2), wl_CustomerID)
+                OAccessTrans.UpdateStatement("UPDATE dcDetailNonStock SET nBidID = 0, ndcdBilledQty = 0 WHERE ndchID = ?" & _
+                    " AND nBidID IN (SELECT nbidID FROM BillDetailsNonStock WHERE nbihID = ?)", wl_DCHeaderID, wl_BillHeaderID)
             End If
             OAccessTrans.CommitTransaction()
         Catch ex As Exception

@@ -57,14 +57,14 @@ Public Class frmCancelNSDC
         Dim ldr_Row As DataRow
         Try
             OAccessTrans.BeginTransaction()
-            If OAccessTrans.UpdateStatement("UPDATE dcHeaderNonStock SET ndchCancelledDate = '" & Format(dtpCancelDate.Value.Date, "yyyy/MM/dd") & _
-                "', ndchCancelledReason = '" & Trim(txtCancelRemarks.Text).Replace("'", "''") & "' WHERE ndchCancelledDate IS NULL AND ndchID = " & wl_NDCHeaderID) = 0 Then
+            If OAccessTrans.UpdateStatement("UPDATE dcHeaderNonStock SET ndchCancelledDate = ?, ndchCancelledReason = ? WHERE ndchCancelledDate IS NULL AND ndchID = ?", _
+                dtpCancelDate.Value.Date, Trim(txtCancelRemarks.Text), wl_NDCHeaderID) = 0 Then
                 MsgBox("The DC is already cancelled.", MsgBoxStyle.Exclamation, "ORGANiZER")
             Else
                 For Each ldr_Row In odt_NDCDetails.Rows
                     If ldr_Row("ndcdID") <> 0 Then
-                        OAccessTrans.UpdateStatement("UPDATE poDetailNonStock SET npodQtyDelivered = npodQtyDelivered - " & CLng(ldr_Row("Qty")) & _
-                            " WHERE npodID = " & ldr_Row("npodID") & " AND npohID = " & wl_NPOID)
+                        OAccessTrans.UpdateStatement("UPDATE poDetailNonStock SET npodQtyDelivered = npodQtyDelivered - ? WHERE npodID = ? AND npohID = ?", _
+                            CLng(ldr_Row("Qty")), ldr_Row("npodID"), wl_NPOID)
                     End If
                 Next
             End If

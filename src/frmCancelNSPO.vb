@@ -28,8 +28,8 @@ Public Class frmCancelNSPO
     End Function
 
     Private Sub wp_Edit() Implements ITransaction.wp_Edit
-        clsDataStore.Access.UpdateStatement("UPDATE poHeaderNonStock SET npohCancelledDate = '" & Format(dtpCancelDate.Value.Date, "yyyy/MM/dd") & _
-            "', npohCancelledReason = '" & Trim(txtCancelRemarks.Text).Replace("'", "''") & "' WHERE npohID = " & wl_POHeaderID)
+        clsDataStore.Access.UpdateStatement("UPDATE poHeaderNonStock SET npohCancelledDate = ?, npohCancelledReason = ? WHERE npohID = ?", _
+            dtpCancelDate.Value.Date, Trim(txtCancelRemarks.Text), wl_POHeaderID)
     End Sub
 
     Private Sub wp_Add() Implements ITransaction.wp_Add

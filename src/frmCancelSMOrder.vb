@@ -59,12 +59,11 @@ Public Class frmCancelSMOrder
             OAccessTrans.BeginTransaction()
             If wl_PcoID <> 0 Then
                 ls_SQL = "UPDATE ParentCompany SET pcoBilledAmount = pcoBilledAmount - " & _
-                         "(SELECT orhAmountBilled FROM OrderHeader WHERE orhID = " & wl_OrhID & ") WHERE pcoID = " & wl_PcoID
-                OAccessTrans.UpdateStatement(ls_SQL)
+                         "(SELECT orhAmountBilled FROM OrderHeader WHERE orhID = ?) WHERE pcoID = ?"
+                OAccessTrans.UpdateStatement(ls_SQL, wl_OrhID, wl_PcoID)
             End If
-            ls_SQL = "UPDATE OrderHeader SET orhCancelledDate = '" & Format(dtpCancelDate.Value.Date, "yyyy/MM/dd") & "'," & _
-                     "orhCancelledReason = '" & Trim(txtCancelRemarks.Text).Replace("'", "''") & "' WHERE orhID = " & wl_OrhID
-            OAccessTrans.UpdateStatement(ls_SQL)
+            ls_SQL = "UPDATE OrderHeader SET orhCancelledDate = ?, orhCancelledReason = ? WHERE orhID = ?"
+            OAccessTrans.UpdateStatement(ls_SQL, dtpCancelDate.Value.Date, Trim(txtCancelRemarks.Text), wl_OrhID)
             OAccessTrans.CommitTransaction()
             MsgBox("Order is Cancelled", MsgBoxStyle.Information, "ORGANiZER")
         Catch ex As Exception

@@ -90,8 +90,8 @@ Public Class frmDBOrderDetails
     Private Sub wp_Fill() Implements ITransaction.wp_Fill
         Dim ls_SQL As String
         Try
-            ls_SQL = "SELECT proID, proName FROM Product WHERE proIsActive = " & ClsValueParser.BooleanValue(True) & " ORDER BY proName"
-            cboProduct.DataSource = clsDataStore.Access.FillStatement(ls_SQL)
+            ls_SQL = "SELECT proID, proName FROM Product WHERE proIsActive = ? ORDER BY proName"
+            cboProduct.DataSource = clsDataStore.Access.FillStatement(ls_SQL, True)
             cboProduct.DisplayMember = "proName"
             cboProduct.ValueMember = "proID"
             If cboProduct.Items.Count > 0 Then cboProduct.SelectedIndex = -1
@@ -134,7 +134,7 @@ Public Class frmDBOrderDetails
     Private Sub cboProduct_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboProduct.SelectionChangeCommitted
         Dim lo_Price As Object
         Try
-            lo_Price = clsDataStore.Access.GetSingleValue("SELECT proStreetPrice FROM Product WHERE proID = " & cboProduct.SelectedValue)
+            lo_Price = clsDataStore.Access.GetSingleValue("SELECT proStreetPrice FROM Product WHERE proID = ?", cboProduct.SelectedValue)
             If Not IsDBNull(lo_Price) And Not IsNothing(lo_Price) Then txtRate.Text = lo_Price
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")

@@ -81,7 +81,7 @@ Public Class frmDBReceivedOrderDetail
         Dim lb_Card As Boolean
         Try
             OAccessTrans.BeginTransaction()
-            lb_Card = OAccessTrans.GetSingleValue("SELECT proGenerateCard FROM Product WHERE proID = " & wl_ProID)
+            lb_Card = OAccessTrans.GetSingleValue("SELECT proGenerateCard FROM Product WHERE proID = ?", wl_ProID)
             For li_Unit As Long = 1 To ll_Qty
                 If lb_Card Then
                     wp_GetCardNo()
@@ -89,20 +89,15 @@ Public Class frmDBReceivedOrderDetail
                     wl_CardNo = 0
                 End If
                 ls_SQL = "INSERT INTO SerialNo(proID,ordID,cusID,srnCardNo,srnBillingType_lstID,srnDealerlDeliveryDate,srnDelivedDate," & _
-                         "srnParentInvoiceNo,srnParentInvoiceDate,srnRemarks) VALUES(" & _
-                         wl_ProID & "," & wl_OrdID & "," & wl_CusID & "," & wl_CardNo & ",1," & _
-                         "'" & Format(dtpDeliveryDate.Value.Date, "yyyy/MM/dd") & "'," & _
-                         "'" & Format(dtpDeliveryDate.Value.Date, "yyyy/MM/dd") & "'," & _
-                         "'" & Trim(txtInvoiceNo.Text).Replace("'", "''") & "'," & _
-                         "'" & Format(dtpInvoiceDate.Value.Date, "yyyy/MM/dd") & "'," & _
-                         "'" & Trim(txtRemarks.Text).Replace("'", "''") & "')"
-                OAccessTrans.InsertStatement(ls_SQL)
+                         "srnParentInvoiceNo,srnParentInvoiceDate,srnRemarks) VALUES(?, ?, ?, ?, 1, ?, ?, ?, ?, ?)"
+                OAccessTrans.InsertStatement(ls_SQL, wl_ProID, wl_OrdID, wl_CusID, wl_CardNo, dtpDeliveryDate.Value.Date, dtpDeliveryDate.Value.Date, _
+                                             Trim(txtInvoiceNo.Text), dtpInvoiceDate.Value.Date, Trim(txtRemarks.Text))
                 If wl_CardNo <> 0 Then
-                    OAccessTrans.UpdateStatement("UPDATE LastNo SET lnoLastNumber = " & wl_CardNo & " WHERE lnoType_lstID = 7")
+                    OAccessTrans.UpdateStatement("UPDATE LastNo SET lnoLastNumber = ? WHERE lnoType_lstID = 7", wl_CardNo)
                 End If
             Next
-            ls_SQL = "UPDATE OrderDetail SET ordQtyDelivered = " & wl_QtyDelivered + ll_Qty & " WHERE ordID = " & wl_OrdID
-            OAccessTrans.UpdateStatement(ls_SQL)
+            ls_SQL = "UPDATE OrderDetail SET ordQtyDelivered = ? WHERE ordID = ?"
+            OAccessTrans.UpdateStatement(ls_SQL, wl_QtyDelivered + ll_Qty, wl_OrdID)
             OAccessTrans.CommitTransaction()
             Me.Close()
         Catch ex As Exception
@@ -164,8 +159,8 @@ Public Class frmDBReceivedOrderDetail
     ''' </summary>
     Private Sub wp_GetCardNo()
         If IsNothing(OAccessTrans.GetSingleValue("SELECT lnoID FROM LastNo WHERE lnoType_lstID = 7")) Then
-            OAccessTrans.InsertStatement("INSERT INTO LastNo(depID,lnoType_lstID,lnoLastNumber,lnoDescription,YearID) VALUES(" & _
-                                         ObjectForm.comm_lw_depID & ",7,0,'CardNo'," & ObjectForm.comm_lw_YearID & ")")
+            OAccessTrans.InsertStatement("INSERT INTO LastNo(depID,lnoType_lstID,lnoLastNumber,lnoDescription,YearID) VALUES(?, 7, 0, 'CardNo', ?)", _
+                                         ObjectForm.comm_lw_depID, ObjectForm.comm_lw_YearID)
         End If
         wl_CardNo = OAccessTrans.GetSingleValue("SELECT lnoLastNumber FROM LastNo WHERE lnoType_lstID = 7") + 1
     End Sub

@@ -211,9 +211,8 @@ Partial Public Class frmDirectBilling_Order
         Try
             lstr_SQLStatement = "SELECT TOP 10 OrderHeader.orhID, OrderHeader.orhNumber, OrderHeader.orhBillingName, " & _
                                 "OrderHeader.orhDate, OrderHeader.orhAmountBilled FROM OrderHeader " & _
-                                "WHERE depID = " & ObjectForm.comm_lw_depID & " AND YearID = " & ObjectForm.comm_lw_YearID & _
-                                " AND orhBillingType_lstID = 1 ORDER BY orhNumber DESC"
-            grdDBOrder.DataSource = clsDataStore.Access.FillStatement(lstr_SQLStatement)
+                                "WHERE depID = ? AND YearID = ? AND orhBillingType_lstID = 1 ORDER BY orhNumber DESC"
+            grdDBOrder.DataSource = clsDataStore.Access.FillStatement(lstr_SQLStatement, ObjectForm.comm_lw_depID, ObjectForm.comm_lw_YearID)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally

@@ -127,8 +127,8 @@ Partial Public Class frmNSPOProductNonStock
     Private Sub wp_Fill() Implements ITransaction.wp_Fill
         Dim ls_SQL As String
         Try
-            ls_SQL = "SELECT nproID, nproName FROM ProductNonStock Where nProIsActive = " & ClsValueParser.BooleanValue(True) & "  ORDER BY nproName"
-            cboNonStockProduct.DataSource = clsDataStore.Access.FillStatement(ls_SQL)
+            ls_SQL = "SELECT nproID, nproName FROM ProductNonStock Where nProIsActive = ?  ORDER BY nproName"
+            cboNonStockProduct.DataSource = clsDataStore.Access.FillStatement(ls_SQL, True)
             cboNonStockProduct.DisplayMember = "nproName"
             cboNonStockProduct.ValueMember = "nproID"
             If cboNonStockProduct.Items.Count > 0 Then
@@ -250,10 +250,10 @@ Partial Public Class frmNSPOProductNonStock
     ''' </summary>
     Private Sub wp_RetProductRate()
         Dim ls_SQL As String
-        Dim ldt_Product As New DataTable
+        Dim ldt_Product As DataTable
         Try
-            ls_SQL = "SELECT nproDescription,nproRate FROM ProductNonStock WHERE nproID = " & cboNonStockProduct.SelectedValue
-            clsDataStore.Access.FillStatement(ls_SQL, ldt_Product)
+            ls_SQL = "SELECT nproDescription,nproRate FROM ProductNonStock WHERE nproID = ?"
+            ldt_Product = clsDataStore.Access.FillStatement(ls_SQL, cboNonStockProduct.SelectedValue)
             If ldt_Product.Rows.Count > 0 Then
                 txtDescription.Text = IIf(ldt_Product.Rows(0).IsNull("nproDescription"), "", ldt_Product.Rows(0).Item("nproDescription"))
                 txtRate.Text = IIf(ldt_Product.Rows(0).IsNull("nproRate"), 0, ldt_Product.Rows(0).Item("nproRate"))
@@ -273,8 +273,8 @@ Partial Public Class frmNSPOProductNonStock
     Private Sub wp_CheckRightsView()
         Dim ls_sql As String
         Try
-            ls_sql = "SELECT prigCanView FROM ProfileRights WHERE modID =  " & eModules.Master_NonStock & " AND proID = " & log_ProfileID
-            btnAddNSP.Enabled = CBool(clsDataStore.Access.GetSingleValue(ls_sql))
+            ls_sql = "SELECT prigCanView FROM ProfileRights WHERE modID =  " & eModules.Master_NonStock & " AND proID = ?"
+            btnAddNSP.Enabled = CBool(clsDataStore.Access.GetSingleValue(ls_sql, log_ProfileID))
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally

@@ -88,7 +88,7 @@ Public Class frmNSTaxDetails
     End Sub
 
     Private Sub wp_Fill() Implements ITransaction.wp_Fill
-        cboTax.DataSource = clsDataStore.Access.FillStatement("SELECT taxID, taxName FROM Tax WHERE taxIsActive = " & ClsValueParser.BooleanValue(True) & " ORDER BY taxName")
+        cboTax.DataSource = clsDataStore.Access.FillStatement("SELECT taxID, taxName FROM Tax WHERE taxIsActive = ? ORDER BY taxName", True)
         cboTax.DisplayMember = "taxName"
         cboTax.ValueMember = "taxID"
         grdNSTaxDetails.DataSource = odt_NTax
@@ -126,9 +126,9 @@ Public Class frmNSTaxDetails
     End Sub
 
     Private Sub cboTax_SelectionChangeCommitted(ByVal sender As Object, ByVal e As EventArgs) Handles cboTax.SelectionChangeCommitted
-        Dim ldt_Tax As New DataTable
+        Dim ldt_Tax As DataTable
         Try
-            clsDataStore.Access.FillStatement("SELECT taxPercentage, taxAddDeduct FROM Tax WHERE taxID = " & cboTax.SelectedValue, ldt_Tax)
+            ldt_Tax = clsDataStore.Access.FillStatement("SELECT taxPercentage, taxAddDeduct FROM Tax WHERE taxID = ?", cboTax.SelectedValue)
             If ldt_Tax.Rows.Count > 0 Then
                 wb_TaxAdd = IIf(IsDBNull(ldt_Tax.Rows(0)("taxAddDeduct")), True, ldt_Tax.Rows(0)("taxAddDeduct"))
                 txtPercentage.Text = ldt_Tax.Rows(0)("taxPercentage").ToString

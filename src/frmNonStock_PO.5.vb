@@ -11,24 +11,25 @@ Partial Public Class frmNonStock_PO
     Private Sub wp_Edit() Implements ITransaction.wp_Edit
         Dim l_dr As DataRow
         Dim lstr_Query As String
-        Dim l_PayDate, l_Bank, l_BillingName, l_BillingAddress, l_DeliveryName, l_DeliveryAddress, l_Remarks, l_OrderSeries As String
+        Dim l_PayDate As Object
+        Dim l_Bank, l_BillingName, l_BillingAddress, l_DeliveryName, l_DeliveryAddress, l_Remarks, l_OrderSeries As String
         Dim l_PaymentType, l_ChequeNo As Long
         Dim l_Amount As Double
         Try
             OAccessTrans.BeginTransaction()
 
             If dtpPaymentDate.Checked Then
-                l_PayDate = "'" & Format(dtpPaymentDate.Value.Date, "yyyy/MM/dd") & "'"
+                l_PayDate = dtpPaymentDate.Value.Date
             Else
-                l_PayDate = "NULL"
+                l_PayDate = Nothing
             End If
-            l_BillingName = Trim(txtBillingName.Text.Replace("'", "''"))
-            l_BillingAddress = Trim(txtBillingAddress.Text.Replace("'", "''"))
-            l_DeliveryName = Trim(txtDeliveryName.Text.Replace("'", "''"))
-            l_DeliveryAddress = Trim(txtDeliveryAddress.Text.Replace("'", "''"))
-            l_OrderSeries = Trim(txtPOSeries.Text.Replace("'", "''"))
-            l_Bank = Trim(txtBankName.Text.Replace("'", "''"))
-            l_Remarks = Trim(txtRemarks.Text.Replace("'", "''"))
+            l_BillingName = Trim(txtBillingName.Text)
+            l_BillingAddress = Trim(txtBillingAddress.Text)
+            l_DeliveryName = Trim(txtDeliveryName.Text)
+            l_DeliveryAddress = Trim(txtDeliveryAddress.Text)
+            l_OrderSeries = Trim(txtPOSeries.Text)
+            l_Bank = Trim(txtBankName.Text)
+            l_Remarks = Trim(txtRemarks.Text)
             If IsNothing(cboPaymentType.SelectedValue) Then
                 l_PaymentType = 0
             Else
@@ -45,25 +46,23 @@ Partial Public Class frmNonStock_PO
                 l_Amount = Trim(txtAmount.Text)
             End If
 
-            lstr_Query = "UPDATE poHeaderNonStock SET npohDate = '" & Format(dtpNSPPODate.Value.Date, "yyyy/MM/dd") & "'" & _
-                ", npohPaymentType_lstID = " & l_PaymentType & ", npohPaymentNo = " & l_ChequeNo & _
-                ", npohPaymentDate = " & l_PayDate & ", npohAmount = " & l_Amount & ", npohBank = '" & l_Bank & _
-                "', npohBillingName = '" & l_BillingName & "', npohBillingAddress = '" & l_BillingAddress & _
-                "', npohDeliveryName = '" & l_DeliveryName & "', npohDeliveryAddress = '" & l_DeliveryAddress & _
-                "', npohRemarks = '" & l_Remarks & "', npohOrderSeries = '" & l_OrderSeries & "' WHERE npohID = " & wl_NPohID
-            OAccessTrans.UpdateStatement(lstr_Query)
+            lstr_Query = "UPDATE poHeaderNonStock SET npohDate = ?, npohPaymentType_lstID = ?, npohPaymentNo = ?" & _
+                ", npohPaymentDate = ?, npohAmount = ?, npohBank = ?, npohBillingName = ?, npohBillingAddress = ?" & _
+                ", npohDeliveryName = ?, npohDeliveryAddress = ?, npohRemarks = ?, npohOrderSeries = ? WHERE npohID = ?"
+            OAccessTrans.UpdateStatement(lstr_Query, dtpNSPPODate.Value.Date, l_PaymentType, l_ChequeNo, l_PayDate, l_Amount, l_Bank, _
+                l_BillingName, l_BillingAddress, l_DeliveryName, l_DeliveryAddress, l_Remarks, l_OrderSeries, wl_NPohID)
 
             For Each l_dr In odt_NSPODetails.Rows
                 If l_dr("IsDeleted") = True Then
                     If l_dr("npodID") > 0 Then
-                        OAccessTrans.DeleteStatement("DELETE FROM poDetailNonStock WHERE npodID = " & l_dr("npodID"))
+                        OAccessTrans.DeleteStatement("DELETE FROM poDetailNonStock WHERE npodID = ?", l_dr("npodID"))
                     End If
                 ElseIf l_dr("npodID") = 0 Then
-                    lstr_Query = "INSERT INTO poDetailNonStock(npohID,nproId,npodDescription,npodQty,npodQtyDelivered,npodRate,npodAmount) VALUES (" & wl_NPohID & "," & l_dr("nProID") & ",'" & CStr(l_dr("npodDescription")).Replace("'", "''") & "'," & l_dr("nPodQty") & "," & l_dr("nPodQtyDelivered") & "," & l_dr("nPodRate") & "," & l_dr("nPodAmount") & ")"
-                    OAccessTrans.InsertStatement(lstr_Query)
+                    lstr_Query = "INSERT INTO poDetailNonStock(npohID,nproId,npodDescription,npodQty,npodQtyDelivered,npodRate,npodAmount) VALUES (?, ?, ?, ?, ?, ?, ?)"
+                    OAccessTrans.InsertStatement(lstr_Query, wl_NPohID, l_dr("nProID"), CStr(l_dr("npodDescription")), l_dr("nPodQty"), l_dr("nPodQtyDelivered"), l_dr("nPodRate"), l_dr("nPodAmount"))
                 Else
-                    lstr_Query = "UPDATE poDetailNonStock SET nproId = " & l_dr("nProID") & ", npodDescription = '" & CStr(l_dr("npodDescription")).Replace("'", "''") & "', npodQty = " & l_dr("nPodQty") & ", npodRate = " & l_dr("nPodRate") & ", npodAmount = " & l_dr("nPodAmount") & " WHERE npodID = " & l_dr("npodID")
-                    OAccessTrans.UpdateStatement(lstr_Query)
+                    lstr_Query = "UPDATE poDetailNonStock SET nproId = ?, npodDescription = ?, npodQty = ?, npodRate = ?, npodAmount = ? WHERE npodID = ?"
+                    OAccessTrans.UpdateStatement(lstr_Query, l_dr("nProID"), CStr(l_dr("npodDescription")), l_dr("nPodQty"), l_dr("nPodRate"), l_dr("nPodAmount"), l_dr("npodID"))
                 End If
             Next
 
@@ -85,20 +84,20 @@ Partial Public Class frmNonStock_PO
     Private Sub wp_Fill() Implements ITransaction.wp_Fill
         Dim ws_Sql As String
         Try
-            ws_Sql = "SELECT depNSPO_IsAuto FROM Department WHERE depID = " & ObjectForm.comm_lw_depID
-            lblPOSeries.Visible = CBool(clsDataStore.Access.GetSingleValue(ws_Sql))
+            ws_Sql = "SELECT depNSPO_IsAuto FROM Department WHERE depID = ?"
+            lblPOSeries.Visible = CBool(clsDataStore.Access.GetSingleValue(ws_Sql, ObjectForm.comm_lw_depID))
             txtPOSeries.Visible = lblPOSeries.Visible
 
             wp_FillGridNSPOHeader()
             wp_FillComboCus()
-            ws_Sql = " SELECT cusID,CusName FROM Customer Where CusIsActive = " & ClsValueParser.BooleanValue(True) & " ORDER BY CusName"
-            cboCusSearch.DataSource = clsDataStore.Access.FillStatement(ws_Sql)
+            ws_Sql = " SELECT cusID,CusName FROM Customer Where CusIsActive = ? ORDER BY CusName"
+            cboCusSearch.DataSource = clsDataStore.Access.FillStatement(ws_Sql, True)
             cboCusSearch.DisplayMember = "CusName"
             cboCusSearch.ValueMember = "cusID"
             cboCusSearch.SelectedIndex = -1
 
-            ws_Sql = "SELECT lstID,lstName FROM sysChild WHERE pstID = " & ObjectForm.esysParent.PaymentMode & " AND lstIsActive = " & ClsValueParser.BooleanValue(True)
-            cboPaymentType.DataSource = clsDataStore.Access.FillStatement(ws_Sql)
+            ws_Sql = "SELECT lstID,lstName FROM sysChild WHERE pstID = " & ObjectForm.esysParent.PaymentMode & " AND lstIsActive = ?"
+            cboPaymentType.DataSource = clsDataStore.Access.FillStatement(ws_Sql, True)
             cboPaymentType.DisplayMember = "lstName"
             cboPaymentType.ValueMember = "lstID"
             cboPaymentType.SelectedIndex = -1
@@ -115,9 +114,9 @@ Partial Public Class frmNonStock_PO
     Private Sub wp_FillGridNSPOHeader()
         Dim ws_Sql As String
         ws_Sql = "SELECT TOP 10 p.npohID, p.npohNumber, p.npohDate, p.npohBillingName FROM poHeaderNonStock AS p" & _
-                 " WHERE p.depID = " & ObjectForm.comm_lw_depID & " AND p.npohBillingType_lstID = 2" & _
-                 " AND p.YearID = " & ObjectForm.comm_lw_YearID & " ORDER BY p.npohNumber DESC"
-        grdNSPPOHeader.DataSource = clsDataStore.Access.FillStatement(ws_Sql)
+                 " WHERE p.depID = ? AND p.npohBillingType_lstID = 2" & _
+                 " AND p.YearID = ? ORDER BY p.npohNumber DESC"
+        grdNSPPOHeader.DataSource = clsDataStore.Access.FillStatement(ws_Sql, ObjectForm.comm_lw_depID, ObjectForm.comm_lw_YearID)
     End Sub
 
     ''' <summary>
@@ -395,9 +394,9 @@ Partial Public Class frmNonStock_PO
     End Sub
 
     Private Sub btnRefPayMode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefPayMode.Click
-        Dim ws_Sql As String = "SELECT lstID,lstName FROM sysChild WHERE pstID = " & ObjectForm.esysParent.PaymentMode & " AND lstIsActive = " & ClsValueParser.BooleanValue(True)
+        Dim ws_Sql As String = "SELECT lstID,lstName FROM sysChild WHERE pstID = " & ObjectForm.esysParent.PaymentMode & " AND lstIsActive = ?"
         Try
-            cboPaymentType.DataSource = clsDataStore.Access.FillStatement(ws_Sql)
+            cboPaymentType.DataSource = clsDataStore.Access.FillStatement(ws_Sql, True)
             cboPaymentType.SelectedIndex = -1
             cboPaymentType.Focus()
         Catch ex As Exception

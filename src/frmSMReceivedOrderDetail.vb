@@ -83,7 +83,7 @@ Public Class frmSMReceivedOrderDetail
                 txtSerialNo.Focus()
                 Return False
             End If
-            If clsDataStore.Access.GetSingleValue("SELECT COUNT(srnID) FROM SerialNo WHERE srnSerialNumber = '" & Trim(txtSerialNo.Text).Replace("'", "''") & "'") <> 0 Then
+            If clsDataStore.Access.GetSingleValue("SELECT COUNT(srnID) FROM SerialNo WHERE srnSerialNumber = ?", Trim(txtSerialNo.Text)) <> 0 Then
                 epSMReceivedOrderDetail.SetError(txtSerialNo, "Duplicate Serial No. found please enter the correct Serial No.")
                 txtSerialNo.Focus()
                 Return False
@@ -99,15 +99,10 @@ Public Class frmSMReceivedOrderDetail
         Dim ls_SQL As String
         Try
             OAccessTrans.BeginTransaction()
-            ls_SQL = "INSERT INTO SerialNo(proID,ordID,srnSerialNumber,srnDealerlDeliveryDate,srnParentInvoiceNo,srnParentInvoiceDate,srnRemarks) VALUES(" & _
-                     wl_ProID & "," & wl_OrdID & "," & _
-                     "'" & Trim(txtSerialNo.Text).Replace("'", "''") & "'," & _
-                     "'" & Format(dtpDeliveryDate.Value.Date, "yyyy/MM/dd") & "'," & _
-                     "'" & Trim(txtInvoiceNo.Text).Replace("'", "''") & "'," & _
-                     "'" & Format(dtpInvoiceDate.Value.Date, "yyyy/MM/dd") & "'," & _
-                     "'" & Trim(txtRemarks.Text).Replace("'", "''") & "')"
-            OAccessTrans.InsertStatement(ls_SQL)
-            OAccessTrans.UpdateStatement("UPDATE OrderDetail SET ordQtyDelivered = ordQtyDelivered + 1 WHERE ordID = " & wl_OrdID)
+            ls_SQL = "INSERT INTO SerialNo(proID,ordID,srnSerialNumber,srnDealerlDeliveryDate,srnParentInvoiceNo,srnParentInvoiceDate,srnRemarks) VALUES(?, ?, ?, ?, ?, ?, ?)"
+            OAccessTrans.InsertStatement(ls_SQL, wl_ProID, wl_OrdID, Trim(txtSerialNo.Text), dtpDeliveryDate.Value.Date, _
+                                         Trim(txtInvoiceNo.Text), dtpInvoiceDate.Value.Date, Trim(txtRemarks.Text))
+            OAccessTrans.UpdateStatement("UPDATE OrderDetail SET ordQtyDelivered = ordQtyDelivered + 1 WHERE ordID = ?", wl_OrdID)
             OAccessTrans.CommitTransaction()
             If Not IsNothing(objfrmSMReceiving) Then
                 objfrmSMReceiving.ws_DeliveryDate = dtpDeliveryDate.Value.Date

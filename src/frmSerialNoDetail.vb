@@ -70,7 +70,7 @@ Public Class frmSerialNoDetail
                 txtSerialNo.Focus()
                 Return False
             End If
-            If clsDataStore.Access.GetSingleValue("SELECT COUNT(srnID) FROM SerialNo WHERE srnSerialNumber = '" & Trim(txtSerialNo.Text).Replace("'", "''") & "' AND srnID <> " & wl_SrnID) <> 0 Then
+            If clsDataStore.Access.GetSingleValue("SELECT COUNT(srnID) FROM SerialNo WHERE srnSerialNumber = ? AND srnID <> ?", Trim(txtSerialNo.Text), wl_SrnID) <> 0 Then
                 epSerialNoDetail.SetError(txtSerialNo, "Duplicate Serial No. found please enter the correct Serial No.")
                 txtSerialNo.Focus()
                 Return False
@@ -94,12 +94,10 @@ Public Class frmSerialNoDetail
     Private Sub wp_Edit() Implements ITransaction.wp_Edit
         Dim ls_SQL As String
         Try
-            ls_SQL = "UPDATE SerialNo SET srnSerialNumber = '" & Trim(txtSerialNo.Text).Replace("'", "''") & "'," & _
-                     "srnDealerlDeliveryDate = '" & Format(dtpDeliveryDate.Value.Date, "yyyy/MM/dd") & "'," & _
-                     "srnParentInvoiceNo = '" & Trim(txtInvoiceNo.Text).Replace("'", "''") & "'," & _
-                     "srnParentInvoiceDate = '" & Format(dtpInvoiceDate.Value.Date, "yyyy/MM/dd") & "'," & _
-                     "srnRemarks = '" & Trim(txtRemarks.Text).Replace("'", "''") & "' WHERE srnID = " & wl_SrnID
-            clsDataStore.Access.UpdateStatement(ls_SQL)
+            ls_SQL = "UPDATE SerialNo SET srnSerialNumber = ?, srnDealerlDeliveryDate = ?, srnParentInvoiceNo = ?," & _
+                     " srnParentInvoiceDate = ?, srnRemarks = ? WHERE srnID = ?"
+            clsDataStore.Access.UpdateStatement(ls_SQL, Trim(txtSerialNo.Text), dtpDeliveryDate.Value.Date, Trim(txtInvoiceNo.Text), _
+                                                dtpInvoiceDate.Value.Date, Trim(txtRemarks.Text), wl_SrnID)
             Me.Close()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
