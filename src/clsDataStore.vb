@@ -285,7 +285,7 @@ Public Class clsDataStore
         ''' Writes to the department database; returns the rows affected as reported by the
         ''' provider.
         ''' </summary>
-        Public Shared Function UpdateStatement_Department(ByVal sqlQuery As String) As Integer
+        Public Shared Function UpdateStatement_Department(ByVal sqlQuery As String, ByVal ParamArray Values() As Object) As Integer
             Dim objConnection As System.Data.Common.DbConnection = wf_DBProvider().CreateConnection
             Dim objCommand As System.Data.Common.DbCommand = wf_DBProvider.CreateCommand
 
@@ -293,6 +293,7 @@ Public Class clsDataStore
                 objConnection.ConnectionString = wf_ConnectionDepartment()
                 objConnection.Open()
                 objCommand.CommandText = sqlQuery
+                wp_AddValues(objCommand, Values)
                 objCommand.Connection = objConnection
                 UpdateStatement_Department = objCommand.ExecuteNonQuery
             Catch err As Exception

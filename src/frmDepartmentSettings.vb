@@ -28,11 +28,10 @@ Public Class frmDepartmentSettings
     End Sub
 
     Private Sub wp_Edit() Implements IMaster.wp_Edit
-        Dim ls_Name As String = Trim(txtName.Text).Replace("'", "''")
         Try
             clsDataStore.Access.UpdateStatement("UPDATE Department SET depName = ?, depAddress = ?, depTaxNo = ? WHERE depID = ?", _
                                                 Trim(txtName.Text), Trim(txtAddress.Text), Trim(txtTaxNo.Text), comm_lw_depID)
-            clsDataStore.Access.UpdateStatement_Department("UPDATE multiDepartment SET mdepName = '" & ls_Name & "' WHERE mdepID = " & comm_lw_depID)
+            clsDataStore.Access.UpdateStatement_Department("UPDATE multiDepartment SET mdepName = ? WHERE mdepID = ?", Trim(txtName.Text), comm_lw_depID)
             wp_GetDepDetails(comm_lw_depID)
             MsgBox("Settings Saved", MsgBoxStyle.Information, "ORGANiZER")
         Catch ex As Exception
