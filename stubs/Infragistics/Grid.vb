@@ -3,8 +3,9 @@
 ' or DataView) in a read-only WinForms DataGridView, one text column per data column; each new
 ' DataSource gives band 0 a fresh set of visible columns. Bands(0).Columns(key).Hidden hides or shows
 ' that column (an unknown key throws); Rows.Count is the number of rows bound. AllowUpdate and
-' RowSelectors set to False make the view read-only and without row headers; the other layout
-' settings (filtering, summaries, view style, appearances) are only kept. The column chooser lists
+' RowSelectors set to False make the view read-only and without row headers. AllowRowFiltering shows
+' a filter row above the rows: a box per column, and the rows shown are those whose column holds the
+' text typed in its box. The other layout settings (summaries, view style, appearances) are only kept. The column chooser lists
 ' the columns of its grid with check boxes that show or hide them.
 Imports System.ComponentModel
 
@@ -15,6 +16,7 @@ Namespace Infragistics.Win.UltraWinGrid
         Implements ISupportInitialize
 
         Private ReadOnly wo_View As New DataGridView
+        Private ReadOnly wo_FilterRow As New FlowLayoutPanel
         Private wo_DataSource As Object
         Private wo_Rows As DataView
 
@@ -27,7 +29,38 @@ Namespace Infragistics.Win.UltraWinGrid
             wo_View.AutoGenerateColumns = False
             wo_View.AllowUserToAddRows = False
             wo_View.AllowUserToDeleteRows = False
+            wo_FilterRow.Dock = DockStyle.Top
+            wo_FilterRow.Height = 24
+            wo_FilterRow.Visible = False
             Controls.Add(wo_View)
+            Controls.Add(wo_FilterRow)
+            AddHandler DisplayLayout.Override.FilteringChanged, AddressOf ShowFilterRow
+        End Sub
+
+        ''' <summary>
+        ''' Shows (or hides and clears) the filter row: a box for each column, named after it.
+        ''' </summary>
+        Private Sub ShowFilterRow()
+            wo_FilterRow.Controls.Clear()
+            If wo_Rows IsNot Nothing Then wo_Rows.RowFilter = ""
+            wo_FilterRow.Visible = (DisplayLayout.Override.AllowRowFiltering = DefaultableBoolean.True)
+            If Not wo_FilterRow.Visible OrElse wo_Rows Is Nothing Then Return
+            For Each lo_Column As DataGridViewColumn In wo_View.Columns
+                Dim lo_Box As New TextBox With {.Name = lo_Column.Name, .Width = lo_Column.Width, .Visible = lo_Column.Visible}
+                AddHandler lo_Box.TextChanged, AddressOf Filter
+                wo_FilterRow.Controls.Add(lo_Box)
+            Next
+        End Sub
+
+        Private Sub Filter(ByVal sender As Object, ByVal e As EventArgs)
+            Dim lo_Conditions As New List(Of String)
+            For Each lo_Box As TextBox In wo_FilterRow.Controls
+                If lo_Box.Text <> "" Then
+                    Dim ls_Text As String = System.Text.RegularExpressions.Regex.Replace(lo_Box.Text.Replace("'", "''"), "[\[\]*%]", "[$0]")
+                    lo_Conditions.Add("Convert([" & lo_Box.Name & "], 'System.String') LIKE '%" & ls_Text & "%'")
+                End If
+            Next
+            wo_Rows.RowFilter = String.Join(" AND ", lo_Conditions)
         End Sub
 
         Public Property DataSource As Object
@@ -69,6 +102,7 @@ Namespace Infragistics.Win.UltraWinGrid
                 lo_Band.Columns.Add(New UltraGridColumn(lo_DataColumn.ColumnName, lo_ViewColumn))
             Next
             wo_View.DataSource = wo_Rows
+            ShowFilterRow()
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
@@ -116,7 +150,18 @@ Namespace Infragistics.Win.UltraWinGrid
     Public Class UltraGridOverride
         Public Property ActiveCellAppearance As Appearance
         Public Property ActiveRowAppearance As Appearance
+        Private we_AllowRowFiltering As DefaultableBoolean
+        Friend Event FilteringChanged()
+
         Public Property AllowRowFiltering As DefaultableBoolean
+            Get
+                Return we_AllowRowFiltering
+            End Get
+            Set(ByVal value As DefaultableBoolean)
+                we_AllowRowFiltering = value
+                RaiseEvent FilteringChanged()
+            End Set
+        End Property
         Public Property AllowRowSummaries As AllowRowSummaries
         Public Property AllowUpdate As DefaultableBoolean
         Public Property BorderStyleCell As UIElementBorderStyle

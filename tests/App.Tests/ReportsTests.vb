@@ -15,7 +15,7 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
-    Public Sub AReportShowsItsRowsFiltersByThisMonthAndExportsTheVisibleRows()
+    Public Sub AReportShowsItsRowsFiltersByThisMonthAndByANameAndExportsTheVisibleRows()
         FreshDatabase()
         Bill(1, Today, 1000)
         Bill(2, Today.AddYears(-1), 500)
@@ -34,6 +34,12 @@ Public Class ReportsTests
 
         lo_Form.tsmiAll.PerformClick()
         lo_Form.btnGetReport.PerformClick()
+        Assert.Equal(2, lo_Form.ugrdReports.Rows.Count)
+        ' The filter row keeps the rows of one billing name, and goes with its switch.
+        lo_Form.tsmiFilter.PerformClick()
+        lo_Form.ugrdReports.Controls.Find("BillingName", True).Single().Text = "Bill 2"
+        Assert.Equal(1, lo_Form.ugrdReports.Rows.Count)
+        lo_Form.tsmiFilter.PerformClick()
         Assert.Equal(2, lo_Form.ugrdReports.Rows.Count)
         lo_Form.tsmiThisMonth.PerformClick()
         lo_Form.btnGetReport.PerformClick()
