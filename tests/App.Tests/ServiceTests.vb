@@ -240,4 +240,59 @@ Public Class ServiceTests
         lo_Card.Close()
     End Sub
 
+    <Fact>
+    Public Sub ACardsCustomerIsChangedAndSaved()
+        FreshDatabase()
+        AddCard()
+        clsDataStore.Access.InsertStatement("INSERT INTO Customer(cusName, cusAddress, cusTelephone, cusIsActive) VALUES('Ravi Kumar', 'Park Street', '555-2', 1)")
+        ow_Main.tsmiCardNO.PerformClick()
+        Application.DoEvents()
+        Dim lo_Card As frmCardNo = objfrmCardNo
+        lo_Card.uegbCardSearch.Expanded = True
+        lo_Card.txtInstallationName_Search.Text = "Asha"
+        lo_Card.btnSearch.PerformClick()
+        ClickRow(lo_Card.grdCardNo, 0)
+        Assert.Equal("Asha Rao", lo_Card.txtCustomer.Text)
+        OnDialog(Of frmChangeCustomerDetails)(Sub(d)
+                                                  d.cboCustomer.Text = "Ravi"
+                                                  d.btnCusSearch.PerformClick()
+                                                  d.cboCustomer.SelectedIndex = 0
+                                                  d.tsbSave.PerformClick()
+                                              End Sub)
+        lo_Card.btnChangeCustomer.PerformClick()
+        Assert.Equal("Ravi Kumar", lo_Card.txtCustomer.Text)
+        lo_Card.tsbSave.PerformClick()
+        Application.DoEvents()
+        Assert.Contains("Record Saved ", Messages)
+        Assert.Equal(2L, CLng(Scalar("SELECT cusID FROM SerialNo WHERE srnID = 1")))
+        lo_Card.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ACardsWorkDoneDetailsAreChangedAndSaved()
+        FreshDatabase()
+        AddCard()
+        clsDataStore.Access.InsertStatement("INSERT INTO Employee(dsgId, empName, empIsActive) VALUES(193, 'Mohan', 1)")
+        clsDataStore.Access.InsertStatement("INSERT INTO ServiceHistory(cusID, srnID, svhAssignedDate, svhAssigned_empID, svhCompletedDate, svhCompleted_EmpID, svhRemarks) VALUES(1, 1, '2026/03/01', 2, '2026/03/02', 1, 'Gas refilled')")
+        ow_Main.tsmiCardNO.PerformClick()
+        Application.DoEvents()
+        Dim lo_Card As frmCardNo = objfrmCardNo
+        lo_Card.txtCardNo.Text = "1"
+        Raise(lo_Card.txtCardNo, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+        lo_Card.utccardno.Tabs(2).Selected = True
+        ClickRow(lo_Card.grdServiceDone, 0)
+        OnDialog(Of frmChangeWorkDoneDetails)(Sub(d)
+                                                  d.dtpServiceDoneDate.Value = New Date(2026, 3, 5)
+                                                  d.txtServiceDoneRemarks.Text = "Fan replaced"
+                                                  d.tsbSave.PerformClick()
+                                              End Sub)
+        lo_Card.btnChangeDetails.PerformClick()
+        lo_Card.tsbSave.PerformClick()
+        Application.DoEvents()
+        Assert.Contains("Record Saved ", Messages)
+        Assert.Equal("Fan replaced", Scalar("SELECT svhRemarks FROM ServiceHistory WHERE svhID = 1 AND svhAssigned_empID = 2 AND svhCompleted_EmpID = 1"))
+        Assert.Equal(New Date(2026, 3, 5), CDate(Scalar("SELECT svhCompletedDate FROM ServiceHistory WHERE svhID = 1")))
+        lo_Card.Close()
+    End Sub
+
 End Class
