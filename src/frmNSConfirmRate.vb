@@ -145,7 +145,7 @@ Public Class frmNSConfirmRate
     End Sub
 
     Private Sub btnRC_Click(sender As Object, e As EventArgs) Handles btnRC.Click
-        Dim ofrm_RCTax As New frmNSBillRC
+        Dim ofrm_RCTax As New frmReverseCalculation
         Try
             ' With a non-numeric rate the helper is not opened and no message is shown.
             If IsNumeric(Trim(txtConfirmRate.Text)) Then

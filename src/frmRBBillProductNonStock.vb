@@ -230,7 +230,7 @@ Public Class frmRBBillProductNonStock
     End Sub
 
     Private Sub btnRC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRC.Click
-        Dim lsrc As New frmRBNonStockRC
+        Dim lsrc As New frmReverseCalculation
         Try
             If IsNumeric(Trim(txtRate.Text)) And cboNonStockProduct.SelectedValue <> Nothing Then
                 lsrc.txtAmount.Text = Math.Round(CDbl(txtRate.Text), 2)

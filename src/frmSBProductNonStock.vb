@@ -342,7 +342,7 @@ Partial Public Class frmSBProductNonStock
   ''' For reverse calculation
   ''' </summary>
     Private Sub btnRC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRC.Click
-        Dim ofrm_RC As New frmSBRC
+        Dim ofrm_RC As New frmReverseCalculation
         Try
             ' Reverse calculation needs a numeric rate and a chosen product. Its result replaces
             ' the rate, and the TextChanged handler then recomputes the amount.

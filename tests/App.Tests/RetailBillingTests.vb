@@ -85,7 +85,7 @@ Public Class RetailBillingTests
         OnDialog(Of frmRBBillProductNonStock)(Sub(d)
                                                    Pick(d.cboNonStockProduct, 1)
                                                    d.txtQuantity.Text = "2"
-                                                   OnDialog(Of frmRBNonStockRC)(Sub(r)
+                                                   OnDialog(Of frmReverseCalculation)(Sub(r)
                                                                                      r.txtPercentage.Text = "12.5"
                                                                                      r.tsbSave.PerformClick()
                                                                                  End Sub)
