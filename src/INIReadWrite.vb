@@ -6,9 +6,10 @@ Namespace Organizer
 Module INIReadWrite
 
     Public Function INIRead(ByVal INIPath As String, ByVal SectionName As String, ByVal KeyName As String, ByVal DefaultValue As String) As String
-        Dim ll_Line As Integer = wf_FindKey(wf_ReadLines(INIPath), SectionName, KeyName)
+        Dim lo_Lines As List(Of String) = wf_ReadLines(INIPath)
+        Dim ll_Line As Integer = wf_FindKey(lo_Lines, SectionName, KeyName)
         If ll_Line < 0 Then Return DefaultValue
-        Dim ls_Line As String = wf_ReadLines(INIPath)(ll_Line)
+        Dim ls_Line As String = lo_Lines(ll_Line)
         Return ls_Line.Substring(ls_Line.IndexOf("="c) + 1).Trim()
     End Function
 
