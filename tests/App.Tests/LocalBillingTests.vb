@@ -46,13 +46,6 @@ Public Class LocalBillingTests
         Application.DoEvents()
     End Sub
 
-    ' Picks a value as the user does, which raises SelectionChangeCommitted.
-    Private Sub Commit(ByVal Cbo As ComboBox, ByVal Value As Object)
-        Cbo.SelectedValue = Value
-        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Cbo, {EventArgs.Empty})
-        Application.DoEvents()
-    End Sub
-
     ' Cancels through Btn, giving Reason in the cancel dialog that opens.
     Private Sub CancelWith(Of T As Form)(ByVal Btn As ToolStripButton, ByVal Reason As String)
         OnDialog(Of T)(Sub(d)
@@ -86,7 +79,7 @@ Public Class LocalBillingTests
     Private Function NewPO() As frmLocalBilling_PO
         ow_Main.tsmiPurchaseOrder.PerformClick()
         Dim lo_PO As frmLocalBilling_PO = objfrmLBPurchaseOrder
-        Commit(lo_PO.cboCustomer, 1L)
+        Pick(lo_PO.cboCustomer, 1L)
         AddPOLine(lo_PO, 1, 2, 30000)
         AddPOLine(lo_PO, 2, 1, 20000.5)
         Return lo_PO
@@ -99,7 +92,7 @@ Public Class LocalBillingTests
         lo_PO.Close()
         ow_Main.tsmiDeliveryChallan.PerformClick()
         Dim lo_DC As frmLocalBilling_DC = objfrmLBDeliveryChallan
-        Commit(lo_DC.cboPONumber, Scalar("SELECT MAX(pohID) FROM poHeader"))
+        Pick(lo_DC.cboPONumber, Scalar("SELECT MAX(pohID) FROM poHeader"))
         For li_Row As Integer = 0 To lo_DC.grdLBDCdetails.RowCount - 1
             OnDialog(Of frmProductSerialNoDetail)(Sub(d)
                                                      ClickCell(d.grdProSerialNoDetails, 0, 1)
@@ -156,14 +149,14 @@ Public Class LocalBillingTests
         lo_DC.Close()
         ow_Main.tsmiBill.PerformClick()
         Dim lo_Bill As frmLocalBilling_Bill = objfrmLBBill
-        Commit(lo_Bill.cboDCNumber, Scalar("SELECT dchID FROM dcHeader"))
+        Pick(lo_Bill.cboDCNumber, Scalar("SELECT dchID FROM dcHeader"))
         For li_Row As Integer = 0 To lo_Bill.grdLBDetails.RowCount - 1
             Dim lb_First As Boolean = (li_Row = 0)
             OnDialog(Of frmConfirmRate)(Sub(d)
                                             If lb_First Then
                                                 d.txtConfirmRate.Text = "33750"
                                                 OnDialog(Of frmReverseCalculation)(Sub(r)
-                                                                                       Commit(r.cboTax, 1L)
+                                                                                       Pick(r.cboTax, 1L)
                                                                                        r.tsbSave.PerformClick()
                                                                                    End Sub)
                                                 d.btnRC.PerformClick()
@@ -174,14 +167,14 @@ Public Class LocalBillingTests
         Next
         lo_Bill.utcLB.Tabs("Other").Selected = True
         OnDialog(Of frmLBBillProductNonStock)(Sub(d)
-                                                 Commit(d.cboNonStockProduct, 1L)
+                                                 Pick(d.cboNonStockProduct, 1L)
                                                  d.txtQuantity.Text = "2"
                                                  d.tsbSave.PerformClick()
                                              End Sub)
         lo_Bill.btnAddNonStock.PerformClick()
         OnDialog(Of frmLBTaxDetails)(Sub(d)
                                          d.cboTaxableItem.SelectedIndex = 0
-                                         Commit(d.cboTax, 1L)
+                                         Pick(d.cboTax, 1L)
                                          d.tsbSave.PerformClick()
                                          d.tsbClose.PerformClick()
                                      End Sub)
@@ -290,7 +283,7 @@ Public Class LocalBillingTests
         wp_Seed()
         ow_Main.tsmiPurchaseOrder.PerformClick()
         Dim lo_PO As frmLocalBilling_PO = objfrmLBPurchaseOrder
-        Commit(lo_PO.cboCustomer, 1L)
+        Pick(lo_PO.cboCustomer, 1L)
         lo_PO.tsbSave.PerformClick()
         Assert.Equal("Please enter the Products whose Order needs to be placed", lo_PO.epLBPO.GetError(lo_PO.grdLBPODetails))
         lo_PO.Close()

@@ -21,21 +21,6 @@ Public Class NonStockTests
         lo_Act(lo_Form)
     End Sub
 
-    Private Shared Sub Raise(ByVal Ctl As Control, ByVal Method As String, ByVal Args As EventArgs)
-        Ctl.GetType().GetMethod(Method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {Args.GetType()}, Nothing).Invoke(Ctl, {Args})
-        Application.DoEvents()
-    End Sub
-
-    Private Shared Sub ClickRow(ByVal Grid As DataGridView, ByVal Row As Integer)
-        Grid.CurrentCell = Grid.Rows(Row).Cells(Grid.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible).Index)
-        Raise(Grid, "OnCellClick", New DataGridViewCellEventArgs(Grid.CurrentCell.ColumnIndex, Row))
-    End Sub
-
-    Private Shared Sub Pick(ByVal Cbo As ComboBox, ByVal Value As Object)
-        Cbo.SelectedValue = Value
-        Raise(Cbo, "OnSelectionChangeCommitted", EventArgs.Empty)
-    End Sub
-
     ''' <summary>
     ''' Prints through the given toolbar button and returns the text of the report viewer.
     ''' </summary>

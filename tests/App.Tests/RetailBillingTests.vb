@@ -24,12 +24,6 @@ Public Class RetailBillingTests
         clsDataStore.Access.InsertStatement(Text)
     End Sub
 
-    ''' <summary>Picks a value as the user does, so that SelectionChangeCommitted is raised.</summary>
-    Private Shared Sub Pick(ByVal Cbo As ComboBox, ByVal Value As Long)
-        Cbo.SelectedValue = Value
-        Raise(Cbo, "OnSelectionChangeCommitted", EventArgs.Empty)
-    End Sub
-
     Private Shared Function Report(ByVal Print As ToolStripButton) As String
         Dim ls_Text As String = Nothing
         OnDialog(Of frmReportLB_PO)(Sub(r)
@@ -46,9 +40,9 @@ Public Class RetailBillingTests
         ' Purchase order for two units.
         ow_Main.tsmiRBPurchaseOrder.PerformClick()
         Dim lo_PO = objfrmRBPurchaseOrder
-        Pick(lo_PO.cboCustomer, 1)
+        Pick(lo_PO.cboCustomer, 1L)
         OnDialog(Of frmPurchaseOrderDetail)(Sub(d)
-                                                 Pick(d.cboProduct, 1)
+                                                 Pick(d.cboProduct, 1L)
                                                  d.txtQuantity.Text = "2"
                                                  d.tsbSave.PerformClick()
                                              End Sub)
@@ -62,7 +56,7 @@ Public Class RetailBillingTests
         ' Delivery challan of one unit, SN-1; a card number is given to it.
         ow_Main.tsmiRBDeliveryChallan.PerformClick()
         Dim lo_DC = objfrmRBDeliveryChallan
-        Pick(lo_DC.cboPONumber, 1)
+        Pick(lo_DC.cboPONumber, 1L)
         Assert.Equal(2, lo_DC.grdRBDCdetails.RowCount)
         OnDialog(Of frmProductSerialNoDetail)(Sub(d)
                                                    ClickRow(d.grdProSerialNoDetails, 0)
@@ -79,11 +73,11 @@ Public Class RetailBillingTests
         ' and VAT 12.5% on both.
         ow_Main.tsmiRBBill.PerformClick()
         Dim lo_Bill = objfrmRBBill
-        Pick(lo_Bill.cboDCNumber, 1)
+        Pick(lo_Bill.cboDCNumber, 1L)
         OnDialog(Of frmConfirmRate)(Sub(d) d.tsbSave.PerformClick())
         ClickRow(lo_Bill.grdRBDetails, 0)
         OnDialog(Of frmRBBillProductNonStock)(Sub(d)
-                                                   Pick(d.cboNonStockProduct, 1)
+                                                   Pick(d.cboNonStockProduct, 1L)
                                                    d.txtQuantity.Text = "2"
                                                    OnDialog(Of frmReverseCalculation)(Sub(r)
                                                                                      r.txtPercentage.Text = "12.5"
@@ -95,7 +89,7 @@ Public Class RetailBillingTests
         lo_Bill.utcRB.Tabs("Other").Selected = True
         lo_Bill.btnAddNonStock.PerformClick()
         OnDialog(Of frmRBTaxDetails)(Sub(d)
-                                          Pick(d.cboTax, 1)
+                                          Pick(d.cboTax, 1L)
                                           d.cboTaxableItem.SelectedIndex = 2
                                           d.tsbSave.PerformClick()
                                       End Sub)

@@ -79,6 +79,12 @@ Public Module TestSupport
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Picks a value as the user does, so that SelectionChangeCommitted is raised.</summary>
+    Public Sub Pick(ByVal Cbo As ComboBox, ByVal Value As Object)
+        Cbo.SelectedValue = Value
+        Raise(Cbo, "OnSelectionChangeCommitted", EventArgs.Empty)
+    End Sub
+
     Public Sub ClickRow(ByVal Grid As DataGridView, ByVal Row As Integer)
         Dim li_Col As Integer = Grid.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible).Index
         Grid.CurrentCell = Grid.Rows(Row).Cells(li_Col)
