@@ -27,11 +27,6 @@ Public Class DirectBillingTests
         Add.PerformClick()
     End Sub
 
-    Private Function NewestCsv(ByVal Since As Date) As String
-        Dim lo_File = New IO.DirectoryInfo(IO.Path.GetTempPath()).GetFiles("Excel-*.csv").Where(Function(f) f.LastWriteTime >= Since).OrderBy(Function(f) f.LastWriteTime).Last()
-        Return IO.File.ReadAllText(lo_File.FullName)
-    End Function
-
     <Fact>
     Public Sub ADirectBillingOrderIsPlacedFoundEditedCopiedAndCancelled()
         Seed()
@@ -103,7 +98,6 @@ Public Class DirectBillingTests
         Assert.Equal(0, objfrmSMReceiving.grdSMReceiving.RowCount)
         objfrmSMReceiving.Close()
 
-        Dim ld_Start As Date = Now.AddSeconds(-1)
         ow_Main.tsmiCheckStock.PerformClick()
         Application.DoEvents()
         Dim c As frmStockMaintainance_CheckStock = objfrmSMCheckStock
@@ -111,7 +105,7 @@ Public Class DirectBillingTests
         Assert.Equal("SN-001", c.grdSMCheckStock.Rows(0).Cells("srnSerialNumber").Value)
         c.tsbExcel.PerformClick()
         Assert.Contains("Data exported to Excel !", Messages)
-        Dim ls_Csv As String = NewestCsv(ld_Start)
+        Dim ls_Csv As String = NewestCsv()
         Assert.Contains("Split AC,SN-001", ls_Csv)
         Assert.Contains("Split AC,SN-002", ls_Csv)
         ClickRow(c.grdSMCheckStock, 0)
@@ -138,13 +132,12 @@ Public Class DirectBillingTests
         Assert.Equal(2L, Scalar("SELECT lnoLastNumber FROM LastNo WHERE lnoType_lstID = 7"))
         objfrmDBReceiving.Close()
 
-        Dim ld_Start As Date = Now.AddSeconds(-1)
         ow_Main.tsmiDBInstallation.PerformClick()
         Application.DoEvents()
         Dim i As frmDirectBilling_Installation = objfrmDBInstallation
         Assert.Equal(2, i.grdDBInstallation.RowCount)
         i.tsbExcel.PerformClick()
-        Assert.Contains("Ravi Kumar,Split AC,1,", NewestCsv(ld_Start))
+        Assert.Contains("Ravi Kumar,Split AC,1,", NewestCsv())
         ClickRow(i.grdDBInstallation, 0)
         OnDialog(Of frmInstallationDetails)(Sub(d)
                                                 d.txtSerialNo.Text = "SN-DB-1"

@@ -221,11 +221,8 @@ Public Class LocalBillingTests
         Dim lo_Inst As frmLocalBilling_Installation = objfrmLBInstallation
         Assert.Equal(2, lo_Inst.grdLBInstallation.RowCount)
         ClickCell(lo_Inst.grdLBInstallation, 0, 5)
-        Dim ld_Start As Date = Now.AddSeconds(-1)
         lo_Inst.tsbExcel.PerformClick()
-        Dim ls_File = IO.Directory.GetFiles(IO.Path.GetTempPath(), "Excel-*.csv").Where(Function(f) IO.File.GetLastWriteTime(f) >= ld_Start).Single()
-        Dim ls_Csv = IO.File.ReadAllLines(ls_File)
-        IO.File.Delete(ls_File)
+        Dim ls_Csv = NewestCsv().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
         Assert.Equal("Order Date,Billing Name,Product,Serial No.,Card No.,Remarks", ls_Csv(0))
         Assert.Equal({"Asha Rao,Split AC,S-101,1,", "Asha Rao,Split AC,S-102,2,"}, ls_Csv.Skip(1).Select(Function(l) l.Substring(l.IndexOf(",") + 1)))
         lo_Inst.tsbPrint.PerformClick()

@@ -109,10 +109,8 @@ Public Class RetailBillingTests
         Dim lo_Inst = objfrmRBInstallation
         Assert.Equal(1, lo_Inst.grdRBInstallation.RowCount)
         ClickRow(lo_Inst.grdRBInstallation, 0)
-        Dim ld_Start As Date = Now.AddSeconds(-1)
         lo_Inst.tsbExcel.PerformClick()
-        Dim ls_Csv = IO.Directory.GetFiles(IO.Path.GetTempPath(), "Excel-*.csv").Where(Function(f) IO.File.GetLastWriteTime(f) >= ld_Start).Single()
-        Assert.Contains("SN-1", IO.File.ReadAllText(ls_Csv))
+        Assert.Contains("SN-1", NewestCsv())
         lo_Inst.tsbPrint.PerformClick()
         Assert.Contains("{LB_RB_InstallationReport.pohBillingType_lstID} = 7 AND {LB_RB_InstallationReport.srnID} = 1", objfrmRBInstallationReport.crViewer.Text)
         objfrmRBInstallationReport.Close()

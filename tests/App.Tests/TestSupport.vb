@@ -129,6 +129,13 @@ Public Module TestSupport
         Return lo_Form
     End Function
 
+    ''' <summary>
+    ''' The text of the newest list that the Excel stand-in wrote (its names carry the time to the millisecond).
+    ''' </summary>
+    Public Function NewestCsv() As String
+        Return IO.File.ReadAllText(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Excel-*.csv").Max())
+    End Function
+
     Public Function Scalar(ByVal Sql As String) As Object
         Return clsDataStore.Access.GetSingleValue(Sql)
     End Function
