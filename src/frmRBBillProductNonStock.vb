@@ -109,10 +109,18 @@ Public Class frmRBBillProductNonStock
             odt_NonStock.Rows.Add(odr_NonStock)
             ' The bill's tax amount goes back to 0 because all existing tax rows are marked
             ' deleted once a line is added.
-            objfrmRBBill.txtTaxAmount.Text = 0
+            wp_ClearBillTax()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Sets the tax amount of the bill that opened this dialog back to 0; frmLBBillProductNonStock
+    ''' does it on the local billing bill.
+    ''' </summary>
+    Protected Overridable Sub wp_ClearBillTax()
+        objfrmRBBill.txtTaxAmount.Text = 0
     End Sub
 
     Private Sub wp_Clear() Implements ITransaction.wp_Clear
