@@ -485,7 +485,7 @@ Partial Public Class frmCardNo
 
             ' Only completed entries (svhCompletedDate not null) for the loaded card appear here.
             ' Pending ones are shown in the reminder grid instead.
-            ls_SQL = "SELECT ServiceHistory.svhId,ServiceHistory.svhAssignedDate AS [svhAssignedDate], Employee_Assigned.empName as Emp_Assigned,Employee_Completed.empID as Emp_AssignedID, " & _
+            ls_SQL = "SELECT ServiceHistory.svhId,ServiceHistory.svhAssignedDate AS [svhAssignedDate], Employee_Assigned.empName as Emp_Assigned," & ClsFieldParser.FieldIsNull("ServiceHistory.svhAssigned_empId", "0") & " as Emp_AssignedID, " & _
                     "ServiceHistory.svhCompletedDate AS [svhCompletedDate],Employee_Completed.empName as Emp_Completed, ServiceHistory.svhRemarks,Complain.compNumber,Complain.compDate AS [compDate], Employee_Completed.empID as Emp_CompletedID, ServiceHistory.svhRecordNo FROM ((ServiceHistory LEFT JOIN Employee AS Employee_Completed ON ServiceHistory.svhCompleted_EmpID = Employee_Completed.empID) LEFT JOIN Complain " & _
                     "ON ServiceHistory.compID = Complain.compId) LEFT JOIN Employee AS Employee_Assigned ON ServiceHistory.svhAssigned_empId = Employee_Assigned.empID WHERE ServiceHistory.svhCompletedDate Is Not Null AND ServiceHistory.srnID = " & wl_SrnID
 

@@ -78,7 +78,7 @@ Public Class frmDirectBilling_Installation
                  "WHERE s.srnCardNo <> 0 AND s.srnBillingType_lstID = 1 AND s.srnDelivedDate Is Not Null" & _
                      " AND s.srnInstalledDate Is Null AND oh.depID = " & comm_lw_depID & _
                      " AND srnID = " & Me.wl_SrnID & _
-                     "AND oh.YearID= " & comm_lw_YearID & " ORDER BY srnCardNo ASC"
+                     " AND oh.YearID= " & comm_lw_YearID & " ORDER BY srnCardNo ASC"
 
             clsDataStore.Access.FillStatement(ls_sql, ldt_DBInstall)
             ' Only the first row is used. If no row is returned, lblDisplay keeps its previous

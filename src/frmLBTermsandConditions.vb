@@ -40,9 +40,7 @@ Public Class frmLBTermsandConditions
             If Trim(txtTermsandConditions.Text) = "" Then
                 ls_termsandcondtions = ""
             Else
-                ' Single quotes are doubled, so the table holds the escaped text, e.g. it's
-                ' becomes it''s.
-                ls_termsandcondtions = Trim(txtTermsandConditions.Text.Replace("'", "''"))
+                ls_termsandcondtions = Trim(txtTermsandConditions.Text)
             End If
             odt_row.Item("btcDescription") = ls_termsandcondtions
             odt_TermsAndCondition.Rows.Add(odt_row)       'To add the row to the datatable
@@ -83,8 +81,7 @@ Public Class frmLBTermsandConditions
             If Trim(txtTermsandConditions.Text) = "" Then
                 ls_termsandcondtions = ""
             Else
-                ' Quotes are doubled the same way as in wp_Add.
-                ls_termsandcondtions = Trim(txtTermsandConditions.Text.Replace("'", "''"))
+                ls_termsandcondtions = Trim(txtTermsandConditions.Text)
             End If
             ll_Pos = odt_TermsAndCondition.Rows.IndexOf(odr_Row)
             odt_TermsAndCondition.Rows(ll_Pos).Item("btcDescription") = ls_termsandcondtions

@@ -12,6 +12,8 @@ Public Class frmLogin
             If wf_Login(txtLogin.Text, txtPassword.Text) Then
                 gs_SessionID = Now.ToString("yyyyMMddHHmmssfff")
                 wp_updatesessionID()
+                wp_GetDepDetails(comm_lw_depID)
+                comm_sw_YearName = clsDataStore.Access.GetSingleValue("SELECT yearName FROM FinYear WHERE yearID = ?", comm_lw_YearID) & ""
                 comm_sw_Login = log_usrName
                 Me.DialogResult = System.Windows.Forms.DialogResult.OK
             ElseIf log_usrID = 0 Then

@@ -46,7 +46,7 @@ Public Class frmMain
                 ao_Form.MdiParent = ow_Main
                 ao_Form.Show()
             Else
-                ao_Form.Focus()
+                ao_Form.Activate()
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")

@@ -43,7 +43,7 @@ Public Class frmRBTermsandConditions
             If Trim(txtTermsandConditions.Text) = "" Then
                 ls_sql = ""
             Else
-                ls_sql = Trim(txtTermsandConditions.Text.Replace("'", "''"))
+                ls_sql = Trim(txtTermsandConditions.Text)
             End If
 
             drw_TermsAndCondition("btcDescription") = ls_sql
@@ -86,7 +86,7 @@ Public Class frmRBTermsandConditions
             If Trim(txtTermsandConditions.Text) = "" Then
                 ls_Sql = ""
             Else
-                ls_Sql = Trim(txtTermsandConditions.Text.Replace("'", "''"))
+                ls_Sql = Trim(txtTermsandConditions.Text)
             End If
             ll_row = odt_TermsAndCondition.Rows.IndexOf(drw_TermsAndCondition)
 

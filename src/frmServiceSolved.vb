@@ -399,6 +399,7 @@ Public Class frmServiceSolved
              " WHERE ServiceHistory.svhAssignedDate<=" & ClsValueParser.GetdbDate() & " AND ServiceHistory.compID = 0  AND ServiceHistory.svhCompletedDate Is Null" & _
              " ORDER BY SrvAssignedDate DESC"
 
+            odt_Service.Clear()
             clsDataStore.Access.FillStatement(lsSql, odt_Service)
             grdSolved.DataSource = odt_Service
         Catch ex As Exception

@@ -139,6 +139,7 @@ Public Class DirectBillingTests
         i.tsbExcel.PerformClick()
         Assert.Contains("Ravi Kumar,Split AC,1,", NewestCsv())
         ClickRow(i.grdDBInstallation, 0)
+        Assert.Equal("Ravi Kumar", i.lblDisplay.Text)
         OnDialog(Of frmInstallationDetails)(Sub(d)
                                                 d.txtSerialNo.Text = "SN-DB-1"
                                                 d.tsbSave.PerformClick()

@@ -180,7 +180,7 @@ Public Class LocalBillingTests
                                      End Sub)
         lo_Bill.btnTax.PerformClick()
         OnDialog(Of frmLBTermsandConditions)(Sub(d)
-                                                 d.txtTermsandConditions.Text = "Payment within 30 days"
+                                                 d.txtTermsandConditions.Text = "Buyer's risk"
                                                  d.tsbSave.PerformClick()
                                                  d.tsbClose.PerformClick()
                                              End Sub)
@@ -207,7 +207,7 @@ Public Class LocalBillingTests
         Assert.Equal(90500.56, Scalar("SELECT bihAmountBilled FROM BillHeader"))
         Assert.Equal(10000.06, Scalar("SELECT btAmount FROM BillTax WHERE btTaxableAmount = 80000.5"))
         Assert.Equal(500.0, Scalar("SELECT bidoAmount FROM BillDetailsOthers"))
-        Assert.Equal("Payment within 30 days", Scalar("SELECT btcDescription FROM BillTerms"))
+        Assert.Equal("Buyer's risk", Scalar("SELECT btcDescription FROM BillTerms"))
         Assert.Equal(90500.56, Scalar("SELECT cusBilledAmount FROM Customer"))
         Assert.Contains("{BillHeader.bihId} = " & ll_BihID, lf_Report())
         lo_Bill.Close()

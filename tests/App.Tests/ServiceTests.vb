@@ -59,6 +59,13 @@ Public Class ServiceTests
         Assert.Contains("{CALL_SLIP.svhID} = 1", CType(objfrmCallSlip.crViewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).RecordSelectionFormula)
         objfrmCallSlip.Close()
         ClickRow(lo_Solved.grdSolved, 0)
+        OnDialog(Of frmPendingDetails)(Sub(d)
+                                           d.txtPendingRemarks.Text = "Part awaited"
+                                           d.tsbSave.PerformClick()
+                                       End Sub)
+        lo_Solved.btnPending.PerformClick()
+        Assert.Equal(1, lo_Solved.grdSolved.RowCount)
+        ClickRow(lo_Solved.grdSolved, 0)
         OnDialog(Of frmSolvedDetails)(Sub(d)
                                           d.txtWorkDone.Text = "Gas refilled"
                                           d.tsbSave.PerformClick()
@@ -221,6 +228,9 @@ Public Class ServiceTests
     Public Sub ACardsAMCDatesAreChangedAndSaved()
         FreshDatabase()
         AddCard()
+        clsDataStore.Access.InsertStatement("INSERT INTO Employee(dsgId, empName, empIsActive) VALUES(193, 'Mohan', 1)")
+        clsDataStore.Access.InsertStatement("INSERT INTO ServiceHistory(cusID, srnID, svhAssignedDate, svhAssigned_empID, svhCompletedDate, svhCompleted_EmpID, svhRemarks) VALUES(1, 1, '2026/03/01', 2, '2026/03/02', 1, 'Gas refilled')")
+        clsDataStore.Access.InsertStatement("INSERT INTO ServiceHistory(cusID, srnID, svhAssignedDate, svhAssigned_empID, svhCompletedDate, svhCompleted_EmpID, svhRemarks) VALUES(1, 1, '2026/03/03', NULL, '2026/03/04', 1, 'Filter cleaned')")
         ow_Main.tsmiCardNO.PerformClick()
         Application.DoEvents()
         Dim lo_Card As frmCardNo = objfrmCardNo
@@ -237,6 +247,7 @@ Public Class ServiceTests
         Assert.Contains("Record Saved ", Messages)
         Assert.Equal(New Date(2026, 3, 10), CDate(Scalar("SELECT srnAmcDate FROM SerialNo WHERE srnID = 1")))
         Assert.Equal(New Date(2027, 3, 9), CDate(Scalar("SELECT srnAmcExpireDate FROM SerialNo WHERE srnID = 1")))
+        Assert.Equal(2L, CLng(Scalar("SELECT svhAssigned_empID FROM ServiceHistory WHERE svhID = 1")))
         lo_Card.Close()
     End Sub
 
