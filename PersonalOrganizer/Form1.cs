@@ -745,8 +745,7 @@ namespace Organizer
 			htMemo=obj.Hash;
 			alDates.Clear();
 			alDates.AddRange(htMemo.Keys);
-			grid.DataSource=ds;
-			grid.DataMember=ds.Tables[0].TableName;
+			grid.SetDataBinding(ds,ds.Tables[0].TableName);
 			DataView dv=new DataView(ds.Tables[0],"","",DataViewRowState.CurrentRows);
 			grid.DataSource=dv;
 			dCal.AnnuallyBoldedDates=BoldedDates;

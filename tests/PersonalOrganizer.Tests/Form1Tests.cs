@@ -193,5 +193,6 @@ public class Form1Tests
 		Assert.Equal("note", Get<TextBox>(g, "txtRecord").Text);
 		Assert.Equal("Flowers", Get<Hashtable>(g, "htMemo")[day]);
 		Assert.Equal(new[] { day }, Get<MonthCalendar>(g, "dCal").AnnuallyBoldedDates);
+		Assert.Equal(7, Get<DataGrid>(g, "grid").TableStyles["Person"].GridColumnStyles.Count);
 	}
 }
