@@ -128,8 +128,8 @@ Public Class frmCustomer
             txtFax.Clear()
             txtEmail.Clear()
             txtNotes.Clear()
-            cboPriority.SelectedIndex = -1
-            cboCusType.SelectedIndex = -1
+            If cboPriority.Items.Count > 0 Then cboPriority.SelectedIndex = 0 : cboPriority.SelectedIndex = -1
+            If cboCusType.Items.Count > 0 Then cboCusType.SelectedIndex = 0 : cboCusType.SelectedIndex = -1
             chkIsActive.CheckState = System.Windows.Forms.CheckState.Checked
             lblDisplay.Text = ""
 

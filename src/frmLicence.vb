@@ -263,8 +263,8 @@ Public Class frmLicence
 
     Private Sub tsclipboard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsclipboard.Click
         wp_button_copy()
-        ' The form is disposed right after each send action, so every menu choice ends the dialog.
-        Me.Dispose()
+        ' The form is closed right after each send action, so every menu choice ends the dialog.
+        Me.Close()
     End Sub
     Private Sub wp_Mail()
 
@@ -343,13 +343,13 @@ Public Class frmLicence
 
     Private Sub tsOutlook_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsOutlook.Click
         wp_Mail()
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub tstextfile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tstextfile.Click
 
         wp_Notepad()
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub txtProductKey_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtProductKey.TextChanged

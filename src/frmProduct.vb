@@ -134,9 +134,9 @@ Public Class frmProduct
             txtWarranty.Clear()
             txtStreetPrice.Clear()
             txtServiceCharges.Clear()
-            cboPCompany.SelectedIndex = -1
-            cboCapacity.SelectedIndex = -1
-            cboStockType.SelectedIndex = -1
+            If cboPCompany.Items.Count > 0 Then cboPCompany.SelectedIndex = 0 : cboPCompany.SelectedIndex = -1
+            If cboCapacity.Items.Count > 0 Then cboCapacity.SelectedIndex = 0 : cboCapacity.SelectedIndex = -1
+            If cboStockType.Items.Count > 0 Then cboStockType.SelectedIndex = 0 : cboStockType.SelectedIndex = -1
             chkGenerateCard.Checked = True
             chkPMService.Checked = False
             chkIsActive.CheckState = System.Windows.Forms.CheckState.Checked

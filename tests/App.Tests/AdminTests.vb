@@ -297,7 +297,8 @@ Public Class AdminTests
                                      Shown(Of frmLicence)(Sub(l)
                                                                  l.txtLicenceKey.Text = "1234-5678"
                                                                  l.btnUpdate.PerformClick()
-                                                                 l.Close()
+                                                                 ' A send item ends the licence dialog, so Registered To goes on.
+                                                                 l.tsOutlook.PerformClick()
                                                              End Sub)
                                      d.tsbLicence.PerformClick()
                                      d.Close()
@@ -308,5 +309,6 @@ Public Class AdminTests
         Assert.DoesNotContain("Product Registered Successfully !", Messages)
         Assert.True(bg_IsTrial)
         Assert.Equal("", wf_ReadIni_LicenseKey("LKey"))
+        Assert.Contains("Name : Cool Air Services", IO.File.ReadAllText(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Outlook-*.txt").Max()))
     End Sub
 End Class

@@ -66,14 +66,21 @@ Public Class MastersTests
     <Fact>
     Public Sub ACustomerIsAddedFoundEditedAndDeletedUnlessABillUsesIt()
         FreshDatabase()
+        For Each ls_Row In {"27, 'High'", "27, 'Low'", "28, 'Corporate'", "28, 'Retail'"}
+            clsDataStore.Access.InsertStatement("INSERT INTO sysChild (pstID, lstName, lstIsActive) VALUES (" & ls_Row & ", 1)")
+        Next
         Menu(ow_Main.tsmiCustomer)
         Dim lo_Form = objfrmCustomer
+        lo_Form.cboPriority.SelectedIndex = 1
+        lo_Form.cboCusType.SelectedIndex = 1
         For Each ls_Name In {"Ravi Traders", "Sun Hotels"}
             lo_Form.txtName.Text = ls_Name
             lo_Form.txtAddress.Text = "12 Park Road"
             lo_Form.txtTelephone.Text = "555-0101"
             Click(lo_Form.tsbSave)
         Next
+        ' The cleared form keeps no choice: the second customer is stored with none.
+        Assert.Equal(0L, Scalar("SELECT cusPriority_LstID + cusType_LstID FROM Customer WHERE cusName = 'Sun Hotels'"))
         lo_Form.txtSearchName.Text = "Ravi"
         lo_Form.txtSearchTNo.Text = "0101"
         Push(lo_Form.btnSearch)
@@ -131,15 +138,21 @@ Public Class MastersTests
         FreshDatabase()
         clsDataStore.Access.InsertStatement("INSERT INTO ParentCompany (pcoName, pcoIsActive) VALUES ('Coolair', 1)")
         clsDataStore.Access.InsertStatement("INSERT INTO sysChild (pstID, lstName, lstIsActive) VALUES (22, '1.5 Ton', 1)")
+        clsDataStore.Access.InsertStatement("INSERT INTO sysChild (pstID, lstName, lstIsActive) VALUES (22, '2 Ton', 1)")
         Menu(ow_Main.tsmiProduct)
         Dim lo_Form = objfrmProduct
         lo_Form.txtName.Text = "CA-15"
         lo_Form.cboPCompany.SelectedIndex = 0
-        lo_Form.cboCapacity.SelectedIndex = 0
+        lo_Form.cboCapacity.SelectedIndex = 1
         lo_Form.txtStreetPrice.Text = "32000"
         Click(lo_Form.tsbSave)
         Assert.Equal(32000.0, Scalar("SELECT proStreetPrice FROM Product WHERE proName = 'CA-15' AND proGenerateCard = 1 " & _
-                                     "AND pcoID = (SELECT pcoID FROM ParentCompany) AND proCapacity_lstID = (SELECT lstID FROM sysChild WHERE pstID = 22)"))
+                                     "AND pcoID = (SELECT pcoID FROM ParentCompany) AND proCapacity_lstID = (SELECT lstID FROM sysChild WHERE lstName = '2 Ton')"))
+        ' The cleared form keeps no choice, and its empty stock type list clears without a message.
+        lo_Form.txtName.Text = "CA-18"
+        Click(lo_Form.tsbSave)
+        Assert.Equal(0L, Scalar("SELECT pcoID + proCapacity_lstID + proType_lstID FROM Product WHERE proName = 'CA-18'"))
+        Assert.Equal({"Record Saved!", "Record Saved!"}, Messages)
         Pick(lo_Form.grdProduct, "CA-15")
         Assert.Equal("Coolair", lo_Form.cboPCompany.Text)
         lo_Form.Close()
