@@ -5,6 +5,7 @@ using System.Data;
 using System.IO;
 using Microsoft.Win32;
 using System.Windows.Forms;
+using System.Runtime.Serialization;
 using System.Runtime.Serialization.Formatters.Binary;
 namespace Organizer
 {
@@ -710,6 +711,7 @@ namespace Organizer
 			ToSave obj=new ToSave();
 			FileStream fs=new FileStream(ofd.FileName,FileMode.Open,FileAccess.Read,FileShare.Read);
 			BinaryFormatter bf=new BinaryFormatter();
+			bf.Binder=new OrganizerBinder();
 			try
 			{
 				obj=(ToSave)bf.Deserialize(fs);
@@ -866,6 +868,23 @@ namespace Organizer
 		private void mnuFileExit_Click(object sender, System.EventArgs e)
 		{
 			Application.Exit();
+		}
+
+		// Допускает при чтении файла только типы, из которых состоит сохраняемый органайзер
+		private class OrganizerBinder : SerializationBinder
+		{
+			public override Type BindToType(string assemblyName,string typeName)
+			{
+				Type[] allowed=new Type[]{typeof(ToSave),typeof(DataTable),typeof(Hashtable),typeof(Version),typeof(string),typeof(string[]),typeof(DateTime),typeof(object[])};
+				foreach(Type t in allowed)
+				{
+					if(t.FullName==typeName)
+					{
+						return t;
+					}
+				}
+				throw new SerializationException(typeName);
+			}
 		}
 	}
 }
