@@ -694,7 +694,7 @@ namespace Organizer
                 Console.WriteLine("checkOnlineAccountsPhotos timer into bgw_Do process...");
 
                 checkOnlineAccountsPhotos.Stop();
-                checkOnlineAccountsPhotos.Enabled = false;
+                checkOnlineAccountsPhotos.Enabled = true;
                 GetAddedFoldersAndAccounts();
 
 
@@ -736,10 +736,21 @@ namespace Organizer
         }
         #endregion
         #region "CHECK MODIFIED FILE SYSTEM"
+        Dictionary<string, List<FileSystemWatcher>> fileWatchers = new Dictionary<string, List<FileSystemWatcher>>();
+        object watcherLock = new object();
         public void CreateFileWatcher(string path)
         {
             string[] Dirs = System.IO.Directory.GetDirectories(path, "*", System.IO.SearchOption.AllDirectories);
+            List<FileSystemWatcher> watchers;
+            if (fileWatchers.TryGetValue(path, out watchers))
+            {
+                foreach (FileSystemWatcher oldWatcher in watchers)
+                    oldWatcher.Dispose();
+            }
+            watchers = new List<FileSystemWatcher>();
+            fileWatchers[path] = watchers;
             FileSystemWatcher fileWatcher = new FileSystemWatcher();
+            watchers.Add(fileWatcher);
             fileWatcher.Path = path;
             // Specify what is done when a file is changed, created, or deleted.
             fileWatcher.NotifyFilter = NotifyFilters.LastAccess |
@@ -754,6 +765,7 @@ namespace Organizer
                 try
                 {
                     FileSystemWatcher fileWatch = new FileSystemWatcher();
+                    watchers.Add(fileWatch);
                     fileWatch.Path = Dirs[index].ToString();
 
                     // Specify what is done when a file is changed, created, or deleted.
@@ -773,8 +785,11 @@ namespace Organizer
         }
         private void OnChanged(object source, FileSystemEventArgs e)
         {
-            if(!bgw_checkModifiedDirectory.IsBusy)
-            bgw_checkModifiedDirectory.RunWorkerAsync();
+            lock (watcherLock)
+            {
+                if(!bgw_checkModifiedDirectory.IsBusy)
+                bgw_checkModifiedDirectory.RunWorkerAsync();
+            }
         }
         public void showFileStatusLblAndProgress()
         {
@@ -901,7 +916,10 @@ namespace Organizer
                                     }
                                     string fileOnly = Path.GetFileName(fileName);
                                     string destinationfilePath = Path.Combine(baseFolderPath, fileOnly);
-                                    insertLatLongDateIntoDB(fileName, firstLat, firstLon, dateTime, destinationfilePath, addedFolderPath, city.Rows[0]["City"].ToString(), city.Rows[0]["Country"].ToString());
+                                    if (city.Rows.Count > 0)
+                                        insertLatLongDateIntoDB(fileName, firstLat, firstLon, dateTime, destinationfilePath, addedFolderPath, city.Rows[0]["City"].ToString(), city.Rows[0]["Country"].ToString());
+                                    else
+                                        insertLatLongDateIntoDB(fileName, firstLat, firstLon, dateTime, destinationfilePath, addedFolderPath);
                                 }
                                 else
                                 {
@@ -1129,6 +1147,7 @@ namespace Organizer
 
             double latitude = ConvertDegreeAngleToDouble(latitudeComponents[0], latitudeComponents[1], latitudeComponents[2], latitudeRef);
             double longitude = ConvertDegreeAngleToDouble(longitudeComponents[0], longitudeComponents[1], longitudeComponents[2], longitudeRef);
+            reader.Dispose();
 
             return new double[] { latitude, longitude };
         }
@@ -2411,7 +2430,7 @@ namespace Organizer
                     {
                         list_local.Clear();
                         StatsConst.currentPageIndex = 1;
-                        for (int i = StatsConst.currentPageIndex * StatsConst.items_per_page; i < StatsConst.items_per_page * (StatsConst.currentPageIndex + 1); i++)
+                        for (int i = (StatsConst.currentPageIndex - 1) * StatsConst.items_per_page; i < StatsConst.items_per_page * StatsConst.currentPageIndex; i++)
                         {
                             list_local.Add(list[i]);
                         }
@@ -3695,6 +3714,7 @@ namespace Organizer
                                             }
                                             catch (Exception ex)
                                             {
+                                                isNotSavedDestination = false;
                                                 if (StatsConst.showExceptionMessage)
                                                 MessageBox.Show(ex.ToString());
                                             }
