@@ -87,6 +87,7 @@ namespace Organizer
                     // instance rather than on the box.
                     SetForegroundWindow(hWnd);
 
+                    Environment.Exit(0);
                     return;
                 }
             }
