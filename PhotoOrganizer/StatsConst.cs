@@ -343,6 +343,7 @@ namespace Organizer
                             {
                                 city = address.Split(',')[0];
                                 state = address.Split(',')[1];
+                                country = "";
 
                                 string sql_UPDATE = @"update LatLongDetails set Address ='" + sqlEscape(address) + "', City='" + sqlEscape(city) + "', State='" + sqlEscape(state) + "', Country='" + sqlEscape(country) + "' where Lat= '" + sqlEscape(dt_DistinctLatLong.Rows[i]["Lat"].ToString()) + "'";
                                 int i_LatLng = pbmSqliteHelper.insertDeleteUpdateQuery(sql_UPDATE);
@@ -350,6 +351,8 @@ namespace Organizer
                             else if (address.Split(',').Length > 0)
                             {
                                 city = address.Split(',')[0];
+                                state = "";
+                                country = "";
 
                                 string sql_UPDATE = @"update LatLongDetails set Address ='" + sqlEscape(address) + "', City='" + sqlEscape(city) + "', State='" + sqlEscape(state) + "', Country='" + sqlEscape(country) + "' where Lat= '" + sqlEscape(dt_DistinctLatLong.Rows[i]["Lat"].ToString()) + "'";
                                 int i_LatLng = pbmSqliteHelper.insertDeleteUpdateQuery(sql_UPDATE);
@@ -369,7 +372,7 @@ namespace Organizer
             try
             {
                 string apiKey = "YOUR_GOOGLE_MAPS_API_KEY";
-                doc.Load("https://maps.googleapis.com/maps/api/geocode/xml?key=" + apiKey + "&latlng=" + lat + "," + lon + "&sensor=false");
+                doc.Load("https://maps.googleapis.com/maps/api/geocode/xml?key=" + apiKey + "&latlng=" + lat.Replace(',', '.') + "," + lon.Replace(',', '.') + "&sensor=false");
 
                 XmlNode Statusnode = doc.SelectSingleNode("//GeocodeResponse/status");
                 if (Statusnode.InnerText == "ZERO_RESULTS")
@@ -563,7 +566,7 @@ namespace Organizer
                     }
                     else
                     {
-                        insertNewUserIntoDB_AccountTable(d.Rows[0]["loginId"].ToString());
+                        insertNewUserIntoDB_AccountTable(email);
                     }
                 }
                 else
@@ -912,6 +915,8 @@ namespace Organizer
                 WebResponse resp = req.GetResponse();
                 var sr = new StreamReader(resp.GetResponseStream());
                 var results = sr.ReadToEnd().Trim();
+                sr.Close();
+                resp.Close();
             }
             catch (Exception) { }
         }
