@@ -389,6 +389,31 @@ namespace Organizer
         }
 
         /// <summary>
+        /// Gets distinct months by year within a date range, optionally by City (null for any city).
+        /// </summary>
+        private static System.Data.DataTable getMonthsByYear_Custom(string cityName, int year, DateTime startDate, DateTime endDate)
+        {
+            System.Data.DataTable dt = new System.Data.DataTable();
+            try
+            {
+                string query = "SELECT DISTINCT strftime('%m',Img_Date) as month FROM LatLongDetails"
+                    + " where strftime('%Y', Img_Date) = @year"
+                    + (cityName == null ? "" : " and City = @city")
+                    + " and Img_Date between date(@start) and date(@end)"
+                    + " order by Img_Date";
+                dt = pbmSqliteHelper.readerQuery(query,
+                    new System.Data.SQLite.SQLiteParameter("@year", year.ToString()),
+                    new System.Data.SQLite.SQLiteParameter("@city", cityName),
+                    new System.Data.SQLite.SQLiteParameter("@start", startDate.ToString("yyyy-MM-dd")),
+                    new System.Data.SQLite.SQLiteParameter("@end", endDate.ToString("yyyy-MM-dd")));
+            }
+            catch (Exception ex)
+            {
+            }
+            return dt;
+        }
+
+        /// <summary>
         /// Function to get world area from option.
         /// </summary>
         /// <param name="optionChoosen">
@@ -486,9 +511,8 @@ namespace Organizer
                             world = new WorldArea();
                             world.Name = dt.Rows[i]["year"].ToString();
                             System.Data.DataTable dtMonths = new System.Data.DataTable();
-                            // Months are read for the whole year through getMonthsByYear, which
-                            // takes no date bounds.
-                            dtMonths = WorldArea.getMonthsByYear(Convert.ToInt32(dt.Rows[i]["year"]));
+                            // Months are read for the year within the date range.
+                            dtMonths = WorldArea.getMonthsByYear_Custom(null, Convert.ToInt32(dt.Rows[i]["year"]), startDate, endDate);
                             for (int j = 0; j < dtMonths.Rows.Count; j++)
                             {
                                 try
@@ -526,9 +550,8 @@ namespace Organizer
                             try
                             {
                                 System.Data.DataTable dtMonths = new System.Data.DataTable();
-                                // Months come from getDistinct_MonthsByCityByYears, which takes no
-                                // date bounds.
-                                dtMonths = WorldArea.getDistinct_MonthsByCityByYears(selectedCity, Convert.ToInt32(dt.Rows[i]["years"]));
+                                // Months are read for the city and year within the date range.
+                                dtMonths = WorldArea.getMonthsByYear_Custom(selectedCity ?? "", Convert.ToInt32(dt.Rows[i]["years"]), startDate, endDate);
                                 for (int j = 0; j < dtMonths.Rows.Count; j++)
                                 {
                                     try

@@ -118,6 +118,18 @@ namespace Organizer
                 return ds.Tables[0];
             }
         }
+
+        public static DataTable readerQuery(string query, params SQLiteParameter[] parameters)
+        {
+            lock (typeof(pbmSqliteHelper))
+            {
+                DataSet ds = new DataSet();
+                SQLiteDataAdapter myDB = new SQLiteDataAdapter(query, conForInsert);
+                myDB.SelectCommand.Parameters.AddRange(parameters);
+                myDB.Fill(ds);
+                return ds.Tables[0];
+            }
+        }
         public static object scalarQuery(string query)
         {
 

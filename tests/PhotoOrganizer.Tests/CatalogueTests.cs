@@ -2,6 +2,7 @@ using System;
 using System.Data;
 using System.Data.SQLite;
 using System.IO;
+using System.Linq;
 using Organizer;
 using Xunit;
 
@@ -41,6 +42,17 @@ namespace PhotoOrganizer.Tests
             pbmSqliteHelper.insertDeleteUpdateQuery("INSERT INTO LatLongDetails (FileName, Lat,Lon,Img_Date,sourceFolderFullPath) VALUES ('/src/a.jpg','','','2015-09-03','/src')");
             // OrganizePhotosInDestinationFolder picks up rows with Organized=0 that have a date.
             Assert.Equal(1, pbmSqliteHelper.readerQuery("Select FileName, Img_Date from LatLongDetails where Organized=0 and Img_Date is not null order by Img_Date").Rows.Count);
+        }
+
+        [Fact]
+        public void ACustomDateViewListsOnlyTheMonthsInsideItsRange()
+        {
+            Assert.NotNull(AppData);
+            pbmSqliteHelper.insertDeleteUpdateQuery("INSERT INTO LatLongDetails (FileName,Lat,Lon,Img_Date,sourceFolderFullPath,City) VALUES ('/src/feb.jpg','','','2019-02-10','/src','Lyon'), ('/src/jul.jpg','','','2019-07-05','/src','Lyon')");
+            DateTime start = new DateTime(2019, 1, 1), end = new DateTime(2019, 3, 31);
+
+            Assert.Equal(new[] { "Feb 2019" }, WorldArea.GetAll("", "", start, end, "", "").Single(w => w.Name == "2019").Countries.Select(c => c.Name));
+            Assert.Equal(new[] { "Feb 2019" }, WorldArea.GetAll("", "", start, end, "Lyon", "").Single().Countries.Select(c => c.Name));
         }
 
         [Fact]
