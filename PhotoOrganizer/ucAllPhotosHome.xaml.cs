@@ -733,7 +733,7 @@ namespace Organizer
                     }
                     else
                     {
-                        strSql = "Select FileName from LatLongDetails where City='";
+                        strSql = "Select FileName from LatLongDetails where (City='";
                         System.Text.StringBuilder strSql2 = new System.Text.StringBuilder();
 
                         int loopCount = city.Count;
@@ -748,10 +748,10 @@ namespace Organizer
                             }
 
                             // Drops the last 9 of the 11 characters of the trailing "' or City='",
-                            // which leaves "' " as the closing quote and a space for the next
-                            // clause. For {Paris, Rome} the string becomes "...where City='Paris'
-                            // or City='Rome' ".
-                            strSql = strSql.Remove(strSql.Length - 9, 9);
+                            // which leaves "' " as the closing quote, then closes the bracket and
+                            // adds a space for the next clause. For {Paris, Rome} the string becomes
+                            // "...where (City='Paris' or City='Rome' ) ".
+                            strSql = strSql.Remove(strSql.Length - 9, 9) + ") ";
                         }
 
                         int yearValue = startDate.Year;
@@ -978,7 +978,7 @@ namespace Organizer
                     }
                     else
                     {
-                        string strSql = "Select FileName from LatLongDetails where City='";
+                        string strSql = "Select FileName from LatLongDetails where (City='";
                         System.Text.StringBuilder strSql2 = new System.Text.StringBuilder();
 
                         int loopCount = city.Count;
@@ -991,9 +991,9 @@ namespace Organizer
                             }
 
                             // Same trim as in the count query: for {Paris, Rome} it leaves
-                            // "City='Paris' or City='Rome' ", with the trailing space before "and
+                            // "(City='Paris' or City='Rome' ) ", with the trailing space before "and
                             // Img_Date" is appended.
-                            strSql = strSql.Remove(strSql.Length - 9, 9);
+                            strSql = strSql.Remove(strSql.Length - 9, 9) + ") ";
                         }
                         int yearValue = startDate.Year;
                         int monthValue = startDate.Month;
