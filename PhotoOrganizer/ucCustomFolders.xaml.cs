@@ -129,7 +129,7 @@ namespace Organizer
         }
         /// <summary>
         /// Builds an OR chain of City comparisons from a comma-separated list, then optionally adds
-        /// the date range. An empty city with no comma leaves the query ending in "City='", which
+        /// the date range. An empty city with no comma leaves an unclosed "City='" literal, which
         /// fails to parse, and the catch reports it.
         /// </summary>
         private void GetPhotos_ByPlace(string city, DateTime startDate, DateTime endDate)
@@ -145,7 +145,7 @@ namespace Organizer
                 int startday = startDate.Day;
 
 
-                string Qry_getLocation1 = "Select FileName from LatLongDetails where City='";
+                string Qry_getLocation1 = "Select FileName from LatLongDetails where (City='";
 
                 if (city.Contains(','))
                 {
@@ -170,14 +170,14 @@ namespace Organizer
 
                 }
 
+                Qry_getLocation1 = Qry_getLocation1 + ")";
+
                 // A start of 0001-01-01 (DateTime's default) means no date range is stored, so
                 // only the city filter applies.
                 if (!(startYear == 1 && startMonth == 1 && startday == 1))
                 {
-                    // The date clause joins to the OR chain with "and" and no grouping
-                    // parentheses. SQL gives AND higher precedence, so the range binds only to the
-                    // last city. For "A,B", all of A's photos match, but only B's photos inside
-                    // the range.
+                    // The date clause joins to the parenthesised OR chain with "and", so the
+                    // range applies to every city.
                     Qry_getLocation1 = Qry_getLocation1 + "and Img_Date is not null and  Img_Date between date('" + startDate.ToString("yyyy-MM-dd") + "') and date('" + endDate.ToString("yyyy-MM-dd") + "') order by Img_Date";
                     dtGetLocation = pbmSqliteHelper.readerQuery(Qry_getLocation1);
                     for (int x = 0; x < dtGetLocation.Rows.Count; x++)
