@@ -852,7 +852,7 @@ namespace Organizer
 
                         // Candidate places come back nearest latitude first; longitude is only
                         // weighed in the distance check.
-                        queryAddress_ = "select City,Lat,Lon,total from addressDatabase where Lat is not null ORDER BY ABS(Lat - " + lat + ")";
+                        queryAddress_ = "select City,Lat,Lon,total from addressDatabase where Lat is not null ORDER BY ABS(Lat - " + latLonList[0].ToString(System.Globalization.CultureInfo.InvariantCulture) + ")";
 
                         dtAddress_ = pbmSqliteHelper.readerQuery(queryAddress_);
                         for (int lon_ctr = 0; lon_ctr < dtAddress_.Rows.Count; lon_ctr++)
@@ -910,6 +910,11 @@ namespace Organizer
                                 return 0;
                             }
                         }
+                        insertLatLongDateIntoDB(baseFolderPath, lat, lon, filedatetime, baseFolderPath, sourceAct_id);
+                        mainFrm.getAndShowTotalCount();
+                        mainFrm.photosHome_getYearsAndMonths_1();
+                        mainFrm.photosHome_getCity_1();
+                        return 1;
                     }
                     else
                     {
@@ -1880,12 +1885,15 @@ namespace Organizer
                             {
                                 City_ = api_Result.Split(',')[0];
                                 State_ = api_Result.Split(',')[1];
+                                Country_ = "";
                                 string strsql = "update LatLongDetails set Address ='" + sqlValue(api_Result) + "', City='" + sqlValue(City_) + "', State='" + sqlValue(State_) + "', Country='" + sqlValue(Country_) + "' where Lat= '" + sqlValue(dtable.Rows[i]["Lat"].ToString()) + "'";
                                 int result = pbmSqliteHelper.insertDeleteUpdateQuery(strsql);
                             }
                             else if (api_Result.Split(',').Length > 0)
                             {
                                 City_ = api_Result.Split(',')[0];
+                                State_ = "";
+                                Country_ = "";
                                 string strsql = "update LatLongDetails set Address ='" + sqlValue(api_Result) + "', City='" + sqlValue(City_) + "', State='" + sqlValue(State_) + "', Country='" + sqlValue(Country_) + "' where Lat= '" + sqlValue(dtable.Rows[i]["Lat"].ToString()) + "'";
                                 int result = pbmSqliteHelper.insertDeleteUpdateQuery(strsql);
                             }
