@@ -1642,9 +1642,8 @@ namespace Organizer
                         List<double> Lat_List = new List<double>();
                         List<double> Lon_List = new List<double>();
 
-                        // The coordinates are turned into text with the current culture. Where the
-                        // decimal mark is a comma, the text placed in the SQL ORDER BY below is
-                        // not a plain number.
+                        // The coordinates are turned into text with the current culture. The SQL
+                        // ORDER BY below uses the invariant form, so it is always a plain number.
                         string ImgLat = LatLon[0].ToString();
                         string ImgLong = LatLon[1].ToString();
 
@@ -1656,14 +1655,14 @@ namespace Organizer
 
                         // Place rows are sorted by how close their latitude is to the photo's
                         // latitude, so the loop starts with the nearest latitude.
-                        string Query = "select City,Lat,Lon,total from addressDatabase where Lat is not null ORDER BY ABS(Lat - " + ImgLat + ")";
+                        string Query = "select City,Lat,Lon,total from addressDatabase where Lat is not null ORDER BY ABS(Lat - " + LatLon[0].ToString(System.Globalization.CultureInfo.InvariantCulture) + ")";
                         dt = pbmSqliteHelper.readerQuery(Query);
                       
 
 
-                        // The loop body always leaves on its first pass. It either breaks when the
-                        // nearest entry is under 50 km away, or inserts the row and returns 1. In
-                        // practice only the first sorted row is looked at.
+                        // The loop body always leaves on its first pass. It either inserts the row
+                        // and breaks when the nearest entry is under 50 km away, or inserts the row
+                        // and returns 1. In practice only the first sorted row is looked at.
                         for (int i = 0; i <= dt.Rows.Count - 1; i++)
                         {
                             try
@@ -1703,9 +1702,9 @@ namespace Organizer
                                 {
                                     string Query1 = "select City,Country,Lat,Lon from addressDatabase where Lat is not null and Lat ='" + EscapeSql(dt.Rows[i]["Lat"].ToString()) + "' and Lon='" + EscapeSql(dt.Rows[i]["Lon"].ToString()) + "'";
                                     getLat = pbmSqliteHelper.readerQuery(Query1);
-                                    // On the break the lookup result is kept in getLat, but no row
-                                    // is inserted. The method then returns 1 from its end, so the
-                                    // file is still flagged organized.
+                                    // The row is inserted before the break, and the lookup result
+                                    // is kept in getLat. The method then returns 1 from its end.
+                                    insertLatLongDateIntoDB_Account(baseFolderPath, ImgLat, ImgLong, LocalImgDate, baseFolderPath, sourceAct_id);
                                     break;
                                 }
 
@@ -2492,6 +2491,7 @@ namespace Organizer
                     {
                         try
                         {
+                            temp_City = ""; temp_State = ""; temp_Country = "";
                             // The first longitude found for the latitude is used. Rows that share
                             // a latitude but not a longitude all get this one address.
                             string getLon = "select Lon from LatLongDetails where Lat ='" + EscapeSql(dt.Rows[i]["Lat"].ToString()) + "'";
@@ -2519,8 +2519,8 @@ namespace Organizer
                                 temp_City = temp_Address.Split(',')[0];
                                 temp_State = temp_Address.Split(',')[1];
 
-                                // With two parts, temp_Country keeps any value from an earlier row
-                                // of the loop, because the temp values are declared outside it.
+                                // With two parts, temp_Country stays empty, because the temp
+                                // values are reset at the start of each row of the loop.
                                 string updateLatLon = "update LatLongDetails set Address ='" + EscapeSql(temp_Address) + "', City='" + EscapeSql(temp_City) + "', State='" + EscapeSql(temp_State) + "', Country='" + EscapeSql(temp_Country) + "' where Lat= '" + EscapeSql(dt.Rows[i]["Lat"].ToString()) + "'";
 
                                 int getimageDetInsert = pbmSqliteHelper.insertDeleteUpdateQuery(updateLatLon);
