@@ -491,7 +491,7 @@ namespace Organizer
                 OAuthBase oAuth = new OAuthBase();
                 try
                 {
-                    var listUrl = new Uri("http://api.smugmug.com/services/oauth/getRequestToken.mg");
+                    var listUrl = new Uri("https://api.smugmug.com/services/oauth/getRequestToken.mg");
 
                     var listConsumerKey = StatsConst.Smugmug_CONSUMER_KEY;
                     var listConsumerSecret = StatsConst.Smugmug_CONSUMER_SECRET;
@@ -666,7 +666,7 @@ namespace Organizer
                     this.Close();
                 }
 
-                else if (navigatedUri.ToUpper().Equals("https://www.flickr.com/services/auth/".ToUpper()) || navigatedUri.ToUpper().Equals("http://www.flickr.com/services/auth/".ToUpper()) || navigatedUri.ToUpper().Equals("http://www.dravotia.com".ToUpper()))
+                else if (navigatedUri.ToUpper().Equals("https://www.flickr.com/services/auth/".ToUpper()) || navigatedUri.ToUpper().Equals("http://www.flickr.com/services/auth/".ToUpper()) || navigatedUri.ToUpper().Equals("http://www.dravotia.com/".ToUpper()))
                 {
                     authenticated = true;
 
