@@ -881,7 +881,7 @@ namespace Organizer
 
                                     DataTable tb = new DataTable();
 
-                                    string query = "select City,Lat,Lon,total from addressDatabase where Lat is not null ORDER BY ABS(Lat - " + firstLat + ")";
+                                    string query = "select City,Lat,Lon,total from addressDatabase where Lat is not null ORDER BY ABS(Lat - " + LatLong[0].ToString(CultureInfo.InvariantCulture) + ")";
                                     tb = pbmSqliteHelper.readerQuery(query);
                                     DataTable city = new DataTable();
                                     for (int i = 0; i < tb.Rows.Count; i++)
@@ -4582,7 +4582,7 @@ namespace Organizer
                     {
                         string fileName = tbLoc.Rows[n]["FileName"].ToString();
                         DataTable tb = new DataTable();
-                        string query = "select City,Lat,Lon from addressDatabase where Lat is not null ORDER BY ABS(Lat - " + tbLoc.Rows[n]["Lat"].ToString() + ")";
+                        string query = "select City,Lat,Lon from addressDatabase where Lat is not null ORDER BY ABS(Lat - " + tbLoc.Rows[n]["Lat"].ToString().Replace(',', '.') + ")";
                         tb = pbmSqliteHelper.readerQuery(query);
                         DataTable city = new DataTable();
                         GeoCoordinate sCoordNew = new GeoCoordinate();

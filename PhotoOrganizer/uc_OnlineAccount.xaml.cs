@@ -1763,7 +1763,7 @@ namespace Organizer
 
                                 DataTable dtAddress = new DataTable();
 
-                                queryAddress_ = "select City,Lat,Lon,total from addressDatabase where Lat is not null ORDER BY ABS(Lat - " + lat + ")";
+                                queryAddress_ = "select City,Lat,Lon,total from addressDatabase where Lat is not null ORDER BY ABS(Lat - " + latLonList[0].ToString(System.Globalization.CultureInfo.InvariantCulture) + ")";
 
                                 dtAddress_ = pbmSqliteHelper.readerQuery(queryAddress_);
                                 // Stops at the first candidate within 50 km. Otherwise the nearest
@@ -1924,7 +1924,7 @@ namespace Organizer
                 doc.XmlResolver = null;
                 XmlReaderSettings settings = new XmlReaderSettings();
                 settings.DtdProcessing = DtdProcessing.Prohibit;
-                using (XmlReader xmlReader = XmlReader.Create("https://maps.googleapis.com/maps/api/geocode/xml?key=YOUR_GOOGLE_API_KEY&latlng=" + lat + "," + lon + "&sensor=false", settings))
+                using (XmlReader xmlReader = XmlReader.Create("https://maps.googleapis.com/maps/api/geocode/xml?key=YOUR_GOOGLE_API_KEY&latlng=" + lat.Replace(',', '.') + "," + lon.Replace(',', '.') + "&sensor=false", settings))
                 {
                     doc.Load(xmlReader);
                 }

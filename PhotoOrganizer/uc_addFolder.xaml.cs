@@ -2562,7 +2562,7 @@ namespace Organizer
                 XmlDocument doc = new XmlDocument();
                 // With XmlResolver set to null, no DTD or external entity in the reply is fetched.
                 doc.XmlResolver = null;
-                doc.Load("https://maps.googleapis.com/maps/api/geocode/xml?key=YOUR_GOOGLE_API_KEY&latlng=" + lat + "," + lon + "&sensor=false");
+                doc.Load("https://maps.googleapis.com/maps/api/geocode/xml?key=YOUR_GOOGLE_API_KEY&latlng=" + lat.Replace(',', '.') + "," + lon.Replace(',', '.') + "&sensor=false");
                 XmlNode element = doc.SelectSingleNode("//GeocodeResponse/status");
                 if (element.InnerText == "ZERO_RESULTS")
                 {
