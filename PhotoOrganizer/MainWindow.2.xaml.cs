@@ -1686,7 +1686,7 @@ namespace Organizer
                 }
                 else
                 {
-                    string query = "Select sourceFolderFullPath from LatLongDetails where City='";
+                    string query = "Select sourceFolderFullPath from LatLongDetails where (City='";
                     StringBuilder sb = new StringBuilder();
                     int cityId = city.Count;
                     if (cityId > 0)
@@ -1695,7 +1695,7 @@ namespace Organizer
                         {
                             query = query + escapeSql(city[i]) + "' or City='";
                         }
-                        query = query.Remove(query.Length - 9, 9);
+                        query = query.Remove(query.Length - 9, 9) + ") ";
                     }
                     int year = startDate.Year;
                     int month = startDate.Month;

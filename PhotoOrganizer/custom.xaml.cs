@@ -442,7 +442,7 @@ namespace Organizer
                 else
                 {
                     string query;
-                    query = "Select FileName from LatLongDetails where City='";
+                    query = "Select FileName from LatLongDetails where (City='";
 
                     StringBuilder selCity = new StringBuilder();
                     int count = city.Count;
@@ -458,9 +458,9 @@ namespace Organizer
 
                         // Every city appends " or City='", so the tail after the last city is "or
                         // City='" plus a leading space; cutting 9 characters leaves
-                        // "...City='Paris' " with a trailing space that the "and Img_Date" clause
-                        // below relies on.
-                        query = query.Remove(query.Length - 9, 9);
+                        // "...City='Paris' ", and the bracket is closed before the "and Img_Date"
+                        // clause below.
+                        query = query.Remove(query.Length - 9, 9) + ") ";
                     }
 
                     int year = startDate.Year;
