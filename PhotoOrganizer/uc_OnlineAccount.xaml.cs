@@ -2000,7 +2000,7 @@ namespace Organizer
                 // Each GPS value holds degrees, minutes and seconds, in that order.
                 double lattitude = ConvertDegreeAngleToDouble(latitudeComponents[0], latitudeComponents[1], latitudeComponents[2], latitudeRef);
                 double longitude = ConvertDegreeAngleToDouble(longitudeComponents[0], longitudeComponents[1], longitudeComponents[2], longitudeRef);
-
+                reader.Dispose();
 
 
                 return new double[] { lattitude, longitude };

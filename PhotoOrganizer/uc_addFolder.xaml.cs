@@ -2656,10 +2656,9 @@ namespace Organizer
                         GPSLongitude[1],
                         GPSLongitude[2],
                         GPSLongitudeRef);
+                    latLongExifReader.Dispose();
                     return new double[] { resultLatitude, resultLongitude };
                 }
-                // The reader is disposed only on this path. The success return above leaves it
-                // open.
                 latLongExifReader.Dispose();
 
                 return null;
