@@ -3789,6 +3789,7 @@ namespace Organizer
                                     }
                                     catch (Exception ex)
                                     {
+                                        isNotSavedDestination = false;
                                         if (StatsConst.showExceptionMessage)
                                         MessageBox.Show(ex.ToString());
                                     }
