@@ -132,7 +132,7 @@ namespace Organizer
                 {
                 }
                 else if (navigatedUri.ToUpper().Equals("https://www.flickr.com/services/auth/".ToUpper()) || navigatedUri.ToUpper().Equals("http://www.flickr.com/services/auth/".ToUpper())
-                    || navigatedUri.ToUpper().Equals("http://www.dravotia.com".ToUpper()))
+                    || navigatedUri.ToUpper().Equals("http://www.dravotia.com/".ToUpper()))
                 {
                     // These exact addresses are where the service lands after the user approves
                     // access; only then is the frob exchanged for a token. The comparison is
@@ -522,7 +522,7 @@ namespace Organizer
 
                         // The authorize URL is signed with the request token so the browser page
                         // binds the user's approval to it.
-                        listUrl = new Uri("http://api.smugmug.com/services/oauth/authorize.mg?Access=Full&Permissions=Modify");
+                        listUrl = new Uri("https://api.smugmug.com/services/oauth/authorize.mg?Access=Full&Permissions=Modify");
 
                         listTimeStamp = oAuth.GenerateTimeStamp();
                         listNonce = oAuth.GenerateNonce();
