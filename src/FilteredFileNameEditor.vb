@@ -12,13 +12,15 @@ Class FilteredFileNameEditor
     Public Overrides Function EditValue(ByVal context As System.ComponentModel.ITypeDescriptorContext, ByVal provider As System.IServiceProvider, ByVal value As Object) As Object
         Select Case ObjectForm.gs_Dialog
             Case "Backup"
-                Dim FolderDialog As New FolderBrowserDialog
+                Using FolderDialog As New FolderBrowserDialog
                 If Not value Is Nothing Then
-                    FolderDialog.ShowDialog()
+                    FolderDialog.SelectedPath = value.ToString()
                 End If
+                FolderDialog.ShowDialog()
                 If FolderDialog.SelectedPath <> "" Then
                     Return FolderDialog.SelectedPath
                 End If
+                End Using
 
         End Select
 
