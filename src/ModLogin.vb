@@ -54,6 +54,7 @@ Module ModLogin
         Dim Answer As Long
 
         Try
+            log_usrID = 0
             SQLstring = "SELECT empID,proID,empName,empLogin,empPassword,usrSessionID FROM Employee" _
                         & " WHERE empLogin = '" & Trim(Login.Replace("'", "''")) & "' AND" _
                         & " empPassword = '" & Trim(Password.Replace("'", "''")) & "' And" _
