@@ -805,8 +805,8 @@ Public Class clsDataStore
                     End If
                     objDataAdapter.SelectCommand = objCommand
                     objDataAdapter.Fill(Datatable)
-                    ' Closing here, inside Try, releases the local connection only after a
-                    ' successful fill.
+                    ' Closing here, inside Try, releases the local connection after a successful
+                    ' fill; the Finally block releases it when the fill throws.
                     If localopen = True Then
                         oConnection.Close()
                         oConnection.Dispose()
@@ -816,6 +816,11 @@ Public Class clsDataStore
                 Catch err As Exception
                     Throw (err)
                 Finally
+                    If localopen = True AndAlso Not IsNothing(oConnection) Then
+                        oConnection.Close()
+                        oConnection.Dispose()
+                        oConnection = Nothing
+                    End If
                     objDataAdapter.Dispose()
                     objCommand.Dispose()
                     ' The queue is discarded even when the procedure fails, so parameters never
