@@ -81,7 +81,6 @@ Module clsDataVer
                                 " FROM ((ServiceHistory LEFT JOIN Complain ON ServiceHistory.compID = Complain.compId) LEFT JOIN Employee ON ServiceHistory.svhAssigned_empId = Employee.empID) " & _
                                 " LEFT JOIN SerialNo ON ServiceHistory.srnID = SerialNo.srnID " & _
                                 " WHERE (((ServiceHistory.compID)<>0)) " & _
-                                " ORDER BY svhAssignedDate, empName " & _
                                 " UNION " & vbNewLine & _
                                 " SELECT ServiceHistory.svhAssignedDate, " & _
                                 " Employee.empName, '' as CompNo, " & _
@@ -250,6 +249,7 @@ Module clsDataVer
             ' Existing rows get NULL in the newly added bit columns. This marks every current row
             ' active.
             TRN.UpdateStatement("Update LoginUser Set usrIsActive = " & ClsValueParser.BooleanValue(True))
+            TRN.UpdateStatement("Update Employee Set empIsActive = " & ClsValueParser.BooleanValue(True))
             TRN.UpdateStatement("Update ParentCompany Set pcoIsActive = " & ClsValueParser.BooleanValue(True))
             TRN.UpdateStatement("Update Region Set regIsActive = " & ClsValueParser.BooleanValue(True))
             TRN.UpdateStatement("Update Product Set proIsActive = " & ClsValueParser.BooleanValue(True))
