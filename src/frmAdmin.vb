@@ -441,7 +441,7 @@ Public Class frmAdmin
                     MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
                         ' The destination is the INI database path with its last folder removed,
                         ' the same level the browse button keeps.
-                        If wf_ReadINI_DBPath() <> "" Then
+                        If wf_ReadINI_DBPath() <> "" And wf_ReadINI_DBPath() <> "<<Not Defined>>" Then
                             ''set all the variables to NULL
                             ls_DestinationPath = ""
                             ''Get the Database Path from the INI File
@@ -694,11 +694,15 @@ Public Class frmAdmin
             lo_File.CheckFileExists = True
             lo_File.ShowDialog()
             If lo_File.FileName <> "" Then
-                ' The chosen file takes the place of the active INI file. Only the database and
-                ' company boxes are reloaded afterwards, so the offline fields keep showing the
-                ' old values.
+                ' The chosen file takes the place of the active INI file. The database and
+                ' company boxes are reloaded afterwards, and in edition 4 the offline fields too.
                 FileCopy(lo_File.FileName, sl_INIPath)
                 wp_ReadINISettings()
+                If lg_Edition = 4 Then
+                    chkLaptop.Checked = (wf_ReadINI_Laptop() = "True")
+                    txtLaptop_Local.Text = wf_ReadINI_Laptop_Local()
+                    txtLaptop_Dep_Local.Text = wf_ReadINI_Laptop_Local_Multidepartment()
+                End If
             End If
 
         Catch ex As Exception
