@@ -232,6 +232,7 @@ Public Class frmAdminSql
             End If
             Me.Cursor = Cursors.Arrow
         Catch ex As Exception
+            Me.Cursor = Cursors.Arrow
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         End Try
     End Sub
