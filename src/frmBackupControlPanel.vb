@@ -3,6 +3,7 @@ Public Class frmBackupControlPanel
     Implements IMaster
     Dim ws_BkpPath As String
     Dim objCB As New clsBakup
+    Dim wb_VerifyOK As Boolean
     Private Function wf_Isvalid() As Boolean Implements IMaster.wf_Isvalid
 
     End Function
@@ -87,12 +88,13 @@ Public Class frmBackupControlPanel
             ' be checked before it is saved.
             If System.IO.Directory.Exists(objCB.Backup_Path) = True Then
                 wp_CreateDirectory(objCB.Backup_Path)
+                wb_VerifyOK = False
                 wp_MkNotePadFile()
                 wp_DeleteDirectory(objCB.Backup_Path)
-                ' This is True whenever the folder exists, because wp_MkNotePadFile and
-                ' wp_VerifyNotepadContent show their own errors and never throw to here.
-                f_Result = True
-                s_Msg = " Backup Path ...  OK " & vbCrLf
+                ' This is True only when the test file was written and its content matched;
+                ' wp_MkNotePadFile and wp_VerifyNotepadContent show their own errors.
+                f_Result = wb_VerifyOK
+                s_Msg = IIf(f_Result, " Backup Path ...  OK ", " Backup Path ...   Not OK") & vbCrLf
             Else
                 f_Result = False
                 s_Msg = " Backup Path ...   Not OK" & vbCrLf
@@ -140,6 +142,7 @@ Public Class frmBackupControlPanel
             End If
 
         Catch ex As Exception
+            wb_VerifyOK = False
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         End Try
 
@@ -187,6 +190,7 @@ Public Class frmBackupControlPanel
                 MsgBox("File not found", MsgBoxStyle.Critical, "ORGANiZER")
                 Exit Sub
             Else
+                wb_VerifyOK = True
                 myFile.Dispose()
                 Exit Sub
             End If
