@@ -58,7 +58,6 @@ Public Class frmCallSlip_Report
     Private Sub tsbClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbClose.Click
         Try
             Me.Close()
-            objReport.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         End Try
@@ -66,6 +65,7 @@ Public Class frmCallSlip_Report
     Private Sub frmCallSlip_Report_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         Try
             objfrmCallSlip = Nothing
+            objReport.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         End Try
@@ -82,7 +82,7 @@ Public Class frmCallSlip_Report
         'Date       :   23-Aug-07
         'Purpose    :   To view the invoice in print view mode
         '******************************************************************************
-        Dim oReport As New ReportDocument
+        Dim oReport As ReportDocument = objReport
         Dim oTableLogOnInfo As New TableLogOnInfo
         Dim i As Integer
         Dim ws_Path As String
@@ -108,7 +108,7 @@ Public Class frmCallSlip_Report
         End If
         ' The value is wrapped in quotes because Crystal reads formula text as an expression, not
         ' a plain string.
-        oReport.DataDefinition.FormulaFields("@DepartmentName").Text = "'" & comm_sw_depName & "'"
+        oReport.DataDefinition.FormulaFields("@DepartmentName").Text = "'" & Replace(comm_sw_depName, "'", "''") & "'"
         For i = 0 To oReport.Database.Tables.Count - 1
             ' Each table must receive the logon, otherwise it keeps the connection stored in the
             ' .rpt file.
