@@ -62,6 +62,7 @@ Partial Public Class frmCardNo
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            lFrm.Dispose()
             lFrm = Nothing
         End Try
     End Sub
@@ -79,6 +80,7 @@ Partial Public Class frmCardNo
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            lFrm.Dispose()
             lFrm = Nothing
         End Try
     End Sub
@@ -96,6 +98,7 @@ Partial Public Class frmCardNo
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            lFrm.Dispose()
             lFrm = Nothing
         End Try
     End Sub
@@ -116,6 +119,7 @@ Partial Public Class frmCardNo
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            lFrm.Dispose()
             lFrm = Nothing
         End Try
     End Sub
@@ -160,9 +164,8 @@ Partial Public Class frmCardNo
         Try
             If grdServiceDone.RowCount > 0 Then
                 lFrm.StaticID = CLng(grdServiceDone.CurrentRow.Cells("SvhStaticID").Value)
-                ' wl_SvhID comes from the last cell click in grdServiceDone, not from CurrentRow,
-                ' while StaticID is read from the current row.
-                lFrm.ServiceHistoryID = wl_SvhID
+                ' The history id is read from the current row, the same row as StaticID.
+                lFrm.ServiceHistoryID = CLng(grdServiceDone.CurrentRow.Cells("svhID").Value)
                 lFrm.ServiceHistory = odt_SerHistory
                 lFrm.ShowDialog()
             End If
@@ -170,6 +173,7 @@ Partial Public Class frmCardNo
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            lFrm.Dispose()
             lFrm = Nothing
         End Try
     End Sub
@@ -271,6 +275,7 @@ Partial Public Class frmCardNo
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            FrmCancelCard.Dispose()
             FrmCancelCard = Nothing
         End Try
     End Sub
@@ -482,13 +487,12 @@ Partial Public Class frmCardNo
 
     Private Sub txtAMCExpiryDate_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAMCExpiryDate.TextChanged
         If Trim(txtAMCExpiryDate.Text) <> "" Then
-            ' An expiry strictly before today is shown bold red, and one strictly after is shown
-            ' regular black. An expiry equal to today matches neither branch, so the field keeps
-            ' its previous style.
+            ' An expiry strictly before today is shown bold red, and any other expiry is shown
+            ' regular black.
             If CDate(txtAMCExpiryDate.Text) < Date.Today Then
                 txtAMCExpiryDate.ForeColor = Color.Red
                 txtAMCExpiryDate.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-            ElseIf CDate(txtAMCExpiryDate.Text) > Date.Today Then
+            Else
                 txtAMCExpiryDate.ForeColor = Color.Black
                 txtAMCExpiryDate.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
             End If
