@@ -408,8 +408,12 @@ Partial Public Class frmCardNo
                             ls_Record_No = ls_Record_No.Replace("'", "''")
                         End If
                         'Remarks
-                        ls_Remarks = CStr(row("svhRemarks"))
-                        ls_Remarks = ls_Remarks.Replace("'", "''")
+                        If IsDBNull(row("svhRemarks")) Then
+                            ls_Remarks = ""
+                        Else
+                            ls_Remarks = CStr(row("svhRemarks"))
+                            ls_Remarks = ls_Remarks.Replace("'", "''")
+                        End If
                         OAccessTrans.UpdateStatement("UPDATE ServiceHistory SET svhAssignedDate = " & ls_DateAssigned & "," & " svhAssigned_empId = " & row("Emp_AssignedID") & "," & " svhCompletedDate = " & ls_DateCompleted & "," & " svhCompleted_EmpID = " & row("Emp_CompletedID") & "," & " svhRecordNo='" & ls_Record_No & "'," & " svhRemarks = '" & ls_Remarks & "'" & " WHERE svhID = " & row("svhID"))
                     End If
                 End If
