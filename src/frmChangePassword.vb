@@ -68,6 +68,7 @@ Public Class frmChangePassword
 
             _return = True
         Catch ex As Exception
+            _return = False
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
             stSQL = Nothing
