@@ -38,17 +38,17 @@ Public Class frmCompanyType
 
         Try
 
-            ' Validation runs on the raw text, before quotes are doubled and spaces trimmed.
+            ' Validation runs on the raw text, before spaces are trimmed.
             If wf_CheckValidSerialNo() Then
 
-                ' Each single quote becomes two before trimming, so A'B is stored as A''B. With
-                ' MaxLength 20, a box holding two quotes can write 22 characters.
-                SrNo1 = Trim(txtSr1.Text.Replace("'", "''"))
-                SrNo2 = Trim(txtSr2.Text.Replace("'", "''"))
-                SrNo3 = Trim(txtSr3.Text.Replace("'", "''"))
+                ' A single quote is written as typed, as frmCardNo writes these keys: the ini
+                ' file is not SQL.
+                SrNo1 = Trim(txtSr1.Text)
+                SrNo2 = Trim(txtSr2.Text)
+                SrNo3 = Trim(txtSr3.Text)
 
-                ' Each write catches and shows its own errors. A failure on one key does not stop
-                ' the other writes or the Saved message.
+                ' A write that fails passes its error to the Catch below, which skips the
+                ' remaining writes and the Saved message.
                 wf_WriteINI_ComapnyType("SrNo1", SrNo1)
                 wf_WriteINI_ComapnyType("SrNo2", SrNo2)
                 wf_WriteINI_ComapnyType("SrNo3", SrNo3)
@@ -237,8 +237,8 @@ Public Class frmCompanyType
         End Try
     End Function
     ''' <summary>
-    ''' Writes one key to the same file wf_ReadINI_CompanyType reads from. Any exception is shown
-    ''' here and not passed back to the caller.
+    ''' Writes one key to the same file wf_ReadINI_CompanyType reads from. Any exception is passed
+    ''' back to the caller.
     ''' </summary>
     Private Sub wf_WriteINI_ComapnyType(ByVal SerialNo As String, ByVal SerialName As String)
         Try
@@ -248,7 +248,7 @@ Public Class frmCompanyType
                 INIReadWrite.INIWrite(wf_ReadINI_DBPath() & "\CompanyType.ini", "CompanyType", SerialNo, SerialName)
             End If
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            Throw
         End Try
     End Sub
 #End Region
