@@ -62,7 +62,8 @@ Partial Public Class frmComplaint
             MyProcess.StartInfo = MyProcessInfo
 
             ' Start the Process.
-            Process.Start(MyProcessInfo)
+            Dim lo_Started As Process = Process.Start(MyProcessInfo)
+            If lo_Started IsNot Nothing Then lo_Started.Dispose()
 
             ' The Dispose method performs any required cleanup when the process terminates.
             MyProcess.Dispose()
