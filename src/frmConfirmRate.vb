@@ -172,6 +172,7 @@ Public Class frmConfirmRate
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            lF_ReverseCalc.Dispose()
             lF_ReverseCalc = Nothing
         End Try
     End Sub
