@@ -84,6 +84,10 @@ Public Class frmDB_InstallationReport
         Try
             ' Clearing the shared reference lets the next open create a new form.
             ObjectForm.objfrmDBInstallationReport = Nothing
+            Dim lo_Source As ReportDocument = TryCast(crViewer.ReportSource, ReportDocument)
+            crViewer.ReportSource = Nothing
+            If lo_Source IsNot Nothing AndAlso lo_Source IsNot objReport Then lo_Source.Dispose()
+            objReport.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         End Try
@@ -172,7 +176,9 @@ Public Class frmDB_InstallationReport
             objReport.RecordSelectionFormula = sSelectionFormula & " >= Date(" & Format(dtpFromDate.Value.Date, "yyyy,MM,dd") & ")" & " AND {DB_InstallationReprt.srnInstalledDate} <= DATE(" & Format(dtpToDate.Value.Date, "yyyy,MM,dd") & ")"
         End If
 
+        Dim lo_Previous As ReportDocument = TryCast(crViewer.ReportSource, ReportDocument)
         crViewer.ReportSource = Nothing
+        If lo_Previous IsNot Nothing AndAlso lo_Previous IsNot objReport Then lo_Previous.Dispose()
         crViewer.ReportSource = objReport
         crViewer.Show()
 
