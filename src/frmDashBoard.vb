@@ -177,7 +177,7 @@ Public Class frmDashBoard
             ' Rows with compID 0 feed the "Service" group, and rows with compID other than 0 feed
             ' the "Complaint" group.
             strPendingQuery = "SELECT 'Services Pending' AS ServiceType, Count(ServiceReminder.svrID) AS NoOfSevices " & _
-                "FROM ServiceReminder LEFT JOIN SerialNo ON ServiceReminder.srnID = SerialNo.srnID WHERE ServiceReminder.compId=0 AND SerialNo.srnCancelledDate Is Not Null "
+                "FROM ServiceReminder LEFT JOIN SerialNo ON ServiceReminder.srnID = SerialNo.srnID WHERE ServiceReminder.compId=0 AND SerialNo.srnCancelledDate Is Null "
             wo_DashBoard.BaseQuery = strPendingQuery
             ' Pending counts take only an upper bound, so anything due on or before the To date is
             ' included, however early.
@@ -205,9 +205,13 @@ Public Class frmDashBoard
             wo_DashBoard.Add("svrDate", ClsConditionBuilder.ComparisionOperator.LesserThanEquals, ClsConditionBuilder.DataType.DateType, dtpSerTo.Value, Nothing, True)
             strSerPendingQuery = wo_DashBoard.GetQuery
 
-            ' No date condition is added to this query, so its count covers all dates.
+            ' The assigned date is limited to the chosen period, as for assigned services.
             strSerAssignedQuery = "SELECT 'Complaints Assigned' as ServiceType, Count(ServiceHistory.svhID) as NoOfServices FROM ServiceHistory " & _
                         "WHERE compID <> 0 AND svhAssignedDate IS NOT NULL and svhCompletedDate is NULL "
+            wo_DashBoard = New ClsConditionBuilder
+            wo_DashBoard.BaseQuery = strSerAssignedQuery
+            wo_DashBoard.Add("svhAssignedDate", ClsConditionBuilder.ComparisionOperator.Between, ClsConditionBuilder.DataType.DateType, dtpSerFrom.Value, dtpSerTo.Value, True)
+            strSerAssignedQuery = wo_DashBoard.GetQuery
 
             wo_DashBoard = New ClsConditionBuilder
             strSerSolveQuery = "SELECT 'Complaints Solved' as ServiceType, Count(ServiceHistory.svhId) as NoOfSevices FROM ServiceHistory " & _
@@ -262,19 +266,19 @@ Public Class frmDashBoard
             dbl_SerAssigned = dtChartData.Rows(4)("NoOfSevices")
             dbl_SerSolve = dtChartData.Rows(5)("NoOfSevices")
 
-            If dbl_Pending > dbl_Assigned And dbl_Assigned >= dbl_Solve Then
+            If dbl_Pending >= dbl_Assigned And dbl_Pending >= dbl_Solve Then
                 lngMax = dbl_Pending
-            ElseIf dbl_Assigned > dbl_Solve And dbl_Solve >= dbl_Pending Then
+            ElseIf dbl_Assigned >= dbl_Solve Then
                 lngMax = dbl_Assigned
-            ElseIf dbl_Solve > dbl_Pending And dbl_Pending >= dbl_Assigned Then
+            Else
                 lngMax = dbl_Solve
             End If
 
-            If dbl_SerPending > dbl_SerAssigned And dbl_SerAssigned >= dbl_SerSolve Then
+            If dbl_SerPending >= dbl_SerAssigned And dbl_SerPending >= dbl_SerSolve Then
                 SerMax = dbl_SerPending
-            ElseIf dbl_SerAssigned > dbl_SerSolve And dbl_SerSolve >= dbl_SerPending Then
+            ElseIf dbl_SerAssigned >= dbl_SerSolve Then
                 SerMax = dbl_SerAssigned
-            ElseIf dbl_SerSolve > dbl_SerPending And dbl_SerSolve >= dbl_SerAssigned Then
+            Else
                 SerMax = dbl_SerSolve
             End If
             dbl_Pending = 0
