@@ -120,7 +120,7 @@ Partial Public Class frmDirectBilling_Order
             oAccessTrans.CommitTransaction()
         Catch ex As Exception
             oAccessTrans.RollbackTransaction()
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            Throw
         Finally
             wsql_StmtMain = Nothing
             wdt_Date = Nothing
@@ -176,7 +176,7 @@ Partial Public Class frmDirectBilling_Order
                     Me.txtOrderNo.Text = wdt_DirectBillingHeader.Rows(0)("orhNumber")
                 End If
                 If wdt_DirectBillingHeader.Rows(0).IsNull("orhDate") = True Then
-                    Me.dtpOrderDate.Value = "NULL"
+                    Me.dtpOrderDate.Value = Today
                 Else
                     Me.dtpOrderDate.Value = wdt_DirectBillingHeader.Rows(0)("orhDate")
                 End If
@@ -436,6 +436,7 @@ Partial Public Class frmDirectBilling_Order
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            wfrm_OrderDetails.Dispose()
             wfrm_OrderDetails = Nothing
         End Try
     End Sub
