@@ -281,14 +281,14 @@ Partial Public Class frmDirectBilling_Order
     End Sub
 
     ''' <summary>
-    ''' Returns the stored last number for this department and year. Errors are only shown, which
-    ''' leaves the result at 0.
+    ''' Returns the number of counter rows for this department and year. Errors are only shown,
+    ''' which leaves the result at 0.
     ''' </summary>
     Private Function wf_CheckOrderNo() As Long
         Dim lstr_SQLStatement As String
         Try
             Try
-                lstr_SQLStatement = "SELECT lnoLastNumber FROM LastNo WHERE lnoType_lstID = " & 2 & " AND depID = " & ObjectForm.comm_lw_depID & " AND YearID = " & ObjectForm.comm_lw_YearID & ""
+                lstr_SQLStatement = "SELECT COUNT(*) FROM LastNo WHERE lnoType_lstID = " & 2 & " AND depID = " & ObjectForm.comm_lw_depID & " AND YearID = " & ObjectForm.comm_lw_YearID & ""
                 wf_CheckOrderNo = oAccessTrans.GetSingleValue(lstr_SQLStatement)
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
@@ -373,7 +373,7 @@ Partial Public Class frmDirectBilling_Order
                 End If
 
                 If oDataTable.Rows(0).IsNull("orhDate") Then
-                    dtpOrderDate.Value = "NULL"
+                    dtpOrderDate.Value = Today
                 Else
                     dtpOrderDate.Value = oDataTable.Rows(0).Item("orhDate")
                 End If
