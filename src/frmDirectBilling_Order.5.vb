@@ -80,6 +80,7 @@ Partial Public Class frmDirectBilling_Order
             lFrm.wl_ID = Me.wl_OrhID
             lFrm.ws_POName = "DirectOrder"
             lFrm.ShowDialog()
+            lFrm.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
@@ -164,7 +165,7 @@ Partial Public Class frmDirectBilling_Order
             psi.UseShellExecute = True
             psi.WindowStyle = ProcessWindowStyle.Maximized
             proses.StartInfo = psi
-            Process.Start(psi)
+            proses.Start()
             proses.Dispose()
             psi = Nothing
         Catch ex As Exception
