@@ -119,6 +119,7 @@ Public Class frmInstallationDetails : Inherits System.Windows.Forms.Form : Imple
             epInstallationDet.SetError(txtSerialNo, "")
             wf_Isvalid = True
         Catch ex As Exception
+            wf_Isvalid = False
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         End Try
     End Function
@@ -138,8 +139,8 @@ Public Class frmInstallationDetails : Inherits System.Windows.Forms.Form : Imple
             If wf_CheckGenerateService() = True Then
                 wp_AddServices()
             End If
-            MsgBox("Card No. " & wl_CardNo & " is Installed. ", MsgBoxStyle.Information, "Card Installed")
             OAccessTrans.CommitTransaction()
+            MsgBox("Card No. " & wl_CardNo & " is Installed. ", MsgBoxStyle.Information, "Card Installed")
             Me.Close()
         Catch ex As Exception
             ' The helpers rethrow their errors, so a failure in any step reaches this rollback and
@@ -266,7 +267,7 @@ Public Class frmInstallationDetails : Inherits System.Windows.Forms.Form : Imple
             wf_CheckSerialNo = clsDataStore.Access.GetSingleValue(ls_sql, ws_SerialNo, wl_SrnID)
             Return wf_CheckSerialNo
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            Throw ex
         Finally
             ls_sql = Nothing
         End Try
