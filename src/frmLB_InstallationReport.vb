@@ -43,6 +43,8 @@ Public Class frmLB_InstallationReport
     Private Sub frmLB_InstallationReport_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         Try
             objfrmLBInstallationReport = Nothing
+            crViewer.ReportSource = Nothing
+            objReport.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         End Try
@@ -92,6 +94,8 @@ Public Class frmLB_InstallationReport
         ' The source is cleared first so the viewer drops the previous report before the new one
         ' is bound.
         crViewer.ReportSource = Nothing
+        objReport.Dispose()
+        objReport = CR
         crViewer.ReportSource = CR
         crViewer.Show()
     End Function
