@@ -123,6 +123,8 @@ Partial Public Class frmLocalBilling_Bill
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        Finally
+            objfrmconfirmrate.Dispose()
         End Try
     End Sub
 
@@ -156,6 +158,7 @@ Partial Public Class frmLocalBilling_Bill
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            objFrmTaxdet.Dispose()
             objFrmTaxdet = Nothing
         End Try
     End Sub
