@@ -316,7 +316,7 @@ Partial Public Class frmLocalBilling_Bill
 
     ''' <summary>
     ''' Totals the bill into the text boxes: gross from product and other rows, with the tax and
-    ''' billed boxes set only on the no-tax or deleted-tax paths.
+    ''' billed boxes set from the active tax rows.
     ''' </summary>
     Private Sub wp_CalTotalAmount()
         Dim ldr_TempRow As DataRow
@@ -342,15 +342,22 @@ Partial Public Class frmLocalBilling_Bill
                 For Each ldr_TempRow In odt_Tax.Rows
                     ' Only rows not marked IsDeleted add their btAmount to the tax total.
                     If ldr_TempRow.Item("IsDeleted") = False Then
-                        ld_TotalAmount = Math.Round(ld_TotalAmount + ldr_TempRow.Item("btAmount"), 2)
+                        ' A deducting tax is taken off, as the tax dialog does.
+                        If IsDBNull(ldr_TempRow.Item("TaxAddDeduct")) OrElse ldr_TempRow.Item("TaxAddDeduct") = True Then
+                            ld_TotalAmount = Math.Round(ld_TotalAmount + ldr_TempRow.Item("btAmount"), 2)
+                        Else
+                            ld_TotalAmount = Math.Round(ld_TotalAmount - ldr_TempRow.Item("btAmount"), 2)
+                        End If
                     Else
                         ' A row marked IsDeleted writes zero tax and the full gross into the
-                        ' boxes. The gross is complete here, because the loops above have already
-                        ' run.
+                        ' boxes. These values are replaced by the active tax total once the loop
+                        ' ends.
                         txtTaxAmount.Text = 0
                         txtBilledAmount.Text = ld_GrossAmount
                     End If
                 Next
+                txtTaxAmount.Text = ld_TotalAmount
+                txtBilledAmount.Text = Math.Round(ld_GrossAmount + ld_TotalAmount, 2)
             Else
                 txtTaxAmount.Text = 0
                 txtBilledAmount.Text = ld_GrossAmount
