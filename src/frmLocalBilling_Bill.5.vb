@@ -327,6 +327,8 @@ Partial Public Class frmLocalBilling_Bill
             Return wf_CheckCancelBill
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "ORGANiZER")
+            ' The payment count is unknown, so the bill is treated as paid and is not cancelled.
+            Return 1
         Finally
             ws_Select = Nothing
         End Try
