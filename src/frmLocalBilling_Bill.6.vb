@@ -293,6 +293,7 @@ Partial Public Class frmLocalBilling_Bill
             lfrm_Object.ws_POName = "LocalBillingBill"
             ' Modal, so this screen waits until the report is closed.
             lfrm_Object.ShowDialog()
+            lfrm_Object.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
