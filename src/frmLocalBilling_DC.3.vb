@@ -8,6 +8,7 @@ Partial Public Class frmLocalBilling_DC
     Implements ITransaction
 
 #Region "Declaration"
+    Private wb_SaveFailed As Boolean
 #End Region
 
     Private Sub wp_Add() Implements ITransaction.wp_Add
@@ -25,19 +26,19 @@ Partial Public Class frmLocalBilling_DC
                 lstr_DelName = ""
             Else
                 ' Single quotes are doubled because the text is placed inside a quoted SQL
-                ' literal. The 50-character cut is applied after the doubling, so each quote in
-                ' the name uses two of the 50.
-                lstr_DelName = Trim(txtDeliveryName.Text.Replace("'", "''"))
-                lstr_DelName = Mid(lstr_DelName, 1, 50)
+                ' literal. The 50-character cut is applied before the doubling, so the cut never
+                ' splits a doubled quote.
+                lstr_DelName = Mid(Trim(txtDeliveryName.Text), 1, 50)
+                lstr_DelName = lstr_DelName.Replace("'", "''")
             End If
 
             Dim lstr_DelAdd As String
             If Trim(txtDeliveryAddress.Text) = "" Then
                 lstr_DelAdd = ""
             Else
-                lstr_DelAdd = Trim(txtDeliveryAddress.Text.Replace("'", "''"))
-                ' The 255-character cut on the address also counts doubled quotes twice.
-                lstr_DelAdd = Mid(lstr_DelAdd, 1, 255)
+                lstr_DelAdd = Mid(Trim(txtDeliveryAddress.Text), 1, 255)
+                ' The 255-character cut on the address is also applied before the doubling.
+                lstr_DelAdd = lstr_DelAdd.Replace("'", "''")
             End If
 
             Dim lstr_Custom2 As String
@@ -89,12 +90,15 @@ Partial Public Class frmLocalBilling_DC
             wp_AddDCDetails()
             wp_UpdateDCNo()
 
-            MsgBox("New DC No. " & wl_DCNumber, MsgBoxStyle.Information, "LB - New Delivery Challan No.")
-
             OAccessTrans.CommitTransaction()
+
+            MsgBox("New DC No. " & wl_DCNumber, MsgBoxStyle.Information, "LB - New Delivery Challan No.")
 
         Catch ex As Exception
             OAccessTrans.RollbackTransaction()
+            ' The header insert was rolled back, so the kept entries are saved as a new challan again.
+            wl_DchID = 0
+            wb_SaveFailed = True
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         End Try
     End Sub
@@ -213,16 +217,16 @@ Partial Public Class frmLocalBilling_DC
             If Trim(txtDeliveryName.Text) = "" Then
                 lstr_DelName = ""
             Else
-                lstr_DelName = Trim(txtDeliveryName.Text.Replace("'", "''"))
-                lstr_DelName = Mid(lstr_DelName, 1, 50)
+                lstr_DelName = Mid(Trim(txtDeliveryName.Text), 1, 50)
+                lstr_DelName = lstr_DelName.Replace("'", "''")
             End If
 
             Dim lstr_DelAdd As String
             If Trim(txtDeliveryAddress.Text) = "" Then
                 lstr_DelAdd = ""
             Else
-                lstr_DelAdd = Trim(txtDeliveryAddress.Text.Replace("'", "''"))
-                lstr_DelAdd = Mid(lstr_DelAdd, 1, 255)
+                lstr_DelAdd = Mid(Trim(txtDeliveryAddress.Text), 1, 255)
+                lstr_DelAdd = lstr_DelAdd.Replace("'", "''")
             End If
 
             Dim lstr_Custom2 As String
@@ -274,6 +278,7 @@ Partial Public Class frmLocalBilling_DC
 
         Catch ex As Exception
             OAccessTrans.RollbackTransaction()
+            wb_SaveFailed = True
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         End Try
     End Sub
@@ -444,6 +449,8 @@ Partial Public Class frmLocalBilling_DC
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        Finally
+            frmpro.Dispose()
         End Try
     End Sub
 
@@ -482,11 +489,13 @@ Partial Public Class frmLocalBilling_DC
             If wf_Isvalid() Then
                 ' A dchID of 0 means no challan is loaded, so the entry is inserted; otherwise the
                 ' loaded challan is updated.
+                wb_SaveFailed = False
                 If wl_DchID = 0 Then
                     wp_Add()
                 Else
                     wp_Edit()
                 End If
+                If wb_SaveFailed Then Exit Sub
                 ' The full header list is reloaded here, not the customer-filtered one.
                 wp_FillGridDCHeader()
                 wp_New()
