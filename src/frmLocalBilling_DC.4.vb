@@ -65,6 +65,8 @@ Partial Public Class frmLocalBilling_DC
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        Finally
+            DcCancel.Dispose()
         End Try
 
     End Sub
@@ -270,6 +272,8 @@ Partial Public Class frmLocalBilling_DC
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        Finally
+            DcCancel.Dispose()
         End Try
     End Sub
 
