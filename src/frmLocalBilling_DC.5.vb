@@ -237,7 +237,7 @@ Partial Public Class frmLocalBilling_DC
             wl_CardNo = wl_CardNo + 1
 
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            Throw ex
         End Try
     End Sub
 
@@ -291,7 +291,7 @@ Partial Public Class frmLocalBilling_DC
                         " WHERE lnoType_lstID = " & 7 & ""
             OAccessTrans.UpdateStatement(lstrSQL)
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            Throw ex
         End Try
     End Sub
 
@@ -301,8 +301,8 @@ Partial Public Class frmLocalBilling_DC
 
         Try
             lstrSQL = "SELECT podQtyDelivered from poDetail WHERE podID = " & PodID
-            ' This is a read, add one, write sequence on podQtyDelivered. Errors are shown here
-            ' and not passed up, so the calling loop goes on to the next row.
+            ' This is a read, add one, write sequence on podQtyDelivered. Errors are passed up
+            ' to the calling loop.
             wlQty = OAccessTrans.GetSingleValue(lstrSQL)
 
             wlQty = wlQty + 1
@@ -311,7 +311,7 @@ Partial Public Class frmLocalBilling_DC
             OAccessTrans.UpdateStatement(lstrSQL)
 
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            Throw ex
         Finally
             wlQty = 0
         End Try
