@@ -26,7 +26,7 @@ Partial Public Class frmLocalBilling_DC
 
                 If ds_Get.Rows(0).IsNull("dchID") Then wl_DchID = 0 Else wl_DchID = ds_Get.Rows(0).Item("dchID")
                 If ds_Get.Rows(0).IsNull("dchNumber") Then txtLBDCNo.Text = "" Else txtLBDCNo.Text = ds_Get.Rows(0).Item("dchNumber")
-                If ds_Get.Rows(0).IsNull("dchDate") Then dtpLBDCDate.Value = "NULL" Else dtpLBDCDate.Value = ds_Get.Rows(0).Item("dchDate")
+                If Not ds_Get.Rows(0).IsNull("dchDate") Then dtpLBDCDate.Value = ds_Get.Rows(0).Item("dchDate")
                 If ds_Get.Rows(0).IsNull("pohID") Then wl_PohID = 0 Else wl_PohID = ds_Get.Rows(0).Item("pohID")
                 ' In a single-line If, every statement after Else belongs to Else. The PO combo is
                 ' therefore locked only when the note has a PO text.
@@ -294,7 +294,7 @@ Partial Public Class frmLocalBilling_DC
 
             loProcess.StartInfo = loProcessInfo
             '-Execute the file.
-            Process.Start(loProcessInfo)
+            loProcess.Start()
 
             '-clear all.
             loProcess.Dispose()
