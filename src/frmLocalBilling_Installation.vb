@@ -212,11 +212,11 @@ Public Class frmLocalBilling_Installation
 
                 wl_ProID = grdLBInstallation.Item("proID", grdLBInstallation.CurrentRow.Index).Value
 
-                wl_CusID = grdLBInstallation.Item("cusID", grdLBInstallation.CurrentRow.Index).Value
+                wl_CusID = If(IsDBNull(grdLBInstallation.Item("cusID", grdLBInstallation.CurrentRow.Index).Value), 0L, grdLBInstallation.Item("cusID", grdLBInstallation.CurrentRow.Index).Value)
 
                 wl_CardNo = grdLBInstallation.Item("srnCardNo", grdLBInstallation.CurrentRow.Index).Value
 
-                ws_Remarks = grdLBInstallation.Item("srnRemarks", grdLBInstallation.CurrentRow.Index).Value
+                ws_Remarks = If(IsDBNull(grdLBInstallation.Item("srnRemarks", grdLBInstallation.CurrentRow.Index).Value), Nothing, grdLBInstallation.Item("srnRemarks", grdLBInstallation.CurrentRow.Index).Value)
 
                 wp_Retrieve()
             End If
@@ -241,7 +241,7 @@ Public Class frmLocalBilling_Installation
 
                 wl_CardNo = grdLBInstallation.Item("srnCardNo", grdLBInstallation.CurrentRow.Index).Value
 
-                ws_Remarks = grdLBInstallation.Item("srnRemarks", grdLBInstallation.CurrentRow.Index).Value
+                ws_Remarks = If(IsDBNull(grdLBInstallation.Item("srnRemarks", grdLBInstallation.CurrentRow.Index).Value), Nothing, grdLBInstallation.Item("srnRemarks", grdLBInstallation.CurrentRow.Index).Value)
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
