@@ -151,7 +151,7 @@ Partial Public Class frmLocalBilling_PO
             '-----------------------------------------------------------------------------------------
             msSQL = "INSERT INTO poHeader(pohNumber,pohDate,cusID,depID,pohPaymentType_lstID,pohPaymentNo,pohPaymentDate,pohAmount,pohBank,pohBillingName,pohBillingAddress,pohDeliveryName,pohDeliveryAddress,pohBillingType_lstID,pohRemarks,pohCustomerOrderNo,YearID,pohOrderSeries) VALUES(" _
             & wl_OrderNo & "," & msPODate & "," & wl_CusID & "," & comm_lw_depID & "," & mlBillingType & "," & mlChequeNo _
-            & "," & msPayDate & "," & mdAmount & ",'" & msBankName _
+            & "," & msPayDate & "," & mdAmount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & msBankName _
             & "','" & msBillingName & "','" & msBillingAddress & "','" & msDeliveryName & "','" & msDeliveryAddress & "',2,'" & msRemarks & "', '" & msCustomerOrderNo & "'," & comm_lw_YearID & ",'" & msPOSeries & "')"
 
             wl_PohID = OAccessTrans.InsertStatement(msSQL)
