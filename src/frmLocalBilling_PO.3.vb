@@ -86,6 +86,7 @@ Partial Public Class frmLocalBilling_PO
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            Obj.Dispose()
             Obj = Nothing
         End Try
     End Sub
@@ -179,6 +180,8 @@ Partial Public Class frmLocalBilling_PO
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        Finally
+            Obj.Dispose()
         End Try
     End Sub
 
