@@ -421,6 +421,8 @@ Partial Public Class frmLocalBilling_PO
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            ' The challan count is unknown, so the order is treated as having one and is not cancelled or deleted.
+            Return 1
         Finally
             ls_SQL = Nothing
         End Try
@@ -477,7 +479,7 @@ Partial Public Class frmLocalBilling_PO
                 End If
 
                 If ldt_RetOrderNo.Rows(0).IsNull("pohDate") = True Then
-                    dtpLBPODate.Value = CDate("NULL")
+                    dtpLBPODate.Value = Today
                 Else
                     dtpLBPODate.Value = CDate(ldt_RetOrderNo.Rows(0)("pohDate"))
                 End If
