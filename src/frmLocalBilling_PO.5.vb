@@ -102,7 +102,8 @@ Partial Public Class frmLocalBilling_PO
 
             ' A missing file or a file with no associated program throws, and the message box
             ' reports it.
-            Process.Start(myProcessStartInfo)
+            Dim startedProcess As Process = Process.Start(myProcessStartInfo)
+            If startedProcess IsNot Nothing Then startedProcess.Dispose()
             processInfo.Dispose()
 
             myProcessStartInfo = Nothing
