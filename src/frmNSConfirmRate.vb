@@ -73,7 +73,7 @@ Public Class frmNSConfirmRate
         Try
             dRate = Math.Round(CDbl(txtConfirmRate.Text), 2)
 
-            ' If no row matched, IndexOf gives -1 and the next line throws, which the Catch
+            ' If no row matched, IndexOf gives -1 and the next line throws, which the caller
             ' reports.
             il_RowIndex = odt_NBDet.Rows.IndexOf(odr_Edit)
             odt_NBDet.Rows(il_RowIndex)("nbidRate") = dRate
@@ -84,7 +84,7 @@ Public Class frmNSConfirmRate
             odt_NBDet.Rows(il_RowIndex)("YN") = "Y"
 
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.ApplicationModal, "ORGANiZER")
+            Throw
         Finally
             odr_Edit = Nothing
             il_RowIndex = Nothing
@@ -156,6 +156,7 @@ Public Class frmNSConfirmRate
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.ApplicationModal, "ORGANiZER")
         Finally
+            ofrm_RCTax.Dispose()
             ofrm_RCTax = Nothing
         End Try
     End Sub
