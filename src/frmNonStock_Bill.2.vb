@@ -69,8 +69,9 @@ Partial Public Class frmNonStock_Bill
 
         Catch ex As Exception
             ' The error is shown in a message box and not rethrown. The function then returns
-            ' whatever result was set before the exception.
+            ' False.
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            wf_Isvalid = False
         End Try
     End Function
 
