@@ -99,8 +99,14 @@ Partial Public Class frmNonStock_Bill
             MsgBox("Non - Stock Bill No. " & wl_NBillNumber, MsgBoxStyle.Information, "NS - New Bill No.")
 
         Catch ex As Exception
+            ' The ids given inside the rolled back transaction are dropped, so the next Save adds
+            ' the bill and all its lines again.
+            wl_NBihID = 0
+            For Each dr As DataRow In odt_NBillDetails.Rows
+                dr("nbidID") = dr("nbidID", DataRowVersion.Original)
+            Next
             OAccessTrans.RollbackTransaction()
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            Throw
         Finally
             ls_Sql = Nothing
             ls_NBihDate = Nothing
@@ -297,8 +303,11 @@ Partial Public Class frmNonStock_Bill
             'Overall Transaction Commit
             OAccessTrans.CommitTransaction()
         Catch ex As Exception
+            For Each dr As DataRow In odt_NBillDetails.Rows
+                dr("nbidID") = dr("nbidID", DataRowVersion.Original)
+            Next
             OAccessTrans.RollbackTransaction()
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            Throw
         Finally
             ls_Sql = Nothing
             ls_NBihDate = Nothing
