@@ -71,6 +71,7 @@ Partial Public Class frmNonStock_Bill
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            objfrmConfirmRate.Dispose()
             objfrmConfirmRate = Nothing
         End Try
     End Sub
