@@ -204,6 +204,7 @@ Partial Public Class frmNonStock_Bill
                         txtBilledAmount.Text = ld_Total
                     End If
                 Next
+                txtTaxAmount.Text = ld_TotalTax
             Else
                 txtTaxAmount.Text = 0
                 txtBilledAmount.Text = ld_Total
