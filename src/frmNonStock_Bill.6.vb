@@ -466,8 +466,9 @@ Partial Public Class frmNonStock_Bill
 
             CommandProcess.StartInfo = pri
             'Start the process.
-            Process.Start(pri)
+            Dim StartedProcess As Process = Process.Start(pri)
             'Clean up the process to conserve system resources.
+            If StartedProcess IsNot Nothing Then StartedProcess.Dispose()
             CommandProcess.Dispose()
             pri = Nothing
         Catch ex As Exception
