@@ -27,7 +27,8 @@ Partial Public Class frmNonStock_PO
             myProcInfo.WindowStyle = ProcessWindowStyle.Maximized
             myProc.StartInfo = myProcInfo
 
-            Process.Start(myProcInfo)
+            Using startedProc As Process = Process.Start(myProcInfo)
+            End Using
             myProc.Dispose()
 
             myProcInfo = Nothing
