@@ -13,6 +13,7 @@ Public Class frmPendingDetails
 
     'Private variables
     Private wl_SvhID As Long
+    Private wb_EditFailed As Boolean
 
     'Public variables
     Public Property ServiceHistoryID() As Long
@@ -46,6 +47,7 @@ Public Class frmPendingDetails
         Dim ls_PendingRemarks As String
         Dim ls_Sql As String
 
+        wb_EditFailed = False
         Try
 
             ' Blank or whitespace-only text stores an empty string, clearing any earlier reason.
@@ -64,6 +66,7 @@ Public Class frmPendingDetails
             clsDataStore.Access.UpdateStatement(ls_Sql)
 
         Catch ex As Exception
+            wb_EditFailed = True
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
             ls_PendingRemarks = Nothing
@@ -87,9 +90,11 @@ Public Class frmPendingDetails
     Private Sub tsbSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbSave.Click
         Try
             wp_Edit()
-            ' wp_Edit shows its own errors and returns, so the dialog closes even when the update
+            ' wp_Edit shows its own errors and returns, so the dialog stays open when the update
             ' failed.
-            Me.Close()
+            If Not wb_EditFailed Then
+                Me.Close()
+            End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         End Try
