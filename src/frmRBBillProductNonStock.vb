@@ -69,7 +69,7 @@ Public Class frmRBBillProductNonStock
                 epNonStockProduct.SetError(Me.txtQuantity, "Please enter a Quantity in Numeric")
                 txtQuantity.Focus()
             Else
-
+                epNonStockProduct.SetError(Me.txtQuantity, "")
             End If
 
             ' Quantity must be a whole number; any text with a decimal point is rejected even if
@@ -252,7 +252,7 @@ Public Class frmRBBillProductNonStock
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
             Exit Sub
         Finally
-
+            lsrc.Dispose()
         End Try
     End Sub
 
@@ -260,7 +260,9 @@ Public Class frmRBBillProductNonStock
         Dim rwTax As DataRow
         Try
             If wf_Isvalid() Then
+                Dim li_Rows As Integer = odt_NonStock.Rows.Count
                 wp_Add()
+                If odt_NonStock.Rows.Count = li_Rows Then Exit Sub
                 wp_Clear()
                 ' Tax rows are only flagged here; the caller decides what IsDeleted means.
                 For Each rwTax In odt_Tax.Rows
