@@ -61,7 +61,7 @@ Public Class frmRecordNo
             clsDataStore.Access.UpdateStatement(ls_SQL)
 
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            Throw
 
         Finally
             ls_SQL = Nothing
@@ -105,8 +105,8 @@ Public Class frmRecordNo
     Private Sub tsbSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbSave.Click
 
         Try
-            ' wp_Edit shows its own errors and does not rethrow, so the form closes even when the
-            ' update fails.
+            ' wp_Edit rethrows update errors, so the form stays open and the error is shown here
+            ' when the update fails.
             wp_Edit()
             Me.Close()
 
