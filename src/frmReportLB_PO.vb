@@ -491,7 +491,7 @@ Public Class frmReportLB_PO
         Dim Table As Integer
         Dim crSubObj As CrystalDecisions.CrystalReports.Engine.SubreportObject
         Dim ParameterValue As New ParameterDiscreteValue
-        Dim crRep As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+        Dim crRep As CrystalDecisions.CrystalReports.Engine.ReportDocument
         Dim a() As String
         Dim strParam() As String
         Dim Section As Integer
