@@ -129,6 +129,7 @@ Partial Public Class frmReports
                 ' both the number and the date inputs are enabled, so the user can switch to a
                 ' number range without any other control changing.
                 Case 1001
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -145,6 +146,7 @@ Partial Public Class frmReports
                     rbDate.Text = "Order Date"
 
                 Case 1002
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -161,6 +163,7 @@ Partial Public Class frmReports
                 ' Keys 2001 and 2002 keep the order number but label the date as the received
                 ' date.
                 Case 2001
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -175,6 +178,7 @@ Partial Public Class frmReports
                     rbDate.Text = "Received Date"
 
                 Case 2002
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -191,6 +195,7 @@ Partial Public Class frmReports
                 ' Keys 21, 22, 101, 102, 31, 32, 41, 42, 51 and 62 all use the Bill Number and
                 ' Bill Date labels.
                 Case 21
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -205,6 +210,7 @@ Partial Public Class frmReports
                     rbDate.Text = "Bill Date"
 
                 Case 22
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -219,6 +225,7 @@ Partial Public Class frmReports
                     rbDate.Text = "Bill Date"
 
                 Case 101
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -233,6 +240,7 @@ Partial Public Class frmReports
                     rbDate.Text = "Bill Date"
 
                 Case 102
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -247,6 +255,7 @@ Partial Public Class frmReports
                     rbDate.Text = "Bill Date"
 
                 Case 31
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -261,6 +270,7 @@ Partial Public Class frmReports
                     rbDate.Text = "Bill Date"
 
                 Case 32
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -275,6 +285,7 @@ Partial Public Class frmReports
                     rbDate.Text = "Bill Date"
 
                 Case 41
+                    grpFilter.Enabled = True
                     ' Here Date is checked before Filter, the reverse of the other cases. The
                     ' final state is the same unless a CheckedChanged handler depends on that
                     ' order.
@@ -292,6 +303,7 @@ Partial Public Class frmReports
                     rbDate.Text = "Bill Date"
 
                 Case 42
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -306,6 +318,7 @@ Partial Public Class frmReports
                     rbDate.Text = "Bill Date"
 
                 Case 51
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -333,6 +346,7 @@ Partial Public Class frmReports
                     grpFilter.Enabled = False
 
                 Case 62
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -348,6 +362,7 @@ Partial Public Class frmReports
 
                 ' Key 63 pairs the bill number with the payment date rather than the bill date.
                 Case 63
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -384,6 +399,7 @@ Partial Public Class frmReports
                     grpFilter.Enabled = False
 
                 Case 72
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -399,6 +415,7 @@ Partial Public Class frmReports
 
                 ' Key 73 pairs the order number with the payment date.
                 Case 73
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -416,6 +433,7 @@ Partial Public Class frmReports
                 ' "Number" label, and only the date label differs between the three keys. The
                 ' number text boxes are not written, so they keep their previous Enabled state.
                 Case 81
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbDate.Enabled = True
@@ -428,6 +446,7 @@ Partial Public Class frmReports
                     rbDate.Text = "Service Date"
 
                 Case 82
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbDate.Enabled = True
@@ -440,6 +459,7 @@ Partial Public Class frmReports
                     rbDate.Text = "Service Assigned Date"
 
                 Case 83
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbDate.Enabled = True
@@ -453,6 +473,7 @@ Partial Public Class frmReports
 
                 ' Keys 84 and 85 share the complaint labels and allow both range kinds.
                 Case 84
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -467,6 +488,7 @@ Partial Public Class frmReports
                     rbDate.Text = "Complaint Date"
 
                 Case 85
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -482,6 +504,7 @@ Partial Public Class frmReports
 
                 ' Keys 91 to 93 pair the card number with the AMC expiry date.
                 Case 91
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -496,6 +519,7 @@ Partial Public Class frmReports
                     rbDate.Text = "AMC Expiry Date"
 
                 Case 92
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -510,6 +534,7 @@ Partial Public Class frmReports
                     rbDate.Text = "AMC Expiry Date"
 
                 Case 93
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -527,6 +552,7 @@ Partial Public Class frmReports
                 ' label stays as the previous report left it, and the number text boxes are not
                 ' written.
                 Case 3000
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbDate.Enabled = True
@@ -537,9 +563,10 @@ Partial Public Class frmReports
                     rbDate.Text = "Installation Date"
                     rbNumber.Enabled = False
 
-                ' Keys 5001 to 5008 do not write rbFilter.Enabled, so it keeps its value from the
-                ' previous selection. Their labels alternate between the PO and DC pairs.
+                ' Keys 5001 to 5008 allow both range kinds. Their labels alternate between the PO
+                ' and DC pairs.
                 Case 5001
+                    grpFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -548,13 +575,15 @@ Partial Public Class frmReports
                     txtToNo.Enabled = True
                     dtpFromDate.Enabled = True
                     dtpToDate.Enabled = True
-                    rbDate.Enabled = True
+                    rbFilter.Enabled = True
                     btnDates.Enabled = True
                     ' 5001, 5002, 5005 and 5006 use the PO labels.
                     rbNumber.Text = "PO Number"
                     rbDate.Text = "PO Date"
 
                 Case 5002
+                    grpFilter.Enabled = True
+                    rbFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -567,6 +596,8 @@ Partial Public Class frmReports
                     rbNumber.Text = "PO Number"
                     rbDate.Text = "PO Date"
                 Case 5003
+                    grpFilter.Enabled = True
+                    rbFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -581,6 +612,8 @@ Partial Public Class frmReports
                     rbDate.Text = "DC Date"
 
                 Case 5004
+                    grpFilter.Enabled = True
+                    rbFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -594,6 +627,8 @@ Partial Public Class frmReports
                     rbDate.Text = "DC Date"
 
                 Case 5005
+                    grpFilter.Enabled = True
+                    rbFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -606,6 +641,8 @@ Partial Public Class frmReports
                     rbNumber.Text = "PO Number"
                     rbDate.Text = "PO Date"
                 Case 5006
+                    grpFilter.Enabled = True
+                    rbFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -618,6 +655,8 @@ Partial Public Class frmReports
                     rbNumber.Text = "PO Number"
                     rbDate.Text = "PO Date"
                 Case 5007
+                    grpFilter.Enabled = True
+                    rbFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
@@ -630,6 +669,8 @@ Partial Public Class frmReports
                     rbNumber.Text = "DC Number"
                     rbDate.Text = "DC Date"
                 Case 5008
+                    grpFilter.Enabled = True
+                    rbFilter.Enabled = True
                     rbFilter.Checked = True
                     rbDate.Checked = True
                     rbNumber.Enabled = True
