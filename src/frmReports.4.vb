@@ -82,6 +82,9 @@ Partial Public Class frmReports
             ls_DateTime = Date.Now.ToShortDateString
             ls_Time = Date.Now.ToLongTimeString
             ls_ReportName = tvtreeReport.SelectedNode.Text
+            For Each lc_Invalid As Char In Path.GetInvalidFileNameChars()
+                ls_ReportName = ls_ReportName.Replace(lc_Invalid, "_"c)
+            Next
             ' Slashes and colons cannot appear in Windows file names, so "10:15:30 AM" becomes
             ' "10_15_30 AM". Other culture-specific separators are kept as they are.
             ls_DateTime = ls_DateTime.Replace("/", "_")
@@ -93,7 +96,7 @@ Partial Public Class frmReports
                 IO.Directory.CreateDirectory(ls_Folder)
             End If
 
-            ' The node text goes into the file name unchanged.
+            ' The node text goes into the file name with characters invalid in file names replaced by underscores.
             ls_FullFilename = IO.Path.Combine(ls_Folder, "ORG_" & ls_ReportName & "_" & ls_DateTime & "_" & ls_Time & ".xls")
 
             ExcelReports.Export(ugrdReports, ls_FullFilename)
@@ -129,7 +132,10 @@ Partial Public Class frmReports
             End With
             myprocess.StartInfo = myProcessInfo
 
-            System.Diagnostics.Process.Start(myProcessInfo)
+            Dim startedProcess As System.Diagnostics.Process = System.Diagnostics.Process.Start(myProcessInfo)
+            If startedProcess IsNot Nothing Then
+                startedProcess.Dispose()
+            End If
 
             myprocess.Dispose()
             myProcessInfo = Nothing
