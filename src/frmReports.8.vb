@@ -516,6 +516,8 @@ Partial Public Class frmReports
         Dim FromDate, ToDate As Date
         Try
             Me.rbFilter.Checked = True
+            Me.dtpFromDate.Enabled = True
+            Me.dtpToDate.Enabled = True
             Me.rbDate.Checked = True
             wp_GetLastYearDate(FromDate, ToDate)
             Me.dtpFromDate.Value = FromDate
