@@ -135,6 +135,8 @@ Partial Public Class frmRetailBilling_Bill
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        Finally
+            lfrmConfirmRate.Dispose()
         End Try
     End Sub
 
@@ -150,7 +152,7 @@ Partial Public Class frmRetailBilling_Bill
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
-            objfrmLBNonstockProduct = Nothing
+            objfrmRBNonstockProduct = Nothing
         End Try
     End Sub
 
@@ -168,6 +170,7 @@ Partial Public Class frmRetailBilling_Bill
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            lfrmRBTaxDetails.Dispose()
             lfrmRBTaxDetails = Nothing
         End Try
     End Sub
@@ -249,6 +252,7 @@ Partial Public Class frmRetailBilling_Bill
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            lfrmCancelRBBill.Dispose()
             lfrmCancelRBBill = Nothing
 
         End Try
@@ -384,6 +388,7 @@ Partial Public Class frmRetailBilling_Bill
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            lfrmCancelRBBill.Dispose()
             lfrmCancelRBBill = Nothing
         End Try
     End Sub
