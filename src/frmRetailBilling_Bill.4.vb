@@ -340,12 +340,16 @@ Partial Public Class frmRetailBilling_Bill
             If odt_Tax.Rows.Count > 0 Then
                 For Each ldr_Det In odt_Tax.Rows
                     If ldr_Det.Item("IsDeleted") = False Then
-                        ld_TotalTaxAmount = Math.Round(ld_TotalTaxAmount + CDbl(ldr_Det.Item("btAmount")), 2)
-                    Else
-                        Me.txtTaxAmount.Text = 0
-                        Me.txtBilledAmount.Text = ld_TotalAmount
+                        ' As in frmRBTaxDetails, a tax that deducts counts negative.
+                        If IsDBNull(ldr_Det.Item("TaxAddDeduct")) OrElse CBool(ldr_Det.Item("TaxAddDeduct")) Then
+                            ld_TotalTaxAmount = Math.Round(ld_TotalTaxAmount + CDbl(ldr_Det.Item("btAmount")), 2)
+                        Else
+                            ld_TotalTaxAmount = Math.Round(ld_TotalTaxAmount - CDbl(ldr_Det.Item("btAmount")), 2)
+                        End If
                     End If
                 Next
+                Me.txtTaxAmount.Text = ld_TotalTaxAmount
+                Me.txtBilledAmount.Text = Math.Round(ld_TotalAmount + ld_TotalTaxAmount, 2)
             Else
                 Me.txtTaxAmount.Text = 0
                 Me.txtBilledAmount.Text = ld_TotalAmount
