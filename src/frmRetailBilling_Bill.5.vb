@@ -139,11 +139,10 @@ Partial Public Class frmRetailBilling_Bill
             Else
                 wd_BilledAmount = txtBilledAmount.Text
             End If
-            ' On error, a message is shown and wd_CusBilledAmount keeps whatever value it had
-            ' reached.
+            ' On error, the exception goes back to the caller, whose handler shows the message.
             wd_CusBilledAmount = wd_CusBilledAmount - wd_BilledAmount
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            Throw ex
         Finally
             ls_SQL = Nothing
         End Try
@@ -275,8 +274,8 @@ Partial Public Class frmRetailBilling_Bill
     Private Sub wp_EditCusBilledAmount()
         Dim ls_SQL As String
         Try
-            ' Unlike wp_RetCusBillAmount, this check does not trim the text first.
-            If txtBilledAmount.Text = "" Then
+            ' As in wp_RetCusBillAmount, a blank or space-only box counts as zero.
+            If Trim(txtBilledAmount.Text) = "" Then
                 wd_BilledAmount = 0
             Else
                 wd_BilledAmount = txtBilledAmount.Text
@@ -303,8 +302,8 @@ Partial Public Class frmRetailBilling_Bill
             ls_SQL = "SELECT count(bihID) FROM Payment WHERE bihID = " & wl_BihID & " AND payBillType = 1"
             wf_CheckCancelBill = clsDataStore.Access.GetSingleValue(ls_SQL)
         Catch ex As Exception
-            ' On error, only a message is shown and the function returns 0.
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            ' On error, the exception goes back to the caller, whose handler shows the message.
+            Throw ex
         Finally
             ls_SQL = Nothing
         End Try
