@@ -69,6 +69,7 @@ Partial Public Class frmRetailBilling_DC
                 End If
             End If
         Catch ex As Exception
+            wf_Isvalid = False
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         End Try
     End Function
