@@ -56,6 +56,8 @@ Partial Public Class frmRetailBilling_DC
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        Finally
+            frmProductSerialno.Dispose()
         End Try
     End Sub
 
@@ -130,7 +132,9 @@ Partial Public Class frmRetailBilling_DC
             OAccessTrans.CommitTransaction()
         Catch ex As Exception
             OAccessTrans.RollbackTransaction()
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            ' The header insert was rolled back, so the next save must insert again, not edit it.
+            wl_DchID = 0
+            Throw
         End Try
     End Sub
 
@@ -283,7 +287,7 @@ Partial Public Class frmRetailBilling_DC
             OAccessTrans.CommitTransaction()
         Catch ex As Exception
             OAccessTrans.RollbackTransaction()
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            Throw
         End Try
     End Sub
 
