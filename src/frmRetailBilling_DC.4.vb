@@ -352,6 +352,8 @@ Partial Public Class frmRetailBilling_DC
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        Finally
+            frmCancelDC.Dispose()
         End Try
     End Sub
     Private Sub txtRBDCNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtRBDCNo.KeyDown
@@ -540,6 +542,8 @@ Partial Public Class frmRetailBilling_DC
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        Finally
+            frmCancelDC.Dispose()
         End Try
     End Sub
 #End Region
