@@ -272,7 +272,7 @@ Partial Public Class frmRetailBilling_DC
             'Increase count 
             wl_CardNo = wl_CardNo + 1
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            Throw ex
         End Try
     End Sub
 
@@ -283,7 +283,7 @@ Partial Public Class frmRetailBilling_DC
             lc_str = "SELECT lnoID FROM LastNo WHERE lnoType_lstID = " & 7 & ""
             wf_CheckCardNo = OAccessTrans.GetSingleValue(lc_str)
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            Throw ex
         End Try
     End Function
 
@@ -296,7 +296,7 @@ Partial Public Class frmRetailBilling_DC
                             ",0,'CardNo'," & ObjectForm.comm_lw_YearID & ")"
             OAccessTrans.InsertStatement(lc_str)
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            Throw ex
         End Try
     End Sub
 #End Region
@@ -325,7 +325,7 @@ Partial Public Class frmRetailBilling_DC
                     " WHERE lnoType_lstID = " & 7 & ""
             OAccessTrans.UpdateStatement(lc_str)
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            Throw ex
         End Try
     End Sub
 #End Region
@@ -344,7 +344,7 @@ Partial Public Class frmRetailBilling_DC
             lc_Str = "UPDATE poDetail SET podQtyDelivered = " & ll_QtydelivevdInv & " WHERE podID = " & PodID
             OAccessTrans.UpdateStatement(lc_Str)
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            Throw ex
         Finally
             ll_QtydelivevdInv = Nothing
         End Try
@@ -565,7 +565,7 @@ Partial Public Class frmRetailBilling_DC
             lc_Str = "UPDATE poDetail SET podQtyDelivered = " & ll_QtyDeliverd & " WHERE podID = " & podID
             OAccessTrans.UpdateStatement(lc_Str)
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            Throw ex
         Finally
             lc_Str = Nothing
             ll_QtyDeliverd = Nothing
