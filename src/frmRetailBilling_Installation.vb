@@ -217,7 +217,7 @@ Public Class frmRetailBilling_Installation
                 wl_ProID = grdRBInstallation.Item("proID", grdRBInstallation.CurrentRow.Index).Value
                 wl_CusID = grdRBInstallation.Item("cusID", grdRBInstallation.CurrentRow.Index).Value
                 wl_CardNo = grdRBInstallation.Item("srnCardNo", grdRBInstallation.CurrentRow.Index).Value
-                ws_Remarks = grdRBInstallation.Item("srnRemarks", grdRBInstallation.CurrentRow.Index).Value
+                ws_Remarks = Convert.ToString(grdRBInstallation.Item("srnRemarks", grdRBInstallation.CurrentRow.Index).Value)
                 wp_Retrieve()
             End If
         Catch ex As Exception
@@ -237,7 +237,8 @@ Public Class frmRetailBilling_Installation
                 wl_ProID = grdRBInstallation.Item("proID", grdRBInstallation.CurrentRow.Index).Value
                 wl_CusID = grdRBInstallation.Item("cusID", grdRBInstallation.CurrentRow.Index).Value
                 wl_CardNo = grdRBInstallation.Item("srnCardNo", grdRBInstallation.CurrentRow.Index).Value
-                ws_Remarks = grdRBInstallation.Item("srnRemarks", grdRBInstallation.CurrentRow.Index).Value
+                ws_Remarks = Convert.ToString(grdRBInstallation.Item("srnRemarks", grdRBInstallation.CurrentRow.Index).Value)
+                wp_Retrieve()
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
@@ -270,6 +271,7 @@ Public Class frmRetailBilling_Installation
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            frmDetails.Dispose()
             frmDetails = Nothing
             ' Assigning Nothing to a Long sets it to 0. This makes the next Install click demand a
             ' fresh pick.
