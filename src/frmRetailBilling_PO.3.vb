@@ -122,7 +122,7 @@ Partial Public Class frmRetailBilling_PO
 
         Catch ex As Exception
             OAccessTrans.RollbackTransaction()
-            MsgBox(ex.Message, MsgBoxStyle.Critical, gc_ApplicationName)
+            Throw
         End Try
 
     End Sub
