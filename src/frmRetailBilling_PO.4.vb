@@ -91,6 +91,7 @@ Partial Public Class frmRetailBilling_PO
 
             'Set IsDeleted to True for the selected record
             odt_PODetails.Rows.Find(wl_StaticID).Item("IsDeleted") = True
+            Call wp_TotalOrderAmount()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.ApplicationModal, "ORGANiZER")
