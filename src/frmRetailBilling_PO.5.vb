@@ -380,7 +380,7 @@ Partial Public Class frmRetailBilling_PO
                 End If
 
                 If ldt_DocDetails.Rows(0).IsNull("pohDate") Then
-                    dtpRBPODate.Value = "NULL"
+                    dtpRBPODate.Value = Today
                 Else
                     dtpRBPODate.Value = ldt_DocDetails.Rows(0)("pohDate")
                 End If
