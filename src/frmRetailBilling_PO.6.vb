@@ -11,13 +11,14 @@ Partial Public Class frmRetailBilling_PO
     'This procedure is to view the print preview or printed report
     Private Sub wp_GetReport()
         Try
-            Dim lf_RetailSI As New frmReportLB_PO
+            Using lf_RetailSI As New frmReportLB_PO
             With lf_RetailSI
                 ' The preview loads the current order, and ShowDialog blocks until it closes.
                 .wl_ID = wl_PohID
                 .ws_POName = "RetailPO"
                 .ShowDialog()
             End With
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         End Try
@@ -91,7 +92,8 @@ Partial Public Class frmRetailBilling_PO
             ' The shell opens ProcessName with the program registered for it, so a document path
             ' works as well as an executable; a missing file raises an error that is shown in the
             ' message box.
-            Process.Start(processStartInfo)
+            Using lp_Started As Process = Process.Start(processStartInfo)
+            End Using
             myProcess.Dispose()
             processStartInfo = Nothing
 
