@@ -50,7 +50,7 @@ Partial Public Class frmSBProductNonStock
 
             ' Each check runs even after an earlier one fails, so every bad field gets its own
             ' error icon. Focus ends on the last failing field.
-            If txtRate.Text = "" Or CDbl(txtRate.Text) = 0 Or Not IsNumeric(txtRate.Text) Then
+            If txtRate.Text = "" OrElse Not IsNumeric(txtRate.Text) OrElse CDbl(txtRate.Text) = 0 Then
                 wf_Isvalid = False
                 epNonStockProduct.SetError(txtRate, "Please enter the Rate of the Product in Numeric")
                 txtRate.Focus()
@@ -191,7 +191,7 @@ Partial Public Class frmSBProductNonStock
         odr_NewNP = odt_NonStock.Rows.Find(wl_StaticID)
         Try
             cboNonStockProduct.SelectedValue = odr_NewNP("nProID")
-            txtDescription.Text = CStr(odr_NewNP("bdsDescription"))
+            txtDescription.Text = CStr(odr_NewNP("bdsDescription")).Replace("''", "'")
             txtRate.Text = CStr(odr_NewNP("bdsRate"))
             txtQuantity.Text = CStr(odr_NewNP("bdsQty"))
             txtNSAmount.Text = CStr(odr_NewNP("bdsAmount"))
@@ -354,6 +354,7 @@ Partial Public Class frmSBProductNonStock
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            ofrm_RC.Dispose()
             ofrm_RC = Nothing
         End Try
     End Sub
