@@ -252,7 +252,7 @@ Public Class frmSBTermsandConditions
                 ls_filepath = Openfiledialog.FileName.ToString()
                 'Pass the file path and the file name to the StreamReader constructor
                 srReadFile = File.OpenText(ls_filepath)
-                For i = 0 To srReadFile.Peek() - 1
+                For i = 0 To File.ReadAllLines(ls_filepath).Length - 1
                     If srReadFile.Peek <> -1 Then
                         ls_strvalue = srReadFile.ReadLine()
                     End If
@@ -292,6 +292,7 @@ Public Class frmSBTermsandConditions
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            If srReadFile IsNot Nothing Then srReadFile.Close()
             srReadFile = Nothing
         End Try
         ' This is outside the Try, but the catch swallows errors, so the cursor is always
@@ -318,10 +319,8 @@ Public Class frmSBTermsandConditions
                 If ls_ofileName = "" Then
                     Exit Sub
                 End If
-                ' The True argument appends. Choosing an existing file adds a second header and
-                ' these rows after its current contents, and on import that second header line
-                ' becomes a term.
-                objstream = New StreamWriter(ls_ofileName, True)
+                ' The False argument replaces the contents of an existing file.
+                objstream = New StreamWriter(ls_ofileName, False)
                 objstream.WriteLine("<<Terms and Conditions>>")
                 ' This loops over the table, not the grid, so rows marked IsDeleted are written
                 ' too.
@@ -358,8 +357,8 @@ Public Class frmSBTermsandConditions
                 ls_filepath = Openfiledialog.FileName.ToString()
                 'Pass the file path and the file name to the StreamReader constructor
                 srReadFile = File.OpenText(ls_filepath)
-                ' The loop bound is read from Peek once, before the first line is read.
-                For i = 0 To srReadFile.Peek() - 1
+                ' The loop bound is the file's line count, read before the first line is read.
+                For i = 0 To File.ReadAllLines(ls_filepath).Length - 1
                     If srReadFile.Peek <> -1 Then
                         ls_strvalue = srReadFile.ReadLine()
                     End If
@@ -374,10 +373,13 @@ Public Class frmSBTermsandConditions
                             Exit For
                         End If
                     End If
-                    ' A blank line or end of file stops the import. Because Nothing equals "" in
-                    ' VB, lines after a blank one are dropped.
-                    If ls_strvalue = Nothing Then
+                    ' End of file stops the import. A blank line is skipped.
+                    If ls_strvalue Is Nothing Then
                         Exit For
+                    End If
+                    If ls_strvalue = "" Then
+                        ls_strvalue = Nothing
+                        Continue For
                     End If
                     lrow = odt_SBTermsAndCondition.NewRow
                     lrow.Item("btcsId") = 0
@@ -393,6 +395,7 @@ Public Class frmSBTermsandConditions
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            If srReadFile IsNot Nothing Then srReadFile.Close()
             srReadFile = Nothing
         End Try
         Cursor = Cursors.Arrow
@@ -413,11 +416,14 @@ Public Class frmSBTermsandConditions
                 If ls_ofileName = "" Then
                     Exit Sub
                 End If
-                ' The True argument appends to an existing file instead of replacing it.
-                objstream = New StreamWriter(ls_ofileName, True)
+                ' The False argument replaces the contents of an existing file.
+                objstream = New StreamWriter(ls_ofileName, False)
                 objstream.WriteLine("<<Terms and Conditions>>")
-                ' Rows marked IsDeleted are exported as well, since the table is read directly.
+                ' Rows marked IsDeleted are skipped.
                 For i = 0 To odt_SBTermsAndCondition.Rows.Count - 1
+                    If Not IsDBNull(odt_SBTermsAndCondition.Rows(i).Item("IsDeleted")) AndAlso CBool(odt_SBTermsAndCondition.Rows(i).Item("IsDeleted")) Then
+                        Continue For
+                    End If
                     ls_bsTC = odt_SBTermsAndCondition.Rows(i).Item("btcsDescription")
                     objstream.WriteLine(ls_bsTC)
                     objstream.NewLine.ToString()
@@ -429,6 +435,7 @@ Public Class frmSBTermsandConditions
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
             savefiledialog = Nothing
+            If objstream IsNot Nothing Then objstream.Close()
             objstream = Nothing
         End Try
     End Sub
