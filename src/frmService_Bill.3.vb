@@ -393,11 +393,10 @@ Partial Public Class frmService_Bill
                     If temp.Item("IsDeleted") = False Then
                         ' Rounded to 2 places after each addition, not once at the end.
                         dbl_tax = Math.Round(dbl_tax + CDbl(temp.Item("btsAmount")), 2)
-                    Else
-                        Me.txtTaxAmount.Text = 0
-                        Me.txtBilledAmount.Text = CStr(dbl_FinalTtlAmt)
                     End If
                 Next
+                Me.txtTaxAmount.Text = dbl_tax
+                Me.txtBilledAmount.Text = CStr(dbl_FinalTtlAmt + dbl_tax)
             Else
                 Me.txtTaxAmount.Text = 0
                 Me.txtBilledAmount.Text = CStr(dbl_FinalTtlAmt)
