@@ -231,9 +231,9 @@ Partial Public Class frmService_Bill
             & "BillHeaderService.bhsBillingName, BillHeaderService.bhsBillingAddress, " _
             & "BillHeaderService.bhsAmountBilled, BillHeaderService.bhsTax, " _
             & "BillHeaderService.bhsGrossAmount, BillHeaderService.bhsCancelledDate, BillHeaderService.bhsCancelledReason " _
-            & " FROM BillHeaderService LEFT JOIN Customer ON BillHeaderService.cusID = Customer.cusID  WHERE yearId =" & ObjectForm.comm_lw_YearID & " AND bhsNumber = " & wl_ServiceBillNo & ""
+            & " FROM BillHeaderService LEFT JOIN Customer ON BillHeaderService.cusID = Customer.cusID  WHERE yearId =" & ObjectForm.comm_lw_YearID & " AND BillHeaderService.depID = ? AND bhsNumber = " & wl_ServiceBillNo & ""
 
-            clsDataStore.Access.FillStatement(ls_SQL, odt_Temp)
+            odt_Temp = clsDataStore.Access.FillStatement(ls_SQL, ObjectForm.comm_lw_depID)
 
             ' The form is cleared before the loaded values are written. Clearing after this point
             ' would wipe the bill just read.
