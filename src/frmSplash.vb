@@ -51,7 +51,8 @@ Public Class frmSplash
             lsi_ProcessInfo.UseShellExecute = True
             lsi_ProcessInfo.WindowStyle = ProcessWindowStyle.Maximized
             ljo_proc.StartInfo = lsi_ProcessInfo
-            Process.Start(lsi_ProcessInfo)
+            Dim ljo_started As Process = Process.Start(lsi_ProcessInfo)
+            If ljo_started IsNot Nothing Then ljo_started.Dispose()
             ljo_proc.Dispose()
             lsi_ProcessInfo = Nothing
         Catch ex As Exception
