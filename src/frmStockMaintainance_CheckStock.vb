@@ -11,6 +11,8 @@ Public Class frmStockMaintainance_CheckStock
     Dim ws_SerialNo As String
     Dim ws_DealerDeliveryDate As String
     Dim ws_Remarks As String
+    Dim wo_ParentInvoiceDate As Object
+    Dim wo_ParentInvoiceNo As Object
 
     ''' <summary>
     ''' Only wp_FillGrid fills this table, and the Excel export reads from it. Search results are
@@ -68,6 +70,8 @@ Public Class frmStockMaintainance_CheckStock
                 ws_ModelName = grdSMCheckStock.Item(4, grdSMCheckStock.CurrentRow.Index).Value.ToString
                 ws_SerialNo = grdSMCheckStock.Item(5, grdSMCheckStock.CurrentRow.Index).Value
                 ws_DealerDeliveryDate = grdSMCheckStock.Item(6, grdSMCheckStock.CurrentRow.Index).Value
+                wo_ParentInvoiceDate = grdSMCheckStock.Item(7, grdSMCheckStock.CurrentRow.Index).Value
+                wo_ParentInvoiceNo = grdSMCheckStock.Item(8, grdSMCheckStock.CurrentRow.Index).Value
                 ' Remarks is the only selected column checked for DBNull before it is read.
                 If IsDBNull(grdSMCheckStock.Item(9, grdSMCheckStock.CurrentRow.Index).Value) Then
                     ws_Remarks = ""
@@ -95,6 +99,8 @@ Public Class frmStockMaintainance_CheckStock
                 ws_ModelName = grdSMCheckStock.Item(4, grdSMCheckStock.CurrentRow.Index).Value.ToString
                 ws_SerialNo = grdSMCheckStock.Item(5, grdSMCheckStock.CurrentRow.Index).Value
                 ws_DealerDeliveryDate = CDate(grdSMCheckStock.Item(6, grdSMCheckStock.CurrentRow.Index).Value)
+                wo_ParentInvoiceDate = grdSMCheckStock.Item(7, grdSMCheckStock.CurrentRow.Index).Value
+                wo_ParentInvoiceNo = grdSMCheckStock.Item(8, grdSMCheckStock.CurrentRow.Index).Value
                 If IsDBNull(grdSMCheckStock.Item(9, grdSMCheckStock.CurrentRow.Index).Value) Then
                     ws_Remarks = ""
                 Else
@@ -118,10 +124,9 @@ Public Class frmStockMaintainance_CheckStock
             Else
                 OfrmCSND.SerialNo = ws_SerialNo
                 OfrmCSND.DeliveryDate = ws_DealerDeliveryDate
-                ' The parent invoice date and number are read straight from the current row rather
-                ' than from the cached selection fields.
-                OfrmCSND.ParentInvoiceDate = grdSMCheckStock.Item(7, grdSMCheckStock.CurrentRow.Index).Value
-                OfrmCSND.InvoiceNo = grdSMCheckStock.Item(8, grdSMCheckStock.CurrentRow.Index).Value
+                ' The parent invoice date and number come from the cached selection fields.
+                OfrmCSND.ParentInvoiceDate = wo_ParentInvoiceDate
+                OfrmCSND.InvoiceNo = wo_ParentInvoiceNo
                 OfrmCSND.Remarks = ws_Remarks
                 OfrmCSND.SrnID = wl_SrnID
                 OfrmCSND.ShowDialog()
@@ -250,6 +255,7 @@ Public Class frmStockMaintainance_CheckStock
                 dt_SearchStock.Rows(l_Counter).Item("SrNo") = l_Counter + 1
             Next
             grdSMCheckStock.DataSource = dt_SearchStock
+            wp_AddTableStyles()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         End Try
@@ -308,6 +314,7 @@ Public Class frmStockMaintainance_CheckStock
             Next lo_Counter
 
             grdSMCheckStock.DataSource = odt_CheckStock
+            wp_AddTableStyles()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
@@ -465,7 +472,7 @@ Public Class frmStockMaintainance_CheckStock
             End If
 
         Catch Ex As Exception
-            MsgBox(Ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            Throw
         Finally
             wl_QtyOrd = Nothing
             wl_QtyDelivered = Nothing
