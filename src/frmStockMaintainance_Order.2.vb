@@ -384,7 +384,7 @@ Partial Public Class frmStockMaintainance_Order
                         ' labels are hidden; when they show, pcoBilledAmount is written back as
                         ' read. Example: billed 20000 with an order total of 3500 gives 16500.
                         If lblCancelRemarks.Visible = False Then
-                            wd_PCOAmountTotal -= CLng(Trim(txtTotalAmount.Text))
+                            wd_PCOAmountTotal -= CDbl(Trim(txtTotalAmount.Text))
                         End If
                         StrSQLQuery = "UPDATE ParentCompany SET pcoBilledAmount = " + CStr(wd_PCOAmountTotal) + " WHERE pcoID = " + CStr(wl_PcoID)
                         oAccessTrans.UpdateStatement(StrSQLQuery)
