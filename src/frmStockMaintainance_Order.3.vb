@@ -144,7 +144,7 @@ Partial Public Class frmStockMaintainance_Order
 
         Catch Ex As Exception
             oAccessTrans.RollbackTransaction()
-            MsgBox(Ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            Throw
         Finally
 
             '; We will dispose all the objects that we have used here
@@ -162,7 +162,6 @@ Partial Public Class frmStockMaintainance_Order
             wd_FinalAmount = Nothing
             wl_PayChequeNo = Nothing
             wl_PaymentType = Nothing
-            wl_PcoID = Nothing
 
         End Try
 
@@ -510,6 +509,7 @@ Partial Public Class frmStockMaintainance_Order
         Catch Ex As Exception
             MsgBox(Ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            objfrmDBOrderDetails.Dispose()
             objfrmDBOrderDetails = Nothing
         End Try
     End Sub
@@ -529,6 +529,7 @@ Partial Public Class frmStockMaintainance_Order
         Catch Ex As Exception
             MsgBox(Ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            objfrmDBOrderDetails.Dispose()
             objfrmDBOrderDetails = Nothing
         End Try
 
