@@ -201,6 +201,7 @@ Partial Public Class frmStockMaintainance_Order
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            objCancelSMOrder.Dispose()
             objCancelSMOrder = Nothing
         End Try
     End Sub
@@ -247,6 +248,7 @@ Partial Public Class frmStockMaintainance_Order
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            objCancelSMOrder.Dispose()
             objCancelSMOrder = Nothing
         End Try
     End Sub
