@@ -143,7 +143,7 @@ Partial Public Class frmStockMaintainance_Order
         'This Function is used to check if order no exists for the company or not
         Dim ls_sql As String
         Try
-            ls_sql = "SELECT lnoLastNumber FROM LastNo WHERE lnoType_lstID = " & 3 & _
+            ls_sql = "SELECT COUNT(*) FROM LastNo WHERE lnoType_lstID = " & 3 & _
             " AND depID = " & ObjectForm.comm_lw_depID & " AND YearID = " & ObjectForm.comm_lw_YearID & ""
 
             Return CType(oAccessTrans.GetSingleValue(ls_sql), Long)
@@ -247,7 +247,7 @@ Partial Public Class frmStockMaintainance_Order
                 End If
 
                 If odt_OrderDetail.Rows(0).IsNull("orhDate") Then
-                    Me.dtpSMOrderDate.Value = CType("NULL", Date)
+                    Me.dtpSMOrderDate.Value = Today
                 Else
                     Me.dtpSMOrderDate.Value = CType(odt_OrderDetail.Rows(0)("orhDate"), Date)
                 End If
