@@ -103,7 +103,8 @@ Partial Public Class frmStockMaintainance_Order
             MyProcessStartInfo.WindowStyle = ProcessWindowStyle.Maximized
             MyProcess.StartInfo = MyProcessStartInfo
             ' Returns without waiting for the started program to exit.
-            Process.Start(MyProcessStartInfo)
+            Dim StartedProcess As Process = Process.Start(MyProcessStartInfo)
+            If StartedProcess IsNot Nothing Then StartedProcess.Dispose()
             MyProcess.Dispose()
             MyProcessStartInfo = Nothing
         Catch ex As Exception
