@@ -201,6 +201,7 @@ Public Class frmStockMaintainance_Receiving
             ' no selection.
             wl_OrdID = Nothing
             wl_ProID = Nothing
+            objfrmSMReceivedOrderDetail.Dispose()
         End Try
     End Sub
 
