@@ -143,11 +143,11 @@ Public Class frmSwitch
 
         Try
 
-            comm_sw_depName = Trim(cboSwitchCompany.Text)
-            comm_lw_depID = cboSwitchCompany.SelectedValue
             ' The settings file is written and the company details are reloaded before the year
             ' fields are taken.
-            wp_WriteINI_Department(comm_lw_depID)
+            wp_WriteINI_Department(cboSwitchCompany.SelectedValue)
+            comm_sw_depName = Trim(cboSwitchCompany.Text)
+            comm_lw_depID = cboSwitchCompany.SelectedValue
             wp_GetDepDetails(comm_lw_depID)
             comm_sw_YearName = Trim(cboSwitchYear.Text)
             comm_lw_YearID = cboSwitchYear.SelectedValue
@@ -204,7 +204,7 @@ Public Class frmSwitch
             sl_DBPath = Nothing
 
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            Throw
         End Try
 
     End Sub
