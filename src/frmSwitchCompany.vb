@@ -68,7 +68,7 @@ Public Class frmSwitchCompany
             ls_DBPath = Nothing
 
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            Throw
         End Try
 
     End Sub
@@ -89,11 +89,11 @@ Public Class frmSwitchCompany
                 epSwitchCompany.SetError(cboSwitchCompany, "")
             End If
 
+            ' The ID is saved to the settings file before the company is taken and its details
+            ' load, so a failed write leaves the current company in place.
+            wp_WriteINI_Department(CLng(cboSwitchCompany.SelectedValue))
             ObjectForm.comm_sw_depName = Trim(cboSwitchCompany.Text)
             ObjectForm.comm_lw_depID = CLng(cboSwitchCompany.SelectedValue)
-            ' The ID is saved to the settings file before the details load, so the choice is kept
-            ' even if loading fails.
-            wp_WriteINI_Department(ObjectForm.comm_lw_depID)
             wp_GetDepDetails(ObjectForm.comm_lw_depID)
 
             ' The title changes only for edition 4; other editions keep the old title.
