@@ -153,6 +153,7 @@ Public Class frmUnclearedCheques
                 wp_Retrieve()
             End If
         Catch ex As Exception
+            wl_BillID = 0
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         End Try
     End Sub
@@ -163,6 +164,7 @@ Public Class frmUnclearedCheques
                 wp_ClearPayment()
                 ' Refilling drops the row just cleared, because it now has payIsCleared = 1.
                 wp_Fill()
+                wp_AddTblStyles()
                 ' Resets the selection so another click needs a new row. The other cached fields
                 ' are overwritten on the next CellClick.
                 wl_BillID = Nothing
@@ -288,7 +290,7 @@ Public Class frmUnclearedCheques
             ' Rounding to 2 places keeps double noise out of the stored total. For example, 100.1
             ' + 50.25 may come out as 150.35000000000002 and is stored as 150.35.
             wd_BilledAmountPaid = Math.Round(wd_BilledAmountPaid + wd_Amount, 2)
-            ls_SQLString = "UPDATE Customer SET cusBilledAmountPaid = " & wd_BilledAmountPaid & _
+            ls_SQLString = "UPDATE Customer SET cusBilledAmountPaid = " & wd_BilledAmountPaid.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
                             " WHERE cusID = " & wl_CusID
             OAccessTrans.UpdateStatement(ls_SQLString)
 
@@ -330,7 +332,7 @@ Public Class frmUnclearedCheques
             ls_SQLString = "SELECT bihAmountPaid FROM BillHeader WHERE bihID = " & wl_BillID
             wd_AmountPaid = CDbl(OAccessTrans.GetSingleValue(ls_SQLString))
             wd_AmountPaid = Math.Round(wd_AmountPaid + wd_Amount, 2)
-            ls_SQLString = "UPDATE BillHeader SET bihAmountPaid = " & wd_AmountPaid & _
+            ls_SQLString = "UPDATE BillHeader SET bihAmountPaid = " & wd_AmountPaid.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
                             " WHERE bihID = " & wl_BillID
             OAccessTrans.UpdateStatement(ls_SQLString)
         Catch ex As Exception
@@ -348,7 +350,7 @@ Public Class frmUnclearedCheques
             ls_SQLString = "SELECT nbihAmountPaid FROM BillHeaderNonStock WHERE nbihID = " & wl_BillID
             wd_AmountPaid = CDbl(OAccessTrans.GetSingleValue(ls_SQLString))
             wd_AmountPaid = Math.Round(wd_AmountPaid + wd_Amount, 2)
-            ls_SQLString = "UPDATE BillHeaderNonStock SET nbihAmountPaid = " & wd_AmountPaid & _
+            ls_SQLString = "UPDATE BillHeaderNonStock SET nbihAmountPaid = " & wd_AmountPaid.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
                             " WHERE nbihID = " & wl_BillID
             OAccessTrans.UpdateStatement(ls_SQLString)
         Catch ex As Exception
@@ -362,7 +364,7 @@ Public Class frmUnclearedCheques
             ls_SQLString = "SELECT bihAmountPaid FROM BillHeader WHERE bihID = " & wl_BillID
             wd_AmountPaid = CDbl(OAccessTrans.GetSingleValue(ls_SQLString))
             wd_AmountPaid = Math.Round(wd_AmountPaid + wd_Amount, 2)
-            ls_SQLString = "UPDATE BillHeader SET bihAmountPaid = " & wd_AmountPaid & _
+            ls_SQLString = "UPDATE BillHeader SET bihAmountPaid = " & wd_AmountPaid.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
                             " WHERE bihID = " & wl_BillID
             OAccessTrans.UpdateStatement(ls_SQLString)
         Catch ex As Exception
@@ -379,7 +381,7 @@ Public Class frmUnclearedCheques
             ls_SQLString = "SELECT bhsAmountPaid FROM BillHeaderService WHERE bhsID = " & wl_BillID
             wd_AmountPaid = CDbl(OAccessTrans.GetSingleValue(ls_SQLString))
             wd_AmountPaid = Math.Round(wd_AmountPaid + wd_Amount, 2)
-            ls_SQLString = "UPDATE BillHeaderService SET bhsAmountPaid = " & wd_AmountPaid & _
+            ls_SQLString = "UPDATE BillHeaderService SET bhsAmountPaid = " & wd_AmountPaid.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
                             " WHERE bhsID = " & wl_BillID
             OAccessTrans.UpdateStatement(ls_SQLString)
         Catch ex As Exception
