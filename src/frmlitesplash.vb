@@ -102,7 +102,7 @@ Public Class frmlitesplash
             psi.UseShellExecute = True
             psi.WindowStyle = ProcessWindowStyle.Maximized
             info.StartInfo = psi
-            Process.Start(psi)
+            info.Start()
             info.Dispose()
             psi = Nothing
 
