@@ -59,11 +59,11 @@ Module modConnection
             sl_PathIniValue = INIReadWrite.INIRead(sl_INIPath, "App", "Path", "<<Not Defined>>")
             sl_ServerIniValue = INIReadWrite.INIRead(sl_INIPath, "SqlServer", "Server", "<<Not Defined>>")
             ' The default is filled in only when neither a database folder nor a SQL server is
-            ' configured, and only if the bundled database exists under "\100". The application
-            ' folder itself is written, not the "\100" subfolder.
+            ' configured, and only if the bundled database exists under "\100". The "\100"
+            ' subfolder is written, as it is the folder that holds "DB\AirCare.mdb".
             If sl_PathIniValue = "<<Not Defined>>" And sl_ServerIniValue = "<<Not Defined>>" Then
                 If System.IO.File.Exists(sl_ApplicationPath & "\100" & "\DB\AirCare.mdb") = True Then
-                    INIReadWrite.INIWrite(sl_INIPath, "App", "Path", sl_ApplicationPath)
+                    INIReadWrite.INIWrite(sl_INIPath, "App", "Path", sl_ApplicationPath & "\100")
                 End If
             End If
 
@@ -219,12 +219,13 @@ Module modConnection
         Try
             ' The connection string comes from wf_connection, so the query runs against whichever
             ' database the current mode selects.
-            Dim con As New OleDb.OleDbConnection(wf_connection)
+            Using con As New OleDb.OleDbConnection(wf_connection)
             cmd = New OleDb.OleDbCommand(Query, con)
             con.Open()
             ' ExecuteScalar gives Nothing when there are no rows, and CDbl turns that into 0. A
             ' DBNull value throws, the message is shown, and the function returns 0.
             wf_GetValue = CDbl(cmd.ExecuteScalar)
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
