@@ -35,6 +35,7 @@ Partial Public Class frmCardNo
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            frmcanclecard.Dispose()
             frmcanclecard = Nothing
         End Try
     End Sub
