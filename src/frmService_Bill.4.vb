@@ -513,7 +513,8 @@ Partial Public Class frmService_Bill
             psi.UseShellExecute = True
             psi.WindowStyle = ProcessWindowStyle.Maximized
             pProcess1.StartInfo = psi
-            System.Diagnostics.Process.Start(psi)
+            Dim lo_Started As System.Diagnostics.Process = System.Diagnostics.Process.Start(psi)
+            If lo_Started IsNot Nothing Then lo_Started.Dispose()
             pProcess1.Dispose()
             psi = Nothing
         Catch ex As Exception
