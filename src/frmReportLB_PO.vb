@@ -582,7 +582,7 @@ Public Class frmReportLB_PO
         Dim Table As Integer
         Dim crSubObj As CrystalDecisions.CrystalReports.Engine.SubreportObject
         Dim ParameterValue As New ParameterDiscreteValue
-        Dim crRep As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+        Dim crRep As CrystalDecisions.CrystalReports.Engine.ReportDocument
         Dim a() As String
         Dim strParam() As String
         Dim Section As Integer
@@ -668,7 +668,7 @@ Public Class frmReportLB_PO
         Dim Table As Integer
         Dim crSubObj As CrystalDecisions.CrystalReports.Engine.SubreportObject
         Dim ParameterValue As New ParameterDiscreteValue
-        Dim crRep As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+        Dim crRep As CrystalDecisions.CrystalReports.Engine.ReportDocument
         Dim a() As String
         Dim strParam() As String
         Dim Section As Integer
@@ -753,7 +753,7 @@ Public Class frmReportLB_PO
         Dim Table As Integer
         Dim crSubObj As CrystalDecisions.CrystalReports.Engine.SubreportObject
         Dim ParameterValue As New ParameterDiscreteValue
-        Dim crRep As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+        Dim crRep As CrystalDecisions.CrystalReports.Engine.ReportDocument
         Dim a() As String
         Dim strParam() As String
         Dim Section As Integer
