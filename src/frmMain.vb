@@ -307,7 +307,8 @@ Public Class frmMain
 
     Private Sub tsmiGalbetia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiGalbetia.Click, tsmiOrganizer.Click
         Try
-            Process.Start("http://" & CType(sender, ToolStripMenuItem).Text)
+            Dim lo_Started As Process = Process.Start("http://" & CType(sender, ToolStripMenuItem).Text)
+            If lo_Started IsNot Nothing Then lo_Started.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         End Try
@@ -331,7 +332,8 @@ Public Class frmMain
             lsi_ProcessInfo.FileName = ProcessName
             lsi_ProcessInfo.UseShellExecute = True
             lsi_ProcessInfo.WindowStyle = ProcessWindowStyle.Maximized
-            Process.Start(lsi_ProcessInfo)
+            Dim lo_Started As Process = Process.Start(lsi_ProcessInfo)
+            If lo_Started IsNot Nothing Then lo_Started.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         End Try
