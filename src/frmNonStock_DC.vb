@@ -1446,7 +1446,8 @@ Public Class frmNonStock_DC
             oStartInfo.UseShellExecute = True
             oStartInfo.WindowStyle = ProcessWindowStyle.Maximized
             oProcess.StartInfo = oStartInfo
-            System.Diagnostics.Process.Start(oStartInfo)
+            Using oStarted As System.Diagnostics.Process = System.Diagnostics.Process.Start(oStartInfo)
+            End Using
             oProcess.Dispose()
             oStartInfo = Nothing
         Catch ex As Exception
