@@ -95,7 +95,7 @@ Public Class frmConfirmRate
             odt_BDet.Rows(ll_RowIndex)("YN") = "Y"
             odt_BDet.Rows(ll_RowIndex)("bidQty") = 1
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            Throw
         Finally
             lR_Det = Nothing
             ll_RowIndex = Nothing
