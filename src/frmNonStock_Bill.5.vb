@@ -258,6 +258,7 @@ Partial Public Class frmNonStock_Bill
             Return wf_CheckProRate
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            wf_CheckProRate = False
         Finally
             dr = Nothing
         End Try
