@@ -57,12 +57,12 @@ Partial Public Class frmSBProductNonStock
             Else
                 epNonStockProduct.SetError(txtRate, "")
             End If
-            ' A quantity error is never cleared here, only in wp_Clear.
             If txtQuantity.Text = "" Or txtQuantity.Text = "0" Or Not IsNumeric(txtQuantity.Text) Then
                 wf_Isvalid = False
                 epNonStockProduct.SetError(txtQuantity, "Please enter a Quantity in Numeric")
                 txtQuantity.Focus()
             Else
+                epNonStockProduct.SetError(txtQuantity, "")
             End If
             ' A quantity with a decimal point is rejected. MaxLength 4 caps it at 9999.
             If txtQuantity.Text.Contains(".") = True Then
