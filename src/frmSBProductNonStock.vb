@@ -101,7 +101,7 @@ Partial Public Class frmSBProductNonStock
             odr_Row("bdsAmount") = Math.Round(CDbl(txtNSAmount.Text), 2)
             odt_NonStock.Rows.Add(odr_Row)
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            Throw
         Finally
             odr_Row = Nothing
         End Try
