@@ -223,7 +223,8 @@ Partial Public Class frmRetailBilling_Bill
             ProcessInfo.StartInfo = StartInfo
             ' Starts from StartInfo through the shared method. The ProcessInfo object is not the
             ' one that runs, so disposing it does not affect the launched program.
-            Process.Start(StartInfo)
+            Using lp_Started As Process = Process.Start(StartInfo)
+            End Using
 
             ProcessInfo.Dispose()
             StartInfo = Nothing
