@@ -241,7 +241,8 @@ Partial Public Class frmRetailBilling_DC
             psi.UseShellExecute = True 'set the UseShellExecute true 
             psi.WindowStyle = ProcessWindowStyle.Maximized ' Maximized specific Process 
             pro.StartInfo = psi
-            Process.Start(psi) 'Start a new process 
+            Using lp_Started As Process = Process.Start(psi) 'Start a new process 
+            End Using
             pro.Dispose()
             psi = Nothing
         Catch ex As Exception
