@@ -175,7 +175,7 @@ Partial Public Class frmRetailBilling_PO
                     txtChequeNo.Text = DTable.Rows(0).Item("pohPaymentNo")
                 End If
                 If DTable.Rows(0).IsNull("pohDate") Then
-                    dtpRBPODate.Value = "NULL"
+                    dtpRBPODate.Value = Today
                 Else
                     dtpRBPODate.Value = CDate(DTable.Rows(0).Item("pohDate"))
                 End If
