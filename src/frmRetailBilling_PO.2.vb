@@ -222,7 +222,9 @@ Partial Public Class frmRetailBilling_PO
             ' The rollback undoes the header, every detail row and the purchase order update
             ' together, so a failure part-way leaves no partial order behind.
             OAccessTrans.RollbackTransaction()
-            MsgBox(oExcep.Message, MsgBoxStyle.Critical + MsgBoxStyle.OKOnly, "ORGANiZER")
+            ' The header insert was rolled back, so the next save must insert again, not edit it.
+            wl_PohID = 0
+            Throw
         Finally
             ls_SQL = Nothing
             ls_OrderDate = Nothing
