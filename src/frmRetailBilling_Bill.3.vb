@@ -152,6 +152,7 @@ Partial Public Class frmRetailBilling_Bill
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            If Not IsNothing(objfrmRBNonstockProduct) Then objfrmRBNonstockProduct.Dispose()
             objfrmRBNonstockProduct = Nothing
         End Try
     End Sub
@@ -184,6 +185,8 @@ Partial Public Class frmRetailBilling_Bill
             lfrmRBTermsandConditions.ShowDialog()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        Finally
+            lfrmRBTermsandConditions.Dispose()
         End Try
     End Sub
 #End Region
