@@ -189,6 +189,7 @@ Partial Public Class frmRetailBilling_Bill
             p.ws_POName = "RetailBillingBill"
             ' Blocks until the report window closes.
             p.ShowDialog()
+            p.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         End Try
