@@ -206,6 +206,7 @@ Partial Public Class frmRetailBilling_DC
             obj.wl_ID = wl_DchID
             obj.ws_POName = "RetailDC"
             obj.ShowDialog()
+            obj.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "ORGANiZER")
         End Try
