@@ -215,7 +215,7 @@ Partial Public Class frmStockMaintainance_Order
                 End If
 
                 If odt_SMOrder.Rows(0).IsNull("orhDate") = True Then
-                    dtpSMOrderDate.Value = "NULL"
+                    dtpSMOrderDate.Value = Today
                 Else
                     dtpSMOrderDate.Value = odt_SMOrder.Rows(0)("orhDate")
                 End If
