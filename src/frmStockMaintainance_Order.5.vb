@@ -650,6 +650,7 @@ Partial Public Class frmStockMaintainance_Order
             wfrm_LB_PrintReport.wl_ID = wl_OrhID
             wfrm_LB_PrintReport.ws_POName = "LocalOrder"
             wfrm_LB_PrintReport.ShowDialog()
+            wfrm_LB_PrintReport.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         End Try
