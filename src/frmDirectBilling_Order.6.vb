@@ -145,6 +145,7 @@ Partial Public Class frmDirectBilling_Order
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            wfrm_OrderDetails.Dispose()
             wfrm_OrderDetails = Nothing
         End Try
     End Sub
