@@ -375,6 +375,7 @@ Partial Public Class frmDirectBilling_Order
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
         Finally
+            lfrm_Cancel.Dispose()
             lfrm_Cancel = Nothing
         End Try
     End Sub
