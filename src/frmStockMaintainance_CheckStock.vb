@@ -146,6 +146,7 @@ Public Class frmStockMaintainance_CheckStock
             wl_OrdID = 0
             wl_ProID = 0
             ws_ModelName = Nothing
+            OfrmCSND.Dispose()
 
 
         End Try
