@@ -198,7 +198,8 @@ Partial Public Class frmDirectBilling_Order
             MsgBox("New Order No. " & wl_OrderNo, MsgBoxStyle.Information, "DB - New Order No.")
         Catch ex As Exception
             oAccessTrans.RollbackTransaction()
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            wl_OrhID = 0
+            Throw
         Finally
             ls_SQL = Nothing
             ls_DpyDate = Nothing
