@@ -272,7 +272,8 @@ Partial Public Class frmStockMaintainance_Order
             MsgBox("New Order No. " + CStr(wl_OrderNo), MsgBoxStyle.Information, " New Order No.")
         Catch ex As Exception
             oAccessTrans.RollbackTransaction()
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+            wl_OrhID = 0
+            Throw
         Finally
             StrSQLQuery = Nothing : wc_DtpThisOdrDate = Nothing : wc_DtpPayDate = Nothing
             wc_BankDet = Nothing : wc_BillingName = Nothing : wc_BillingAdd = Nothing
