@@ -348,7 +348,7 @@ Partial Public Class frmLocalBilling_Bill
             objStartInfo.UseShellExecute = True
             objStartInfo.WindowStyle = ProcessWindowStyle.Maximized
             objProcess.StartInfo = objStartInfo
-            System.Diagnostics.Process.Start(objStartInfo)
+            objProcess.Start()
             objProcess.Dispose()
             objStartInfo = Nothing
         Catch ex As Exception
