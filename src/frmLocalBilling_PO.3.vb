@@ -401,6 +401,8 @@ Partial Public Class frmLocalBilling_PO
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
+        Finally
+            Obj.Dispose()
         End Try
     End Sub
 
