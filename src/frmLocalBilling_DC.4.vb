@@ -213,10 +213,15 @@ Partial Public Class frmLocalBilling_DC
             If wf_Isvalid() Then
                 ' An Int64 compared with Nothing is a test for 0. A DchID of 0 means no challan is
                 ' loaded, so the entry is added rather than edited.
+                wb_SaveFailed = False
                 If wl_DchID = Nothing Then
                     wp_Add()
                 Else
                     wp_Edit()
+                End If
+                If wb_SaveFailed Then
+                    Me.Cursor = Cursors.Arrow
+                    Exit Sub
                 End If
                 wp_FillGridDCHeader()
                 wp_GetReport()
