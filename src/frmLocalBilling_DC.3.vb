@@ -316,7 +316,7 @@ Partial Public Class frmLocalBilling_DC
 
             If ldt_Retrieve.Rows.Count > 0 Then
                 txtLBDCNo.Text = ldt_Retrieve.Rows(0).Item("dchNumber")
-                dtpLBDCDate.Value = ldt_Retrieve.Rows(0).Item("dchDate")
+                If Not ldt_Retrieve.Rows(0).IsNull("dchDate") Then dtpLBDCDate.Value = ldt_Retrieve.Rows(0).Item("dchDate")
                 wl_PohID = ldt_Retrieve.Rows(0).Item("pohID")
                 ' PO is null when the left join finds no PO header. In that case the combo stays
                 ' enabled and the PO text stays blank.
