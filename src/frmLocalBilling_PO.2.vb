@@ -161,8 +161,8 @@ Partial Public Class frmLocalBilling_PO
                 'Saving only rows which are not marked as deleted by the user
                 If drv_Row.Item("IsDeleted") = False Then
                     msSQL = "INSERT INTO poDetail(pohID,proId,podQty,podQtyDelivered,podRate,podAmount) VALUES (" _
-                    & wl_PohID & "," & drv_Row.Item("ProID") & "," & "" & drv_Row.Item("PodQty") & "," & drv_Row.Item("PodQtyDelivered") & "," & "" & drv_Row.Item("PodRate") & "," _
-                    & drv_Row.Item("PodAmount") & ")"
+                    & wl_PohID & "," & drv_Row.Item("ProID") & "," & "" & drv_Row.Item("PodQty") & "," & drv_Row.Item("PodQtyDelivered") & "," & "" & CDbl(drv_Row.Item("PodRate")).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," _
+                    & CDbl(drv_Row.Item("PodAmount")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                     OAccessTrans.InsertStatement(msSQL)
                 End If
             Next
