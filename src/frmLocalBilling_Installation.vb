@@ -237,7 +237,7 @@ Public Class frmLocalBilling_Installation
 
                 wl_ProID = grdLBInstallation.Item("proID", grdLBInstallation.CurrentRow.Index).Value
 
-                wl_CusID = grdLBInstallation.Item("cusID", grdLBInstallation.CurrentRow.Index).Value
+                wl_CusID = If(IsDBNull(grdLBInstallation.Item("cusID", grdLBInstallation.CurrentRow.Index).Value), 0L, grdLBInstallation.Item("cusID", grdLBInstallation.CurrentRow.Index).Value)
 
                 wl_CardNo = grdLBInstallation.Item("srnCardNo", grdLBInstallation.CurrentRow.Index).Value
 
