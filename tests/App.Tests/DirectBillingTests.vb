@@ -43,6 +43,7 @@ Public Class DirectBillingTests
         f.tsbSave.PerformClick()
         Assert.Contains("New Order No. 1", Messages)
         Assert.Equal(1L, Scalar("SELECT lnoLastNumber FROM LastNo WHERE lnoType_lstID = 2"))
+        Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM LastNo WHERE lnoType_lstID = 2"))
 
         f.txtSBillingName.Text = "Ravi"
         f.btnSearch.PerformClick()
@@ -82,6 +83,7 @@ Public Class DirectBillingTests
         AddLine(o.btnAdd, wl_SplitID, "2")
         o.tsbSave.PerformClick()
         Assert.Equal(60000.0, Scalar("SELECT pcoBilledAmount FROM ParentCompany"))
+        Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM LastNo WHERE lnoType_lstID = 3"))
         o.Close()
 
         ow_Main.tsmiSMReceiving.PerformClick()

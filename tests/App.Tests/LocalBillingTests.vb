@@ -214,6 +214,32 @@ Public Class LocalBillingTests
     End Sub
 
     <Fact>
+    Public Sub TheTotalsAfterALeftNonStockDialogKeepTheNetOfTheActiveTaxes()
+        wp_Seed()
+        clsDataStore.Access.InsertStatement("INSERT INTO Tax(taxID,taxName,taxPercentage,taxAmount,taxAddDeduct,taxIsActive) VALUES(2,'Rebate',0,100,0,1)")
+        Dim lo_Bill = NewBill()
+        ' A rebate of 100 is added and the VAT line deleted: the bill's tax is -100.
+        OnDialog(Of frmLBTaxDetails)(Sub(d)
+                                         d.cboTaxableItem.SelectedIndex = 0
+                                         Pick(d.cboTax, 2L)
+                                         d.tsbSave.PerformClick()
+                                         d.grdTax.CurrentCell = d.grdTax.Rows(0).Cells(4)
+                                         d.tsbDelete.PerformClick()
+                                         d.tsbClose.PerformClick()
+                                     End Sub)
+        lo_Bill.btnTax.PerformClick()
+        Assert.Equal("-100", lo_Bill.txtTaxAmount.Text)
+        ' The non-stock dialog left without adding a line totals the bill again.
+        OnDialog(Of frmLBBillProductNonStock)(Sub(d)
+                                              End Sub)
+        lo_Bill.btnAddNonStock.PerformClick()
+        Assert.Equal("80500.5", lo_Bill.txtGrossTotal.Text)
+        Assert.Equal("-100", lo_Bill.txtTaxAmount.Text)
+        Assert.Equal("80400.5", lo_Bill.txtBilledAmount.Text)
+        lo_Bill.Close()
+    End Sub
+
+    <Fact>
     Public Sub InstallingADeliveredUnitStartsItsCard()
         wp_Seed()
         NewDC().Close()

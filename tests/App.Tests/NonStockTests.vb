@@ -166,6 +166,27 @@ Public Class NonStockTests
     End Sub
 
     <Fact>
+    Public Sub ABillWhoseSaveFailsStaysOnTheFormAndIsSavedWholeNextTime()
+        Start()
+        MakePO().Close()
+        MakeDC().Close()
+        clsDataStore.Access.UpdateStatement("CREATE TRIGGER NoTerms BEFORE INSERT ON BillTermsNonStock BEGIN SELECT RAISE(ABORT, 'disk full'); END")
+        Dim lo_Bill = MakeBill()
+        Assert.Contains(Messages, Function(m) m.Contains("disk full"))
+        Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM BillHeaderNonStock"))
+        Assert.Equal("236", lo_Bill.txtBilledAmount.Text)
+
+        clsDataStore.Access.UpdateStatement("DROP TRIGGER NoTerms")
+        lo_Bill.tsbSave.PerformClick()
+        Application.DoEvents()
+        Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM BillHeaderNonStock"))
+        Assert.Equal(236.0, Scalar("SELECT nbihAmountBilled FROM BillHeaderNonStock"))
+        Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM BillDetailsNonStock WHERE nbihID = (SELECT nbihID FROM BillHeaderNonStock)"))
+        Assert.Equal(236.0, Scalar("SELECT cusBilledAmount FROM Customer"))
+        lo_Bill.Close()
+    End Sub
+
+    <Fact>
     Public Sub ABilledDCCannotBeCancelledUntilItsBillIsAndCancelsBackToThePO()
         Start()
         MakePO().Close()

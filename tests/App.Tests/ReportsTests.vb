@@ -54,6 +54,13 @@ Public Class ReportsTests
         Assert.Equal(2, ls_Lines.Length)
         Assert.DoesNotContain("BillingAddress", ls_Lines(0))
         Assert.StartsWith("1" & vbTab, ls_Lines(1))
+
+        ' A card's service reminder, with no complaint, is pending under Show All too.
+        clsDataStore.Access.InsertStatement("INSERT INTO ServiceReminder (cusID, srnID, svrDate) VALUES (1, 0, '" & Format(Today, "yyyy/MM/dd") & "')")
+        lo_Form.tvtreeReport.SelectedNode = Node(lo_Form.tvtreeReport.Nodes, 81)
+        lo_Form.tsmiAll.PerformClick()
+        lo_Form.btnGetReport.PerformClick()
+        Assert.Equal(1, lo_Form.ugrdReports.Rows.Count)
         lo_Form.Close()
     End Sub
 

@@ -205,4 +205,34 @@ Public Class RetailBillingTests
         Assert.Equal(3, Messages.Where(Function(m) m.StartsWith("You have reached the maximum limit of 10 trial entries.")).Count())
         Assert.Equal(30L, Scalar("SELECT (SELECT COUNT(*) FROM poHeader) + (SELECT COUNT(*) FROM dcHeader) + (SELECT COUNT(*) FROM BillHeader)"))
     End Sub
+
+    <Fact>
+    Public Sub ATaxAddedAfterARateChangeStaysInTheTotals()
+        Stock()
+        Sql("INSERT INTO poHeader (pohNumber, pohDate, cusID, depID, YearID, pohBillingType_lstID, pohBillingName) VALUES (1, '2026/04/10', 1, 100, 6, 7, 'Asha Rao')")
+        Sql("INSERT INTO poDetail (pohID, proID, podQty, podQtyDelivered, podRate, podAmount) VALUES (1, 1, 2, 2, 30000, 60000)")
+        Sql("INSERT INTO dcHeader (dchNumber, dchDate, pohID, cusID, depID, YearID, dchBillingType_lstID, dchDeliveryName, dchDeliveryAddress) VALUES (1, '2026/04/10', 1, 1, 100, 6, 7, 'Asha Rao', '12 Hill Road')")
+        Sql("INSERT INTO dcDetail (dchID, srnID, proID, podID, bidID) VALUES (1, 1, 1, 1, 0)")
+        Sql("INSERT INTO dcDetail (dchID, srnID, proID, podID, bidID) VALUES (1, 2, 1, 1, 0)")
+        ow_Main.tsmiRBBill.PerformClick()
+        Dim lo_Bill = objfrmRBBill
+        Pick(lo_Bill.cboDCNumber, 1L)
+        ' Each rate confirmed drops the taxes so far (kept as deleted rows); VAT is added after each.
+        For li As Integer = 0 To 1
+            OnDialog(Of frmConfirmRate)(Sub(d) d.tsbSave.PerformClick())
+            ClickRow(lo_Bill.grdRBDetails, li)
+            OnDialog(Of frmRBTaxDetails)(Sub(d)
+                                              Pick(d.cboTax, 1L)
+                                              d.cboTaxableItem.SelectedIndex = 0
+                                              d.tsbSave.PerformClick()
+                                          End Sub)
+            lo_Bill.btnTax.PerformClick()
+        Next
+        ' Opening the non-stock dialog and closing it works the totals out again.
+        lo_Bill.utcRB.Tabs("Other").Selected = True
+        OnDialog(Of frmRBBillProductNonStock)(Sub(d) d.tsbClose.PerformClick())
+        lo_Bill.btnAddNonStock.PerformClick()
+        Assert.Equal("7500", lo_Bill.txtTaxAmount.Text)
+        Assert.Equal("67500", lo_Bill.txtBilledAmount.Text)
+    End Sub
 End Class
