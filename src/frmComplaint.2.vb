@@ -62,8 +62,7 @@ Partial Public Class frmComplaint
             MyProcess.StartInfo = MyProcessInfo
 
             ' Start the Process.
-            Dim lo_Started As Process = Process.Start(MyProcessInfo)
-            If lo_Started IsNot Nothing Then lo_Started.Dispose()
+            MyProcess.Start()
 
             ' The Dispose method performs any required cleanup when the process terminates.
             MyProcess.Dispose()

@@ -102,8 +102,7 @@ Partial Public Class frmLocalBilling_PO
 
             ' A missing file or a file with no associated program throws, and the message box
             ' reports it.
-            Dim startedProcess As Process = Process.Start(myProcessStartInfo)
-            If startedProcess IsNot Nothing Then startedProcess.Dispose()
+            processInfo.Start()
             processInfo.Dispose()
 
             myProcessStartInfo = Nothing

@@ -466,9 +466,8 @@ Partial Public Class frmNonStock_Bill
 
             CommandProcess.StartInfo = pri
             'Start the process.
-            Dim StartedProcess As Process = Process.Start(pri)
+            CommandProcess.Start()
             'Clean up the process to conserve system resources.
-            If StartedProcess IsNot Nothing Then StartedProcess.Dispose()
             CommandProcess.Dispose()
             pri = Nothing
         Catch ex As Exception

@@ -1446,8 +1446,7 @@ Public Class frmNonStock_DC
             oStartInfo.UseShellExecute = True
             oStartInfo.WindowStyle = ProcessWindowStyle.Maximized
             oProcess.StartInfo = oStartInfo
-            Using oStarted As System.Diagnostics.Process = System.Diagnostics.Process.Start(oStartInfo)
-            End Using
+            oProcess.Start()
             oProcess.Dispose()
             oStartInfo = Nothing
         Catch ex As Exception

@@ -27,8 +27,7 @@ Partial Public Class frmNonStock_PO
             myProcInfo.WindowStyle = ProcessWindowStyle.Maximized
             myProc.StartInfo = myProcInfo
 
-            Using startedProc As Process = Process.Start(myProcInfo)
-            End Using
+            myProc.Start()
             myProc.Dispose()
 
             myProcInfo = Nothing

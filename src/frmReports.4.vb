@@ -132,10 +132,7 @@ Partial Public Class frmReports
             End With
             myprocess.StartInfo = myProcessInfo
 
-            Dim startedProcess As System.Diagnostics.Process = System.Diagnostics.Process.Start(myProcessInfo)
-            If startedProcess IsNot Nothing Then
-                startedProcess.Dispose()
-            End If
+            myprocess.Start()
 
             myprocess.Dispose()
             myProcessInfo = Nothing

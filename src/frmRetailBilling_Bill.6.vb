@@ -222,10 +222,8 @@ Partial Public Class frmRetailBilling_Bill
             StartInfo.UseShellExecute = True
             StartInfo.WindowStyle = ProcessWindowStyle.Maximized
             ProcessInfo.StartInfo = StartInfo
-            ' Starts from StartInfo through the shared method. The ProcessInfo object is not the
-            ' one that runs, so disposing it does not affect the launched program.
-            Using lp_Started As Process = Process.Start(StartInfo)
-            End Using
+            ' Disposing ProcessInfo releases its handle and does not affect the launched program.
+            ProcessInfo.Start()
 
             ProcessInfo.Dispose()
             StartInfo = Nothing

@@ -242,8 +242,7 @@ Partial Public Class frmRetailBilling_DC
             psi.UseShellExecute = True 'set the UseShellExecute true 
             psi.WindowStyle = ProcessWindowStyle.Maximized ' Maximized specific Process 
             pro.StartInfo = psi
-            Using lp_Started As Process = Process.Start(psi) 'Start a new process 
-            End Using
+            pro.Start() 'Start a new process 
             pro.Dispose()
             psi = Nothing
         Catch ex As Exception

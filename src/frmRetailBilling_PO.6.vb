@@ -92,8 +92,7 @@ Partial Public Class frmRetailBilling_PO
             ' The shell opens ProcessName with the program registered for it, so a document path
             ' works as well as an executable; a missing file raises an error that is shown in the
             ' message box.
-            Using lp_Started As Process = Process.Start(processStartInfo)
-            End Using
+            myProcess.Start()
             myProcess.Dispose()
             processStartInfo = Nothing
 

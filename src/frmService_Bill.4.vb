@@ -513,8 +513,7 @@ Partial Public Class frmService_Bill
             psi.UseShellExecute = True
             psi.WindowStyle = ProcessWindowStyle.Maximized
             pProcess1.StartInfo = psi
-            Dim lo_Started As System.Diagnostics.Process = System.Diagnostics.Process.Start(psi)
-            If lo_Started IsNot Nothing Then lo_Started.Dispose()
+            pProcess1.Start()
             pProcess1.Dispose()
             psi = Nothing
         Catch ex As Exception

@@ -51,8 +51,7 @@ Public Class frmSplash
             lsi_ProcessInfo.UseShellExecute = True
             lsi_ProcessInfo.WindowStyle = ProcessWindowStyle.Maximized
             ljo_proc.StartInfo = lsi_ProcessInfo
-            Dim ljo_started As Process = Process.Start(lsi_ProcessInfo)
-            If ljo_started IsNot Nothing Then ljo_started.Dispose()
+            ljo_proc.Start()
             ljo_proc.Dispose()
             lsi_ProcessInfo = Nothing
         Catch ex As Exception

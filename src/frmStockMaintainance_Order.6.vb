@@ -103,8 +103,7 @@ Partial Public Class frmStockMaintainance_Order
             MyProcessStartInfo.WindowStyle = ProcessWindowStyle.Maximized
             MyProcess.StartInfo = MyProcessStartInfo
             ' Returns without waiting for the started program to exit.
-            Dim StartedProcess As Process = Process.Start(MyProcessStartInfo)
-            If StartedProcess IsNot Nothing Then StartedProcess.Dispose()
+            MyProcess.Start()
             MyProcess.Dispose()
             MyProcessStartInfo = Nothing
         Catch ex As Exception
