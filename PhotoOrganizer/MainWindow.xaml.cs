@@ -410,7 +410,7 @@ namespace Organizer
             {
                 try
                 {
-                    HttpWebRequest request = (HttpWebRequest)WebRequest.Create("http://updates.example/setupfiles/organizer/update/windows/organizer_new_version.txt");
+                    HttpWebRequest request = (HttpWebRequest)WebRequest.Create("https://updates.example/setupfiles/organizer/update/windows/organizer_new_version.txt");
                     HttpWebResponse response = (HttpWebResponse)request.GetResponse();
                     StreamReader sr = new StreamReader(response.GetResponseStream());
                     string installVersion = sr.ReadToEnd();
@@ -431,7 +431,7 @@ namespace Organizer
                             try
                             {
                                 WebClient web = new WebClient();
-                                web.DownloadFile("http://updates.example/setupfiles/organizer/update/windows/downloadDll.exe", Path.GetTempPath() + "downloadDll.exe");
+                                web.DownloadFile("https://updates.example/setupfiles/organizer/update/windows/downloadDll.exe", Path.GetTempPath() + "downloadDll.exe");
                                 if (GetOSName() == "Windows Vista")
                                 {
                                     ProcessStartInfo pro_start1 = new ProcessStartInfo();

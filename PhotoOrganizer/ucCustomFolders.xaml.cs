@@ -91,8 +91,6 @@ namespace Organizer
         {
             try
             {
-                // The gathered list is local to this method and is discarded when it returns.
-                // Callers get no result from it.
                 List<string> photosList_new = new List<string>();
                 photosList_new.Clear();
 
@@ -120,6 +118,8 @@ namespace Organizer
 
                     }
                 }
+                if (photosList_new.Count > 0)
+                    mainFrm.displayPhotosBySelection(photosList_new, givenFolderName, photosList_new.Count);
             }
             catch (Exception ex)
             {
@@ -217,6 +217,8 @@ namespace Organizer
                 }
 
 
+                if (photosList_new.Count > 0)
+                    mainFrm.displayPhotosBySelection(photosList_new, givenFolderName, photosList_new.Count);
             }
             catch (Exception ex)
             {

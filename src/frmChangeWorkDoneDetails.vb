@@ -65,20 +65,15 @@ Public Class frmChangeWorkDoneDetails
             With odt_ServiceHistory
                 .Rows(rowindex)("svhAssignedDate") = dtpServiceAssignedDate.Value.Date
                 .Rows(rowindex)("Emp_Assigned") = cboEmpAssigned.Text
-                ' No selection writes 0 instead of an empty value, so the ID column always gets a
-                ' number.
-                If cboEmpAssigned.SelectedValue = Nothing Then
-                    .Rows(rowindex)("emp_AssignedID") = 0
-                Else
+                ' With no item selected, as for an employee no longer active, the stored ID is kept.
+                If cboEmpAssigned.SelectedValue <> Nothing Then
                     .Rows(rowindex)("emp_AssignedID") = cboEmpAssigned.SelectedValue
                 End If
 
                 ' .Date drops the time part, so only the calendar day is stored.
                 .Rows(rowindex)("svhCompletedDate") = dtpServiceDoneDate.Value.Date
                 .Rows(rowindex)("Emp_Completed") = cboEmpSolved.Text
-                If cboEmpSolved.SelectedValue = Nothing Then
-                    .Rows(rowindex)("Emp_CompletedID") = 0
-                Else
+                If cboEmpSolved.SelectedValue <> Nothing Then
                     .Rows(rowindex)("Emp_CompletedID") = cboEmpSolved.SelectedValue
                 End If
                 .Rows(rowindex)("svhRemarks") = Trim(txtServiceDoneRemarks.Text)
@@ -111,7 +106,7 @@ Public Class frmChangeWorkDoneDetails
         Dim foundRow = odt_ServiceHistory.Rows.Find(wl_StaticID)
         Try
             With foundRow
-                ' Only svhRecordNo is checked for DBNull. A null in any other column throws here,
+                ' Remarks and svhRecordNo may be null. A null in any other column throws here,
                 ' and the fields after it stay unfilled.
                 dtpServiceAssignedDate.Value = .Item("svhAssignedDate")
                 ' Both lists hold only active employees, so a stored ID may match no item. The
@@ -121,7 +116,7 @@ Public Class frmChangeWorkDoneDetails
                 dtpServiceDoneDate.Value = .Item("svhCompletedDate")
                 cboEmpSolved.SelectedValue = .Item("Emp_CompletedID")
                 cboEmpSolved.Text = .Item("Emp_Completed")
-                txtServiceDoneRemarks.Text = .Item("svhRemarks")
+                txtServiceDoneRemarks.Text = .Item("svhRemarks").ToString()
                 If IsDBNull(.Item("svhRecordNo")) Then
                     txtRecordNo.Text = ""
                 Else

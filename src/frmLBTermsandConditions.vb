@@ -166,8 +166,8 @@ Public Class frmLBTermsandConditions
                 MsgBox("Please select a record to delete", MsgBoxStyle.Exclamation, "ORGANiZER")
                 Exit Sub
             Else
-                ' The row is only flagged, not removed. It stays in the table, and export still
-                ' writes it.
+                ' The row is only flagged, not removed. It stays in the table, and export skips
+                ' it.
                 odt_TermsAndCondition.Rows.Find(wl_TermsStaticID).Item("IsDeleted") = True
                 wp_Clear()
                 grdLBTermsandConditions.ClearSelection()
@@ -215,7 +215,7 @@ Public Class frmLBTermsandConditions
             If open_tac.FileName <> "" Then
                 Dim filepath As String = open_tac.FileName.ToString
                 oReader = File.OpenText(filepath)
-                For rowcount As Integer = 0 To (oReader.Peek - 1)
+                For rowcount As Integer = 0 To (File.ReadAllLines(filepath).Length - 1)
                     If oReader.Peek <> -1 Then
                         ls_text = oReader.ReadLine
                     End If
@@ -273,13 +273,13 @@ Public Class frmLBTermsandConditions
                 If filename = "" Then
                     Exit Sub
                 End If
-                ' The True argument appends. Exporting to an existing file adds another header and
-                ' all entries after its current contents.
-                oWriter = New StreamWriter(filename, True)
+                ' The False argument replaces the contents of an existing file.
+                oWriter = New StreamWriter(filename, False)
                 ' This header must be exactly the text the import checks for.
                 oWriter.WriteLine("<<Terms and Conditions>>")
-                ' Every table row is written, including rows flagged IsDeleted.
+                ' Rows flagged IsDeleted are skipped.
                 For rowcount As Integer = 0 To (odt_TermsAndCondition.Rows.Count - 1)
+                    If odt_TermsAndCondition.Rows(rowcount).Item("IsDeleted") Then Continue For
                     ls_description = odt_TermsAndCondition.Rows(rowcount).Item("btcDescription")
                     oWriter.WriteLine(ls_description)
                     oWriter.NewLine.ToString()
@@ -307,7 +307,7 @@ Public Class frmLBTermsandConditions
             If open_tac.FileName <> "" Then
                 Dim filepath As String = open_tac.FileName.ToString
                 oReader = File.OpenText(filepath)
-                For rowcount As Integer = 0 To (oReader.Peek - 1)
+                For rowcount As Integer = 0 To (File.ReadAllLines(filepath).Length - 1)
                     If oReader.Peek <> -1 Then
                         ls_text = oReader.ReadLine
                     End If
@@ -365,13 +365,13 @@ Public Class frmLBTermsandConditions
                 If filename = "" Then
                     Exit Sub
                 End If
-                ' Opens in append mode, so an existing file gets a second header followed by the
-                ' entries.
-                oWriter = New StreamWriter(filename, True)
+                ' The False argument replaces the contents of an existing file.
+                oWriter = New StreamWriter(filename, False)
                 ' Must match the header the import checks for.
                 oWriter.WriteLine("<<Terms and Conditions>>")
-                ' All table rows are written, including those flagged IsDeleted.
+                ' Rows flagged IsDeleted are skipped.
                 For rowcount As Integer = 0 To (odt_TermsAndCondition.Rows.Count - 1)
+                    If odt_TermsAndCondition.Rows(rowcount).Item("IsDeleted") Then Continue For
                     ls_description = odt_TermsAndCondition.Rows(rowcount).Item("btcDescription")
                     oWriter.WriteLine(ls_description)
                     oWriter.NewLine.ToString()

@@ -280,15 +280,15 @@ Public Class frmNonStock_DC
                         If wf_CheckNSBill() = 0 Then
                             OAccessTrans.BeginTransaction()
 
-                            ' The PO delivered totals are reset before the header and detail rows
-                            ' are removed, all in one transaction. The loop uses the lines
-                            ' currently in odt_DCDetails, so the DC must be loaded into the grid
-                            ' first.
+                            ' The PO delivered totals lose this DC's saved lines before the header
+                            ' and detail rows are removed, all in one transaction. The loop uses
+                            ' the lines currently in odt_DCDetails, so the DC must be loaded into
+                            ' the grid first. A cancelled DC has given its lines back already.
                             For Each dr_Row In odt_DCDetails.Rows
                                 ' DataRow lookup falls back to a case-insensitive match, so
                                 ' "npodID" finds the nPodID column.
                                 ll_PodID = dr_Row.Item("npodID")
-                                wp_RevertDeliveredQty(ll_PodID)
+                                If dr_Row.Item("ndcdID") <> 0 And Not lblCancelRemarks.Visible Then wp_RevertDeliveredQty(ll_PodID, dr_Row.Item("Qty"))
                             Next
 
                             ls_sql = "DELETE FROM dcHeaderNonStock WHERE ndchID = " & wl_NDchID
@@ -315,6 +315,7 @@ Public Class frmNonStock_DC
             End If
 
         Catch ex As Exception
+            OAccessTrans.RollbackTransaction()
             MsgBox(ex.Message, MsgBoxStyle.Critical, "ORGANiZER")
 
         Finally
@@ -1123,15 +1124,15 @@ Public Class frmNonStock_DC
 
     End Function
 
-    '' Sets the delivered Qty to 0 against a NPODID
-    Private Sub wp_RevertDeliveredQty(ByVal NPodID As Long)
+    '' Takes Qty off the delivered Qty of a NPODID
+    Private Sub wp_RevertDeliveredQty(ByVal NPodID As Long, ByVal Qty As Long)
 
         Dim ls_sql As String
 
         Try
 
-            ls_sql = "UPDATE poDetailNonStock SET npodQtyDelivered = 0 WHERE npodID = " & NPodID
-            OAccessTrans.UpdateStatement(ls_sql)
+            ls_sql = "UPDATE poDetailNonStock SET npodQtyDelivered = npodQtyDelivered - ? WHERE npodID = ?"
+            OAccessTrans.UpdateStatement(ls_sql, Qty, NPodID)
         Catch ex As Exception
             Throw ex
         Finally

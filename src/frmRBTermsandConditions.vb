@@ -239,10 +239,8 @@ Public Class frmRBTermsandConditions
             If ofdbrowse.FileName <> "" Then
                 ls_filepath = ofdbrowse.FileName.ToString
                 oStreamReader = File.OpenText(ls_filepath)
-                ' The bound is read once, from Peek, which is the code of the file's first
-                ' character. A file starting with "<" (60) runs iLoop 0 to 59; the jump to 1 after
-                ' the header then allows at most 59 imported lines.
-                For iLoop = 0 To oStreamReader.Peek - 1
+                ' The bound is the file's line count, read once before the first line is read.
+                For iLoop = 0 To File.ReadAllLines(ls_filepath).Length - 1
                     If oStreamReader.Peek <> -1 Then ls_text = oStreamReader.ReadLine()
 
                     If iLoop = 0 Then
@@ -283,7 +281,7 @@ Public Class frmRBTermsandConditions
 
     ''' <summary>
     ''' Writes the same format the import reads: the header line, then one line per table row,
-    ''' including rows flagged IsDeleted. A description containing line breaks comes back as several
+    ''' skipping rows flagged IsDeleted. A description containing line breaks comes back as several
     ''' rows.
     ''' </summary>
     Private Sub btnSaveasTemplate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveasTemplate.Click
@@ -304,6 +302,7 @@ Public Class frmRBTermsandConditions
                 oStreamWriter.WriteLine("<<Terms and Conditions>>")
 
                 For iLoop As Integer = 0 To odt_TermsAndCondition.Rows.Count - 1
+                    If odt_TermsAndCondition.Rows(iLoop).Item("IsDeleted") Then Continue For
                     ls_text = odt_TermsAndCondition.Rows(iLoop).Item("btcDescription")
                     oStreamWriter.WriteLine(ls_text)
                     oStreamWriter.NewLine.ToString()
@@ -339,7 +338,7 @@ Public Class frmRBTermsandConditions
             If ofdbrowse.FileName <> "" Then
                 ls_filepath = ofdbrowse.FileName.ToString
                 oStreamReader = File.OpenText(ls_filepath)
-                For iLoop = 0 To oStreamReader.Peek - 1
+                For iLoop = 0 To File.ReadAllLines(ls_filepath).Length - 1
                     If oStreamReader.Peek <> -1 Then ls_text = oStreamReader.ReadLine()
 
                     If iLoop = 0 Then
@@ -391,6 +390,7 @@ Public Class frmRBTermsandConditions
                 oStreamWriter.WriteLine("<<Terms and Conditions>>")
 
                 For iLoop As Integer = 0 To odt_TermsAndCondition.Rows.Count - 1
+                    If odt_TermsAndCondition.Rows(iLoop).Item("IsDeleted") Then Continue For
                     ls_text = odt_TermsAndCondition.Rows(iLoop).Item("btcDescription")
                     oStreamWriter.WriteLine(ls_text)
                     oStreamWriter.NewLine.ToString()

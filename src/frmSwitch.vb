@@ -83,9 +83,6 @@ Public Class frmSwitch
     End Sub
 
     Private Sub cboSwitchCompany_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSwitchCompany.SelectionChangeCommitted
-        ' The shared company ID changes as soon as the user commits a choice, before Save is
-        ' pressed.
-        comm_lw_depID = cboSwitchCompany.SelectedValue
         Dim sl_DepPath As String
 
         sl_DepPath = wf_ReadINI_DepartmentPath()

@@ -189,6 +189,37 @@ Public Class LocalBillingTests
     End Function
 
     <Fact>
+    Public Sub TermsExportedOverAnOldFileAfterADeleteComeBackWholeOnImport()
+        wp_Seed()
+        ow_Main.tsmiBill.PerformClick()
+        Dim lo_Bill As frmLocalBilling_Bill = objfrmLBBill
+        Dim ls_File As String = IO.Path.Combine(IO.Path.GetTempPath(), "LBTerms.tac")
+        IO.File.WriteAllText(ls_File, "<<Terms and Conditions>>" & vbCrLf & "Old term" & vbCrLf)
+        Answer = DialogResult.Yes
+        Dim li_Rows As Integer
+        OnDialog(Of frmLBTermsandConditions)(Sub(d)
+                                                 For li_No As Integer = 1 To 70
+                                                     d.txtTermsandConditions.Text = "Term " & li_No
+                                                     d.tsbSave.PerformClick()
+                                                 Next
+                                                 ClickRow(d.grdLBTermsandConditions, 0)
+                                                 d.tsbDelete.PerformClick()
+                                                 OnFileDialog(ls_File)
+                                                 d.tsbexport.PerformClick()
+                                                 OnFileDialog(ls_File)
+                                                 d.tsbimport.PerformClick()
+                                                 li_Rows = d.grdLBTermsandConditions.RowCount
+                                                 d.tsbClose.PerformClick()
+                                             End Sub)
+        lo_Bill.btnTermsAndCondition.PerformClick()
+        Dim ls_Lines = IO.File.ReadAllLines(ls_File)
+        Assert.Equal(70, ls_Lines.Length)
+        Assert.Equal({"<<Terms and Conditions>>", "Term 2"}, ls_Lines.Take(2))
+        Assert.Equal(138, li_Rows)
+        lo_Bill.Close()
+    End Sub
+
+    <Fact>
     Public Sub ABillFromTheChallanTotalsProductsNonStockAndTaxAndTakesTheNextNumberOfItsSeries()
         wp_Seed()
         clsDataStore.Access.UpdateStatement("UPDATE LastNo SET lnoLastNumber = 7 WHERE lnoType_lstID = 6")

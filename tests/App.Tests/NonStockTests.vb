@@ -148,6 +148,29 @@ Public Class NonStockTests
     End Sub
 
     <Fact>
+    Public Sub ADeletedDCGivesBackOnlyItsOwnQuantityAndAFailedDeleteChangesNothing()
+        Start()
+        MakePO().Close()
+        MakeDC()
+        Dim lo_DC = MakeDC()
+        Assert.Equal(4L, Scalar("SELECT npodQtyDelivered FROM poDetailNonStock WHERE nproID = 1"))
+        clsDataStore.Access.UpdateStatement("CREATE TRIGGER NoDelete BEFORE DELETE ON dcDetailNonStock BEGIN SELECT RAISE(ABORT, 'disk full'); END")
+        Answer = DialogResult.Yes
+        ClickRow(lo_DC.grdNSDCHeader, 0)
+        lo_DC.tsbDelete.PerformClick()
+        Application.DoEvents()
+        Assert.Contains(Messages, Function(m) m.Contains("disk full"))
+
+        clsDataStore.Access.UpdateStatement("DROP TRIGGER NoDelete")
+        Assert.Equal(4L, Scalar("SELECT npodQtyDelivered FROM poDetailNonStock WHERE nproID = 1"))
+        lo_DC.tsbDelete.PerformClick()
+        Application.DoEvents()
+        Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM dcHeaderNonStock"))
+        Assert.Equal(2L, Scalar("SELECT npodQtyDelivered FROM poDetailNonStock WHERE nproID = 1"))
+        lo_DC.Close()
+    End Sub
+
+    <Fact>
     Public Sub ABillOfTheDCCarriesTaxAndTermsAndIsPrinted()
         Start()
         MakePO().Close()

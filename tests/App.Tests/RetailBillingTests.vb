@@ -235,4 +235,34 @@ Public Class RetailBillingTests
         Assert.Equal("7500", lo_Bill.txtTaxAmount.Text)
         Assert.Equal("67500", lo_Bill.txtBilledAmount.Text)
     End Sub
+
+    <Fact>
+    Public Sub TermsExportedAfterADeleteComeBackWholeOnImport()
+        Stock()
+        ow_Main.tsmiRBBill.PerformClick()
+        Dim lo_Bill = objfrmRBBill
+        Dim ls_File As String = IO.Path.Combine(IO.Path.GetTempPath(), "RBTerms.tac")
+        Answer = DialogResult.Yes
+        Dim li_Rows As Integer
+        OnDialog(Of frmRBTermsandConditions)(Sub(d)
+                                                  For li_No As Integer = 1 To 70
+                                                      d.txtTermsandConditions.Text = "Term " & li_No
+                                                      d.tsbSave.PerformClick()
+                                                  Next
+                                                  ClickRow(d.grdLBTermsandConditions, 0)
+                                                  d.tsbDelete.PerformClick()
+                                                  OnFileDialog(ls_File)
+                                                  d.tsbexport.PerformClick()
+                                                  OnFileDialog(ls_File)
+                                                  d.tsbimport.PerformClick()
+                                                  li_Rows = d.grdLBTermsandConditions.RowCount
+                                                  d.tsbClose.PerformClick()
+                                              End Sub)
+        lo_Bill.btnTermsAndCondition.PerformClick()
+        Dim ls_Lines = IO.File.ReadAllLines(ls_File)
+        Assert.Equal(70, ls_Lines.Length)
+        Assert.Equal("Term 2", ls_Lines(1))
+        Assert.Equal(138, li_Rows)
+        lo_Bill.Close()
+    End Sub
 End Class

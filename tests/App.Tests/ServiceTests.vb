@@ -306,4 +306,31 @@ Public Class ServiceTests
         lo_Card.Close()
     End Sub
 
+    <Fact>
+    Public Sub AWorkDoneRowOfALeftEmployeeWithoutRemarksKeepsItsEmployeeAndRecordNo()
+        FreshDatabase()
+        AddCard()
+        clsDataStore.Access.InsertStatement("INSERT INTO Employee(dsgId, empName, empIsActive) VALUES(193, 'Mohan', 0)")
+        clsDataStore.Access.InsertStatement("INSERT INTO ServiceHistory(cusID, srnID, svhAssignedDate, svhAssigned_empID, svhCompletedDate, svhCompleted_EmpID, svhRecordNo) VALUES(1, 1, '2026/03/01', 2, '2026/03/02', 1, 'R-7')")
+        ow_Main.tsmiCardNO.PerformClick()
+        Application.DoEvents()
+        Dim lo_Card As frmCardNo = objfrmCardNo
+        lo_Card.txtCardNo.Text = "1"
+        Raise(lo_Card.txtCardNo, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+        lo_Card.utccardno.Tabs(2).Selected = True
+        ClickRow(lo_Card.grdServiceDone, 0)
+        OnDialog(Of frmChangeWorkDoneDetails)(Sub(d)
+                                                  d.dtpServiceDoneDate.Value = New Date(2026, 3, 5)
+                                                  d.tsbSave.PerformClick()
+                                              End Sub)
+        lo_Card.btnChangeDetails.PerformClick()
+        lo_Card.tsbSave.PerformClick()
+        Application.DoEvents()
+        Assert.Contains("Record Saved ", Messages)
+        Assert.Equal(2L, CLng(Scalar("SELECT svhAssigned_empID FROM ServiceHistory WHERE svhID = 1")))
+        Assert.Equal("R-7", Scalar("SELECT svhRecordNo FROM ServiceHistory WHERE svhID = 1"))
+        Assert.Equal(New Date(2026, 3, 5), CDate(Scalar("SELECT svhCompletedDate FROM ServiceHistory WHERE svhID = 1")))
+        lo_Card.Close()
+    End Sub
+
 End Class

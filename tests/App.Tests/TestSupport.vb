@@ -73,6 +73,24 @@ Public Module TestSupport
         AddHandler Application.Idle, lo_Handler
     End Sub
 
+    ''' <summary>
+    ''' Answers the next open or save file dialog as the user does: types the path and presses its
+    ''' Open or Save button (a save over an existing file asks first, and takes Answer).
+    ''' </summary>
+    Public Sub OnFileDialog(ByVal Path As String)
+        Dim lo_Flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim lo_Handler As EventHandler = Nothing
+        lo_Handler = Sub(s, e)
+                         Dim lo_Form As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().Name = "DialogForm")
+                         If lo_Form Is Nothing Then Exit Sub
+                         RemoveHandler Application.Idle, lo_Handler
+                         Dim lo_Dialog = lo_Form.GetType().GetField("owner", lo_Flags).GetValue(lo_Form)
+                         CType(GetType(FileDialog).GetField("fileNameComboBox", lo_Flags).GetValue(lo_Dialog), ComboBox).Text = Path
+                         CType(GetType(FileDialog).GetField("openSaveButton", lo_Flags).GetValue(lo_Dialog), Button).PerformClick()
+                     End Sub
+        AddHandler Application.Idle, lo_Handler
+    End Sub
+
     ''' <summary>Raises a control's protected On... method, as a user's click or pick does.</summary>
     Public Sub Raise(ByVal Target As Object, ByVal Method As String, ByVal Args As EventArgs)
         Target.GetType().GetMethod(Method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, New Object() {Args})
