@@ -279,12 +279,11 @@ Public Class ServiceTests
         lo_Card.Close()
     End Sub
 
-    <Fact>
-    Public Sub ACardsWorkDoneDetailsAreChangedAndSaved()
-        FreshDatabase()
-        AddCard()
-        clsDataStore.Access.InsertStatement("INSERT INTO Employee(dsgId, empName, empIsActive) VALUES(193, 'Mohan', 1)")
-        clsDataStore.Access.InsertStatement("INSERT INTO ServiceHistory(cusID, srnID, svhAssignedDate, svhAssigned_empID, svhCompletedDate, svhCompleted_EmpID, svhRemarks) VALUES(1, 1, '2026/03/01', 2, '2026/03/02', 1, 'Gas refilled')")
+    ''' <summary>
+    ''' Opens card 1, changes its first work-done row to done on 5 March 2026 (and its remarks, when
+    ''' Remarks is given), and saves the card.
+    ''' </summary>
+    Private Function SaveWorkDone(ByVal Remarks As String) As frmCardNo
         ow_Main.tsmiCardNO.PerformClick()
         Application.DoEvents()
         Dim lo_Card As frmCardNo = objfrmCardNo
@@ -294,12 +293,22 @@ Public Class ServiceTests
         ClickRow(lo_Card.grdServiceDone, 0)
         OnDialog(Of frmChangeWorkDoneDetails)(Sub(d)
                                                   d.dtpServiceDoneDate.Value = New Date(2026, 3, 5)
-                                                  d.txtServiceDoneRemarks.Text = "Fan replaced"
+                                                  If Remarks IsNot Nothing Then d.txtServiceDoneRemarks.Text = Remarks
                                                   d.tsbSave.PerformClick()
                                               End Sub)
         lo_Card.btnChangeDetails.PerformClick()
         lo_Card.tsbSave.PerformClick()
         Application.DoEvents()
+        Return lo_Card
+    End Function
+
+    <Fact>
+    Public Sub ACardsWorkDoneDetailsAreChangedAndSaved()
+        FreshDatabase()
+        AddCard()
+        clsDataStore.Access.InsertStatement("INSERT INTO Employee(dsgId, empName, empIsActive) VALUES(193, 'Mohan', 1)")
+        clsDataStore.Access.InsertStatement("INSERT INTO ServiceHistory(cusID, srnID, svhAssignedDate, svhAssigned_empID, svhCompletedDate, svhCompleted_EmpID, svhRemarks) VALUES(1, 1, '2026/03/01', 2, '2026/03/02', 1, 'Gas refilled')")
+        Dim lo_Card = SaveWorkDone("Fan replaced")
         Assert.Contains("Record Saved ", Messages)
         Assert.Equal("Fan replaced", Scalar("SELECT svhRemarks FROM ServiceHistory WHERE svhID = 1 AND svhAssigned_empID = 2 AND svhCompleted_EmpID = 1"))
         Assert.Equal(New Date(2026, 3, 5), CDate(Scalar("SELECT svhCompletedDate FROM ServiceHistory WHERE svhID = 1")))
@@ -312,20 +321,7 @@ Public Class ServiceTests
         AddCard()
         clsDataStore.Access.InsertStatement("INSERT INTO Employee(dsgId, empName, empIsActive) VALUES(193, 'Mohan', 0)")
         clsDataStore.Access.InsertStatement("INSERT INTO ServiceHistory(cusID, srnID, svhAssignedDate, svhAssigned_empID, svhCompletedDate, svhCompleted_EmpID, svhRecordNo) VALUES(1, 1, '2026/03/01', 2, '2026/03/02', 1, 'R-7')")
-        ow_Main.tsmiCardNO.PerformClick()
-        Application.DoEvents()
-        Dim lo_Card As frmCardNo = objfrmCardNo
-        lo_Card.txtCardNo.Text = "1"
-        Raise(lo_Card.txtCardNo, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
-        lo_Card.utccardno.Tabs(2).Selected = True
-        ClickRow(lo_Card.grdServiceDone, 0)
-        OnDialog(Of frmChangeWorkDoneDetails)(Sub(d)
-                                                  d.dtpServiceDoneDate.Value = New Date(2026, 3, 5)
-                                                  d.tsbSave.PerformClick()
-                                              End Sub)
-        lo_Card.btnChangeDetails.PerformClick()
-        lo_Card.tsbSave.PerformClick()
-        Application.DoEvents()
+        Dim lo_Card = SaveWorkDone(Nothing)
         Assert.Contains("Record Saved ", Messages)
         Assert.Equal(2L, CLng(Scalar("SELECT svhAssigned_empID FROM ServiceHistory WHERE svhID = 1")))
         Assert.Equal("R-7", Scalar("SELECT svhRecordNo FROM ServiceHistory WHERE svhID = 1"))
